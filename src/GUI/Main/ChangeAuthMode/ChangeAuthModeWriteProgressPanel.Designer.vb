@@ -1,0 +1,62 @@
+Namespace GUI.Main.ChangeAuthMode
+
+    Partial Class ChangeAuthModeWriteProgressPanel
+        Inherits System.Windows.Forms.UserControl
+
+#Region " Windows フォーム デザイナーで生成されたコード "
+
+        Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                If Not (components Is Nothing) Then
+                    components.Dispose()
+                End If
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
+        'Windows フォーム デザイナで必要です。
+        Private components As System.ComponentModel.IContainer
+
+        Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+        Friend WithEvents lblDescription As System.Windows.Forms.Label
+        Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+
+        <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+            Me.components = New System.ComponentModel.Container
+            Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
+            Me.lblDescription = New System.Windows.Forms.Label
+            Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+            Me.SuspendLayout()
+            '
+            'ProgressBar1
+            '
+            Me.ProgressBar1.Location = New System.Drawing.Point(14, 116)
+            Me.ProgressBar1.Maximum = 10000
+            Me.ProgressBar1.Name = "ProgressBar1"
+            Me.ProgressBar1.Size = New System.Drawing.Size(560, 23)
+            Me.ProgressBar1.TabIndex = 0
+            '
+            'lblDescription
+            '
+            Me.lblDescription.Location = New System.Drawing.Point(24, 14)
+            Me.lblDescription.Name = "lblDescription"
+            Me.lblDescription.Size = New System.Drawing.Size(536, 82)
+            Me.lblDescription.TabIndex = 1
+            Me.lblDescription.Text = "Label1"
+            Me.lblDescription.Visible = False
+            '
+            'ChangeAuthModeWriteProgressPanel
+            '
+            Me.Controls.Add(Me.lblDescription)
+            Me.Controls.Add(Me.ProgressBar1)
+            Me.Name = "ChangeAuthModeWriteProgressPanel"
+            Me.Size = New System.Drawing.Size(594, 319)
+            Me.ResumeLayout(False)
+
+        End Sub
+
+#End Region
+
+    End Class
+
+End Namespace

@@ -1,0 +1,211 @@
+Namespace GUI.MdiChild.AdminSetting.Fax
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class MfpMultiLineSetting
+    Inherits AbstractMfpView
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.pnlLeft = New System.Windows.Forms.Panel()
+        Me.pnlMode = New System.Windows.Forms.Panel()
+        Me.lblName = New System.Windows.Forms.Label()
+        Me.pnlDetail = New System.Windows.Forms.Panel()
+        Me.grpSetting = New System.Windows.Forms.GroupBox()
+        Me.ctlSoundEnable2nd = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCheck()
+        Me.ctlDialType2nd = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCombo()
+        Me.ctlLine2Setting = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCombo()
+        Me.ctlNumberOfReceive2nd = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminText()
+        Me.lblDetail = New System.Windows.Forms.Label()
+        Me.Splitter1 = New System.Windows.Forms.Splitter()
+        Me.lstSetting = New System.Windows.Forms.ListView()
+        Me.pnlRight = New System.Windows.Forms.Panel()
+        Me.lblTitle_Acs = New System.Windows.Forms.Label()
+        Me.pnlMode.SuspendLayout()
+        Me.pnlDetail.SuspendLayout()
+        Me.grpSetting.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlLeft
+        '
+        Me.pnlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.pnlLeft.Location = New System.Drawing.Point(0, 32)
+        Me.pnlLeft.Name = "pnlLeft"
+        Me.pnlLeft.Size = New System.Drawing.Size(12, 568)
+        Me.pnlLeft.TabIndex = 9
+        '
+        'pnlMode
+        '
+        Me.pnlMode.Controls.Add(Me.lblName)
+        Me.pnlMode.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlMode.Location = New System.Drawing.Point(0, 0)
+        Me.pnlMode.Name = "pnlMode"
+        Me.pnlMode.Size = New System.Drawing.Size(800, 32)
+        Me.pnlMode.TabIndex = 8
+        '
+        'lblName
+        '
+        Me.lblName.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.lblName.Location = New System.Drawing.Point(4, 8)
+        Me.lblName.Name = "lblName"
+        Me.lblName.Size = New System.Drawing.Size(791, 20)
+        Me.lblName.TabIndex = 0
+        Me.lblName.Text = "ファクス増設回線設定"
+        Me.lblName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'pnlDetail
+        '
+        Me.pnlDetail.Controls.Add(Me.grpSetting)
+        Me.pnlDetail.Controls.Add(Me.lblDetail)
+        Me.pnlDetail.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlDetail.Location = New System.Drawing.Point(12, 224)
+        Me.pnlDetail.Name = "pnlDetail"
+        Me.pnlDetail.Size = New System.Drawing.Size(776, 376)
+        Me.pnlDetail.TabIndex = 14
+        '
+        'grpSetting
+        '
+        Me.grpSetting.Controls.Add(Me.ctlSoundEnable2nd)
+        Me.grpSetting.Controls.Add(Me.ctlDialType2nd)
+        Me.grpSetting.Controls.Add(Me.ctlLine2Setting)
+        Me.grpSetting.Controls.Add(Me.ctlNumberOfReceive2nd)
+        Me.grpSetting.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grpSetting.Location = New System.Drawing.Point(0, 20)
+        Me.grpSetting.Name = "grpSetting"
+        Me.grpSetting.Size = New System.Drawing.Size(776, 356)
+        Me.grpSetting.TabIndex = 6
+        Me.grpSetting.TabStop = False
+        '
+        'ctlSoundEnable2nd
+        '
+        Me.ctlSoundEnable2nd.HelpText = "回線モニター音の発信有無を設定します。"
+        Me.ctlSoundEnable2nd.Location = New System.Drawing.Point(320, 128)
+        Me.ctlSoundEnable2nd.Name = "ctlSoundEnable2nd"
+        Me.ctlSoundEnable2nd.Size = New System.Drawing.Size(260, 104)
+        Me.ctlSoundEnable2nd.TabIndex = 11
+        Me.ctlSoundEnable2nd.TitleText = "回線モニター音を発信する"
+        '
+        'ctlDialType2nd
+        '
+        Me.ctlDialType2nd.HelpText = "ダイヤル方式を選択してください。"
+        Me.ctlDialType2nd.Location = New System.Drawing.Point(320, 24)
+        Me.ctlDialType2nd.Name = "ctlDialType2nd"
+        Me.ctlDialType2nd.Size = New System.Drawing.Size(260, 100)
+        Me.ctlDialType2nd.TabIndex = 2
+        Me.ctlDialType2nd.TitleText = "ダイヤル方式"
+        '
+        'ctlLine2Setting
+        '
+        Me.ctlLine2Setting.HelpText = "回線2通信設定を選択してください。"
+        Me.ctlLine2Setting.Location = New System.Drawing.Point(8, 24)
+        Me.ctlLine2Setting.Name = "ctlLine2Setting"
+        Me.ctlLine2Setting.Size = New System.Drawing.Size(252, 100)
+        Me.ctlLine2Setting.TabIndex = 1
+        Me.ctlLine2Setting.TitleText = "回線2通信設定"
+        '
+        'ctlNumberOfReceive2nd
+        '
+        Me.ctlNumberOfReceive2nd.HelpText = "着信回数を入力してください。(0-7)"
+        Me.ctlNumberOfReceive2nd.Location = New System.Drawing.Point(8, 128)
+        Me.ctlNumberOfReceive2nd.Name = "ctlNumberOfReceive2nd"
+        Me.ctlNumberOfReceive2nd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.ctlNumberOfReceive2nd.Size = New System.Drawing.Size(252, 104)
+        Me.ctlNumberOfReceive2nd.TabIndex = 0
+        Me.ctlNumberOfReceive2nd.TitleText = "着信回数設定"
+        '
+        'lblDetail
+        '
+        Me.lblDetail.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblDetail.Location = New System.Drawing.Point(0, 0)
+        Me.lblDetail.Name = "lblDetail"
+        Me.lblDetail.Size = New System.Drawing.Size(776, 20)
+        Me.lblDetail.TabIndex = 5
+        Me.lblDetail.Text = "設定"
+        Me.lblDetail.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'Splitter1
+        '
+        Me.Splitter1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Splitter1.Location = New System.Drawing.Point(12, 220)
+        Me.Splitter1.Name = "Splitter1"
+        Me.Splitter1.Size = New System.Drawing.Size(776, 4)
+        Me.Splitter1.TabIndex = 13
+        Me.Splitter1.TabStop = False
+        '
+        'lstSetting
+        '
+        Me.lstSetting.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lstSetting.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lstSetting.Location = New System.Drawing.Point(12, 52)
+        Me.lstSetting.Name = "lstSetting"
+        Me.lstSetting.Size = New System.Drawing.Size(776, 168)
+        Me.lstSetting.TabIndex = 12
+        '
+        'pnlRight
+        '
+        Me.pnlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.pnlRight.Location = New System.Drawing.Point(788, 32)
+        Me.pnlRight.Name = "pnlRight"
+        Me.pnlRight.Size = New System.Drawing.Size(12, 568)
+        Me.pnlRight.TabIndex = 10
+        '
+        'lblTitle_Acs
+        '
+        Me.lblTitle_Acs.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblTitle_Acs.Location = New System.Drawing.Point(12, 32)
+        Me.lblTitle_Acs.Name = "lblTitle_Acs"
+        Me.lblTitle_Acs.Size = New System.Drawing.Size(776, 20)
+        Me.lblTitle_Acs.TabIndex = 11
+        Me.lblTitle_Acs.Text = "設定リスト"
+        Me.lblTitle_Acs.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'MfpMultiLineSetting
+        '
+        Me.Controls.Add(Me.pnlDetail)
+        Me.Controls.Add(Me.Splitter1)
+        Me.Controls.Add(Me.lstSetting)
+        Me.Controls.Add(Me.lblTitle_Acs)
+        Me.Controls.Add(Me.pnlLeft)
+        Me.Controls.Add(Me.pnlRight)
+        Me.Controls.Add(Me.pnlMode)
+        Me.Name = "MfpMultiLineSetting"
+        Me.Size = New System.Drawing.Size(800, 600)
+        Me.pnlMode.ResumeLayout(False)
+        Me.pnlDetail.ResumeLayout(False)
+        Me.grpSetting.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents pnlLeft As System.Windows.Forms.Panel
+    Friend WithEvents pnlMode As System.Windows.Forms.Panel
+    Friend WithEvents pnlDetail As System.Windows.Forms.Panel
+    Friend WithEvents grpSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDetail As System.Windows.Forms.Label
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents lstSetting As System.Windows.Forms.ListView
+    Friend WithEvents pnlRight As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle_Acs As System.Windows.Forms.Label
+    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents ctlNumberOfReceive2nd As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminText
+    Friend WithEvents ctlLine2Setting As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCombo
+    Friend WithEvents ctlDialType2nd As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCombo
+    Friend WithEvents ctlSoundEnable2nd As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCheck
+End Class
+End Namespace

@@ -1,0 +1,219 @@
+Namespace GUI.MdiChild.AdminSetting.Network
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class MfpAppleTalkSetting
+    Inherits AbstractMfpView
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents pnlLeft As System.Windows.Forms.Panel
+    Friend WithEvents pnlMode As System.Windows.Forms.Panel
+    Friend WithEvents pnlDetail As System.Windows.Forms.Panel
+    Friend WithEvents grpSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents lblDetail As System.Windows.Forms.Label
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents lstSetting As System.Windows.Forms.ListView
+    Friend WithEvents pnlRight As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle_Acs As System.Windows.Forms.Label
+    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents ctlAppleTalkPrinterName As UserControl.UCtlAdminText
+    Friend WithEvents ctlAppleTalkZone As UserControl.UCtlAdminText
+    Friend WithEvents ctlAppleTalkEnable As UserControl.UCtlAdminCheck
+    Friend WithEvents txtTitle As System.Windows.Forms.TextBox
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.pnlLeft = New System.Windows.Forms.Panel
+        Me.pnlMode = New System.Windows.Forms.Panel
+        Me.txtTitle = New System.Windows.Forms.TextBox
+        Me.lblName = New System.Windows.Forms.Label
+        Me.pnlDetail = New System.Windows.Forms.Panel
+        Me.grpSetting = New System.Windows.Forms.GroupBox
+        Me.ctlAppleTalkEnable = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminCheck
+        Me.ctlAppleTalkZone = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminText
+        Me.ctlAppleTalkPrinterName = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.UserControl.UCtlAdminText
+        Me.lblDetail = New System.Windows.Forms.Label
+        Me.Splitter1 = New System.Windows.Forms.Splitter
+        Me.lstSetting = New System.Windows.Forms.ListView
+        Me.pnlRight = New System.Windows.Forms.Panel
+        Me.lblTitle_Acs = New System.Windows.Forms.Label
+        Me.pnlMode.SuspendLayout()
+        Me.pnlDetail.SuspendLayout()
+        Me.grpSetting.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlLeft
+        '
+        Me.pnlLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me.pnlLeft.Location = New System.Drawing.Point(0, 32)
+        Me.pnlLeft.Name = "pnlLeft"
+        Me.pnlLeft.Size = New System.Drawing.Size(12, 440)
+        Me.pnlLeft.TabIndex = 9
+        '
+        'pnlMode
+        '
+        Me.pnlMode.Controls.Add(Me.txtTitle)
+        Me.pnlMode.Controls.Add(Me.lblName)
+        Me.pnlMode.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnlMode.Location = New System.Drawing.Point(0, 0)
+        Me.pnlMode.Name = "pnlMode"
+        Me.pnlMode.Size = New System.Drawing.Size(529, 32)
+        Me.pnlMode.TabIndex = 8
+        '
+        'txtTitle
+        '
+        Me.txtTitle.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtTitle.BackColor = System.Drawing.SystemColors.Control
+        Me.txtTitle.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtTitle.Location = New System.Drawing.Point(4, 8)
+        Me.txtTitle.Multiline = True
+        Me.txtTitle.Name = "txtTitle"
+        Me.txtTitle.ReadOnly = True
+        Me.txtTitle.Size = New System.Drawing.Size(512, 20)
+        Me.txtTitle.TabIndex = 1
+        Me.txtTitle.TabStop = False
+        Me.txtTitle.Text = "AppleTalk設定:"
+        '
+        'lblName
+        '
+        Me.lblName.Anchor = System.Windows.Forms.AnchorStyles.Right
+        Me.lblName.Location = New System.Drawing.Point(520, 8)
+        Me.lblName.Name = "lblName"
+        Me.lblName.Size = New System.Drawing.Size(4, 20)
+        Me.lblName.TabIndex = 0
+        Me.lblName.Text = "AppleTalk設定"
+        Me.lblName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblName.Visible = False
+        '
+        'pnlDetail
+        '
+        Me.pnlDetail.Controls.Add(Me.grpSetting)
+        Me.pnlDetail.Controls.Add(Me.lblDetail)
+        Me.pnlDetail.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlDetail.Location = New System.Drawing.Point(12, 224)
+        Me.pnlDetail.Name = "pnlDetail"
+        Me.pnlDetail.Size = New System.Drawing.Size(505, 248)
+        Me.pnlDetail.TabIndex = 14
+        '
+        'grpSetting
+        '
+        Me.grpSetting.Controls.Add(Me.ctlAppleTalkEnable)
+        Me.grpSetting.Controls.Add(Me.ctlAppleTalkZone)
+        Me.grpSetting.Controls.Add(Me.ctlAppleTalkPrinterName)
+        Me.grpSetting.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grpSetting.Location = New System.Drawing.Point(0, 20)
+        Me.grpSetting.Name = "grpSetting"
+        Me.grpSetting.Size = New System.Drawing.Size(505, 228)
+        Me.grpSetting.TabIndex = 6
+        Me.grpSetting.TabStop = False
+        '
+        'ctlAppleTalkEnable
+        '
+        Me.ctlAppleTalkEnable.HelpText = "AppleTalkの有効・無効を設定します。"
+        Me.ctlAppleTalkEnable.Location = New System.Drawing.Point(8, 16)
+        Me.ctlAppleTalkEnable.Name = "ctlAppleTalkEnable"
+        Me.ctlAppleTalkEnable.Size = New System.Drawing.Size(236, 92)
+        Me.ctlAppleTalkEnable.TabIndex = 2
+        Me.ctlAppleTalkEnable.TitleText = "AppleTalk"
+        '
+        'ctlAppleTalkZone
+        '
+        Me.ctlAppleTalkZone.HelpText = "装置が属するゾーン名を設定します。"
+        Me.ctlAppleTalkZone.Location = New System.Drawing.Point(252, 120)
+        Me.ctlAppleTalkZone.Name = "ctlAppleTalkZone"
+        Me.ctlAppleTalkZone.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.ctlAppleTalkZone.Size = New System.Drawing.Size(248, 100)
+        Me.ctlAppleTalkZone.TabIndex = 1
+        Me.ctlAppleTalkZone.TitleText = "ゾーン名"
+        '
+        'ctlAppleTalkPrinterName
+        '
+        Me.ctlAppleTalkPrinterName.HelpText = "プリンタ名を入力してください。"
+        Me.ctlAppleTalkPrinterName.Location = New System.Drawing.Point(252, 12)
+        Me.ctlAppleTalkPrinterName.Name = "ctlAppleTalkPrinterName"
+        Me.ctlAppleTalkPrinterName.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.ctlAppleTalkPrinterName.Size = New System.Drawing.Size(248, 100)
+        Me.ctlAppleTalkPrinterName.TabIndex = 0
+        Me.ctlAppleTalkPrinterName.TitleText = "プリンタ名"
+        '
+        'lblDetail
+        '
+        Me.lblDetail.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblDetail.Location = New System.Drawing.Point(0, 0)
+        Me.lblDetail.Name = "lblDetail"
+        Me.lblDetail.Size = New System.Drawing.Size(505, 20)
+        Me.lblDetail.TabIndex = 5
+        Me.lblDetail.Text = "設定"
+        Me.lblDetail.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'Splitter1
+        '
+        Me.Splitter1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Splitter1.Location = New System.Drawing.Point(12, 220)
+        Me.Splitter1.Name = "Splitter1"
+        Me.Splitter1.Size = New System.Drawing.Size(505, 4)
+        Me.Splitter1.TabIndex = 13
+        Me.Splitter1.TabStop = False
+        '
+        'lstSetting
+        '
+        Me.lstSetting.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lstSetting.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.lstSetting.Location = New System.Drawing.Point(12, 52)
+        Me.lstSetting.Name = "lstSetting"
+        Me.lstSetting.Size = New System.Drawing.Size(505, 168)
+        Me.lstSetting.TabIndex = 12
+        '
+        'pnlRight
+        '
+        Me.pnlRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me.pnlRight.Location = New System.Drawing.Point(517, 32)
+        Me.pnlRight.Name = "pnlRight"
+        Me.pnlRight.Size = New System.Drawing.Size(12, 440)
+        Me.pnlRight.TabIndex = 10
+        '
+        'lblTitle_Acs
+        '
+        Me.lblTitle_Acs.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblTitle_Acs.Location = New System.Drawing.Point(12, 32)
+        Me.lblTitle_Acs.Name = "lblTitle_Acs"
+        Me.lblTitle_Acs.Size = New System.Drawing.Size(505, 20)
+        Me.lblTitle_Acs.TabIndex = 11
+        Me.lblTitle_Acs.Text = "設定リスト"
+        Me.lblTitle_Acs.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'MfpAppleTalkSetting
+        '
+        Me.Controls.Add(Me.pnlDetail)
+        Me.Controls.Add(Me.Splitter1)
+        Me.Controls.Add(Me.lstSetting)
+        Me.Controls.Add(Me.lblTitle_Acs)
+        Me.Controls.Add(Me.pnlLeft)
+        Me.Controls.Add(Me.pnlRight)
+        Me.Controls.Add(Me.pnlMode)
+        Me.Name = "MfpAppleTalkSetting"
+        Me.Size = New System.Drawing.Size(529, 472)
+        Me.pnlMode.ResumeLayout(False)
+        Me.pnlDetail.ResumeLayout(False)
+        Me.grpSetting.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,118 @@
+Namespace GUI.MdiChild.AdminSetting.PowerManage.Template
+Partial Class FWeeklyTimerList
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナで必要です。
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents lblExplain As System.Windows.Forms.Label
+    Friend WithEvents pnlButtons As System.Windows.Forms.Panel
+    Friend WithEvents lnkHelp As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents lstTemplate As System.Windows.Forms.ListView
+    Friend WithEvents hlpSelect As System.Windows.Forms.HelpProvider
+    Friend WithEvents ttlSelect As System.Windows.Forms.ToolTip
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.lstTemplate = New System.Windows.Forms.ListView
+        Me.lblExplain = New System.Windows.Forms.Label
+        Me.hlpSelect = New System.Windows.Forms.HelpProvider
+        Me.ttlSelect = New System.Windows.Forms.ToolTip(Me.components)
+        Me.pnlButtons = New System.Windows.Forms.Panel
+        Me.lnkHelp = New System.Windows.Forms.LinkLabel
+        Me.btnCancel = New System.Windows.Forms.Button
+        Me.btnOK = New System.Windows.Forms.Button
+        Me.pnlButtons.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lstTemplate
+        '
+        Me.lstTemplate.Location = New System.Drawing.Point(8, 39)
+        Me.lstTemplate.Name = "lstTemplate"
+        Me.lstTemplate.Size = New System.Drawing.Size(576, 305)
+        Me.lstTemplate.TabIndex = 21
+        '
+        'lblExplain
+        '
+        Me.lblExplain.Location = New System.Drawing.Point(8, 8)
+        Me.lblExplain.Name = "lblExplain"
+        Me.lblExplain.Size = New System.Drawing.Size(576, 23)
+        Me.lblExplain.TabIndex = 25
+        Me.lblExplain.Text = "ウィークリータイマーのテンプレートを選択して下さい"
+        '
+        'hlpSelect
+        '
+        Me.hlpSelect.HelpNamespace = "AdminToolHelp.chm"
+        '
+        'pnlButtons
+        '
+        Me.pnlButtons.Controls.Add(Me.lnkHelp)
+        Me.pnlButtons.Controls.Add(Me.btnCancel)
+        Me.pnlButtons.Controls.Add(Me.btnOK)
+        Me.pnlButtons.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlButtons.Location = New System.Drawing.Point(0, 362)
+        Me.pnlButtons.Name = "pnlButtons"
+        Me.pnlButtons.Size = New System.Drawing.Size(592, 44)
+        Me.pnlButtons.TabIndex = 27
+        '
+        'lnkHelp
+        '
+        Me.lnkHelp.BackColor = System.Drawing.Color.Transparent
+        Me.lnkHelp.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.lnkHelp.Location = New System.Drawing.Point(11, 11)
+        Me.lnkHelp.Name = "lnkHelp"
+        Me.lnkHelp.Size = New System.Drawing.Size(100, 18)
+        Me.lnkHelp.TabIndex = 29
+        Me.lnkHelp.TabStop = True
+        Me.lnkHelp.Tag = "02611"
+        Me.lnkHelp.Text = "Help"
+        Me.lnkHelp.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'btnCancel
+        '
+        Me.btnCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.Location = New System.Drawing.Point(474, 11)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(108, 23)
+        Me.btnCancel.TabIndex = 28
+        Me.btnCancel.Text = "キャンセル"
+        '
+        'btnOK
+        '
+        Me.btnOK.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnOK.Location = New System.Drawing.Point(358, 11)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(108, 23)
+        Me.btnOK.TabIndex = 27
+        Me.btnOK.Text = "OK"
+        '
+        'FList
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
+        Me.ClientSize = New System.Drawing.Size(592, 406)
+        Me.Controls.Add(Me.pnlButtons)
+        Me.Controls.Add(Me.lblExplain)
+        Me.Controls.Add(Me.lstTemplate)
+        Me.hlpSelect.SetHelpKeyword(Me, "/data/PSDA_Template.html")
+        Me.Name = "FList"
+        Me.hlpSelect.SetShowHelp(Me, True)
+        Me.Text = "FList"
+        Me.pnlButtons.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
+End Namespace

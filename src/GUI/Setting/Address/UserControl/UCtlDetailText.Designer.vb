@@ -1,0 +1,95 @@
+Namespace GUI.Setting.Address.UserControl
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class UCtlDetailText
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl はコンポーネント一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows フォーム デザイナーのために必要です
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents pctInformation As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents lblDetail As System.Windows.Forms.TextBox
+    Friend WithEvents txtData As GUI.UserComponent.PsaInputText
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
+    'Windows フォーム デザイナーを使用して変更できます。  
+    'コード エディターを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(UCtlDetailText))
+        Me.pctInformation = New System.Windows.Forms.PictureBox
+        Me.lblTitle = New System.Windows.Forms.Label
+        Me.lblDetail = New System.Windows.Forms.TextBox
+        Me.txtData = New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText
+        Me.SuspendLayout()
+        '
+        'pctInformation
+        '
+        Me.pctInformation.Image = CType(resources.GetObject("pctInformation.Image"), System.Drawing.Image)
+        Me.pctInformation.Location = New System.Drawing.Point(16, 64)
+        Me.pctInformation.Name = "pctInformation"
+        Me.pctInformation.Size = New System.Drawing.Size(16, 16)
+        Me.pctInformation.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.pctInformation.TabIndex = 64
+        Me.pctInformation.TabStop = False
+        '
+        'lblTitle
+        '
+        Me.lblTitle.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblTitle.Location = New System.Drawing.Point(16, 12)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(544, 20)
+        Me.lblTitle.TabIndex = 0
+        Me.lblTitle.Text = "Label1"
+        '
+        'lblDetail
+        '
+        Me.lblDetail.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblDetail.BackColor = System.Drawing.SystemColors.Control
+        Me.lblDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.lblDetail.Location = New System.Drawing.Point(40, 68)
+        Me.lblDetail.Multiline = True
+        Me.lblDetail.Name = "lblDetail"
+        Me.lblDetail.ReadOnly = True
+        Me.lblDetail.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.lblDetail.Size = New System.Drawing.Size(520, 116)
+        Me.lblDetail.TabIndex = 2
+        Me.lblDetail.Text = ""
+        '
+        'txtData
+        '
+        Me.txtData.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtData.Location = New System.Drawing.Point(16, 36)
+        Me.txtData.MaxLength = 32767
+        Me.txtData.Name = "txtData"
+        Me.txtData.Size = New System.Drawing.Size(544, 20)
+        Me.txtData.SupplementText = "Label1"
+        Me.txtData.TabIndex = 1
+        '
+        'UCtlDetailText
+        '
+        Me.Controls.Add(Me.txtData)
+        Me.Controls.Add(Me.lblDetail)
+        Me.Controls.Add(Me.pctInformation)
+        Me.Controls.Add(Me.lblTitle)
+        Me.Name = "UCtlDetailText"
+        Me.Size = New System.Drawing.Size(576, 190)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
+End Namespace
