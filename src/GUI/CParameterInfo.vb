@@ -583,22 +583,22 @@ Namespace GUI
         ''' Returns the label for an edit flag. Unregistered and unknown flags give an empty string;
         ''' index 3 is loaded but never returned here.
         ''' </summary>
-        Public Function GetStatusMessage(objEditFlag As Common.CEnumDefine.EEditFlag) As String
+        Public Function GetStatusMessage(objEditFlag As Device.Common.CEnumDefine.EEditFlag) As String
 
             Select Case objEditFlag
-                Case Common.CEnumDefine.EEditFlag.Add
+                Case Device.Common.CEnumDefine.EEditFlag.Add
                     Return myEditModeString(0)
-                Case Common.CEnumDefine.EEditFlag.Delete
+                Case Device.Common.CEnumDefine.EEditFlag.Delete
                     Return myEditModeString(1)
-                Case Common.CEnumDefine.EEditFlag.Update
+                Case Device.Common.CEnumDefine.EEditFlag.Update
                     Return myEditModeString(2)
-                Case Common.CEnumDefine.EEditFlag.Unregistered
+                Case Device.Common.CEnumDefine.EEditFlag.Unregistered
                     Return ""
-                Case Common.CEnumDefine.EEditFlag.Registered
+                Case Device.Common.CEnumDefine.EEditFlag.Registered
                     Return myEditModeString(4)
-                Case Common.CEnumDefine.EEditFlag.Error
+                Case Device.Common.CEnumDefine.EEditFlag.Error
                     Return myEditModeString(5)
-                Case Common.CEnumDefine.EEditFlag.Duplicate
+                Case Device.Common.CEnumDefine.EEditFlag.Duplicate
                     Return myEditModeString(6)
                 Case Else
                     Return ""
@@ -650,14 +650,14 @@ Namespace GUI
         ''' label, Fax gets the paired label (LeftRight, TopBottom). Other groups and unknown values
         ''' reach the final Return and give an empty string.
         ''' </summary>
-        Public Function GetBindDirectionName(ByVal strBindDirection As String, ByVal enmSendGroupType As Common.CEnumDefine.SendGroupType) As String
+        Public Function GetBindDirectionName(ByVal strBindDirection As String, ByVal enmSendGroupType As Device.Common.CEnumDefine.SendGroupType) As String
             Select Case strBindDirection
                 Case "Left"
                     Select Case enmSendGroupType
-                        Case Common.CEnumDefine.SendGroupType.Scan
+                        Case Device.Common.CEnumDefine.SendGroupType.Scan
                             Return myBindDirectionNameLeft
 
-                        Case Common.CEnumDefine.SendGroupType.Fax
+                        Case Device.Common.CEnumDefine.SendGroupType.Fax
                             Return myBindDirectionNameLeftRight
 
                         Case Else
@@ -669,10 +669,10 @@ Namespace GUI
 
                 Case "Top"
                     Select Case enmSendGroupType
-                        Case Common.CEnumDefine.SendGroupType.Scan
+                        Case Device.Common.CEnumDefine.SendGroupType.Scan
                             Return myBindDirectionNameTop
 
-                        Case Common.CEnumDefine.SendGroupType.Fax
+                        Case Device.Common.CEnumDefine.SendGroupType.Fax
                             Return myBindDirectionNameTopBottom
 
                         Case Else
@@ -1414,7 +1414,7 @@ Namespace GUI
         ''' enables or disables writing. AbstractMfpView and FDeviceView must be set first.
         ''' </summary>
         Public Sub UpdateTree(objDevice As CDevice, Optional ByVal blnUpdateTrackList As Boolean = False, Optional ByVal blnUpdateUserList As Boolean = False)
-            Dim enmEditFlag As Common.CEnumDefine.EEditFlag
+            Dim enmEditFlag As Device.Common.CEnumDefine.EEditFlag
 
             ' The checks below only ever set flags to True. Without clearing first, an item that
             ' was edited earlier would stay marked after its edit is undone.
@@ -1445,7 +1445,7 @@ Namespace GUI
             If myDeviceManagementInfo.LoadConfigList.ItemByFunction(InterfaceDefine.CEnumDefine.EFunction.Admin).DoLoad = True Then
                 UpdateAdminTree(enmEditFlag)
             Else
-                enmEditFlag = Common.CEnumDefine.EEditFlag.Unregistered
+                enmEditFlag = Device.Common.CEnumDefine.EEditFlag.Unregistered
             End If
 
             ' Runs before the admin edited and error flags are refreshed below. Anything it reads
@@ -1476,18 +1476,18 @@ Namespace GUI
         ''' flag goes back through the ByRef argument, and UpdateTree turns it into the admin edited
         ''' and error states.
         ''' </summary>
-        Private Sub UpdateAdminTree(ByRef enmParentEditFlag As Common.CEnumDefine.EEditFlag)
+        Private Sub UpdateAdminTree(ByRef enmParentEditFlag As Device.Common.CEnumDefine.EEditFlag)
             Dim i As Integer
             Dim singleNode As TreeNode
             Dim intParentIndex As Integer
             ' One flag per entry of FunctionValueArray, at the same index as the TreeItem
             ' constants.
-            Dim enmEditFlag(UBound(FunctionValueArray)) As Common.CEnumDefine.EEditFlag
+            Dim enmEditFlag(UBound(FunctionValueArray)) As Device.Common.CEnumDefine.EEditFlag
             UpdateAdminNode(enmEditFlag)
             For i = 0 To UBound(FunctionValueArray)
                 ' Unregistered items are never treated as children. Nodes not built yet have no
                 ' parents to walk.
-                If (enmEditFlag(i) <> Common.CEnumDefine.EEditFlag.Unregistered) AndAlso
+                If (enmEditFlag(i) <> Device.Common.CEnumDefine.EEditFlag.Unregistered) AndAlso
                    (FunctionNodeArray(i) IsNot Nothing) Then
                     ' Every ancestor is visited, not only the direct parent, so an error several
                     ' levels down still reaches the admin root. Each ancestor is compared with
@@ -1505,23 +1505,23 @@ Namespace GUI
                             ' this walk never touches auth or address nodes.
                             Select Case enmEditFlag(intParentIndex)
                                 ' Error is already the strongest state, so nothing changes.
-                                Case Common.CEnumDefine.EEditFlag.Error
+                                Case Device.Common.CEnumDefine.EEditFlag.Error
 
-                                Case Common.CEnumDefine.EEditFlag.Registered
+                                Case Device.Common.CEnumDefine.EEditFlag.Registered
                                     Select Case enmEditFlag(i)
-                                        Case Common.CEnumDefine.EEditFlag.Error
+                                        Case Device.Common.CEnumDefine.EEditFlag.Error
                                             enmEditFlag(intParentIndex) = _
-                                                Common.CEnumDefine.EEditFlag.Error
-                                        Case Common.CEnumDefine.EEditFlag.Update
+                                                Device.Common.CEnumDefine.EEditFlag.Error
+                                        Case Device.Common.CEnumDefine.EEditFlag.Update
                                             enmEditFlag(intParentIndex) = _
-                                                Common.CEnumDefine.EEditFlag.Update
+                                                Device.Common.CEnumDefine.EEditFlag.Update
                                     End Select
 
-                                Case Common.CEnumDefine.EEditFlag.Update
+                                Case Device.Common.CEnumDefine.EEditFlag.Update
                                     Select Case enmEditFlag(i)
-                                        Case Common.CEnumDefine.EEditFlag.Error
+                                        Case Device.Common.CEnumDefine.EEditFlag.Error
                                             enmEditFlag(intParentIndex) = _
-                                                Common.CEnumDefine.EEditFlag.Error
+                                                Device.Common.CEnumDefine.EEditFlag.Error
                                     End Select
 
                             End Select
@@ -1535,13 +1535,13 @@ Namespace GUI
             ' Only Registered, Update and Error change the node text. Add, Delete and Duplicate
             ' leave the node as it was.
             For i = 0 To UBound(FunctionValueArray)
-                If enmEditFlag(i) <> Common.CEnumDefine.EEditFlag.Unregistered Then
+                If enmEditFlag(i) <> Device.Common.CEnumDefine.EEditFlag.Unregistered Then
                     Select Case enmEditFlag(i)
-                        Case Common.CEnumDefine.EEditFlag.Registered
+                        Case Device.Common.CEnumDefine.EEditFlag.Registered
                             SetNodeText(NodeType.Normal, i)
-                        Case Common.CEnumDefine.EEditFlag.Update
+                        Case Device.Common.CEnumDefine.EEditFlag.Update
                             SetNodeText(NodeType.Edited, i)
-                        Case Common.CEnumDefine.EEditFlag.Error
+                        Case Device.Common.CEnumDefine.EEditFlag.Error
                             SetNodeText(NodeType.OnError, i)
                     End Select
                 End If
@@ -1568,13 +1568,13 @@ Namespace GUI
         ''' Fills the caller's array in place. The array is passed ByVal, but it is a reference, so
         ''' the writes reach UpdateAdminTree.
         ''' </summary>
-        Private Sub UpdateAdminNode(ByVal enmEditFlag As Common.CEnumDefine.EEditFlag())
+        Private Sub UpdateAdminNode(ByVal enmEditFlag As Device.Common.CEnumDefine.EEditFlag())
             Dim i As Integer
 
             For i = 0 To UBound(FunctionValueArray)
                 ' Every entry starts as Unregistered. Only admin item types are changed below, so
                 ' device, auth, address and box entries stay Unregistered.
-                enmEditFlag(i) = Common.CEnumDefine.EEditFlag.Unregistered
+                enmEditFlag(i) = Device.Common.CEnumDefine.EEditFlag.Unregistered
                 Select Case FunctionValueArray(i)
                     Case Is = CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminRootType
                         ' An open view reports its own state through ReviewSubItem. A view that is
@@ -1626,13 +1626,13 @@ Namespace GUI
                         If myAbstractMfpView(i) IsNot Nothing Then
                             CType(myAbstractMfpView(i), MdiChild.AdminSetting.MfpSecurityInfo).ReviewSubItem()
                         End If
-                        enmEditFlag(i) = Common.CEnumDefine.EEditFlag.Registered
+                        enmEditFlag(i) = Device.Common.CEnumDefine.EEditFlag.Registered
 
                     Case Is = CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminPowerManageRootType
                         If myAbstractMfpView(i) IsNot Nothing Then
                             CType(myAbstractMfpView(i), MdiChild.AdminSetting.MfpPawerManageInfo).ReviewSubItem()
                         End If
-                        enmEditFlag(i) = Common.CEnumDefine.EEditFlag.Registered
+                        enmEditFlag(i) = Device.Common.CEnumDefine.EEditFlag.Registered
 
                     Case Is = CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSleepSettingType
                         If myAbstractMfpView(i) IsNot Nothing Then
@@ -1662,7 +1662,7 @@ Namespace GUI
                         If myAbstractMfpView(i) IsNot Nothing Then
                             CType(myAbstractMfpView(i), MdiChild.AdminSetting.MfpNetworkInfo).ReviewSubItem()
                         End If
-                        enmEditFlag(i) = Common.CEnumDefine.EEditFlag.Registered
+                        enmEditFlag(i) = Device.Common.CEnumDefine.EEditFlag.Registered
 
 
                     Case Is = CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminDnsType
@@ -1685,7 +1685,7 @@ Namespace GUI
                         If myAbstractMfpView(i) IsNot Nothing Then
                             CType(myAbstractMfpView(i), MdiChild.AdminSetting.Network.MfpIPFilteringInfo).ReviewSubItem()
                         End If
-                        enmEditFlag(i) = Common.CEnumDefine.EEditFlag.Registered
+                        enmEditFlag(i) = Device.Common.CEnumDefine.EEditFlag.Registered
 
                     Case Is = CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminIpFilterAdmissionType
                         If myAbstractMfpView(i) IsNot Nothing Then
@@ -1996,10 +1996,10 @@ Namespace GUI
         ''' <summary>
         ''' Duplicate counts as an error, so it disables writing.
         ''' </summary>
-        Private Function IsAdminSettingError(ByVal enmEditFlag As Common.CEnumDefine.EEditFlag) As Boolean
+        Private Function IsAdminSettingError(ByVal enmEditFlag As Device.Common.CEnumDefine.EEditFlag) As Boolean
             Select Case enmEditFlag
-                Case Common.CEnumDefine.EEditFlag.Error,
-                     Common.CEnumDefine.EEditFlag.Duplicate
+                Case Device.Common.CEnumDefine.EEditFlag.Error,
+                     Device.Common.CEnumDefine.EEditFlag.Duplicate
                     Return True
 
                 Case Else
@@ -2010,11 +2010,11 @@ Namespace GUI
         ''' <summary>
         ''' Registered and Unregistered count as neither edited nor error.
         ''' </summary>
-        Private Function IsAdminSettingEdited(ByVal enmEditFlag As Common.CEnumDefine.EEditFlag) As Boolean
+        Private Function IsAdminSettingEdited(ByVal enmEditFlag As Device.Common.CEnumDefine.EEditFlag) As Boolean
             Select Case enmEditFlag
-                Case Common.CEnumDefine.EEditFlag.Add,
-                     Common.CEnumDefine.EEditFlag.Delete,
-                     Common.CEnumDefine.EEditFlag.Update
+                Case Device.Common.CEnumDefine.EEditFlag.Add,
+                     Device.Common.CEnumDefine.EEditFlag.Delete,
+                     Device.Common.CEnumDefine.EEditFlag.Update
                     Return True
 
                 Case Else

@@ -85,7 +85,7 @@ Namespace MainControl
                     ' DeviceData gets a copy of the whole DeviceDataB02, so box data read from the
                     ' device is kept as well.
                     Me.m_ResultDevice.DeviceData = Me.m_targetDevice.DeviceDataB02.Copy
-                    CLocalFileConctol.WriteToLocalFile(Me.m_ResultDevice, Me.m_DeviceManagementInfo, Me.m_DataFolder, Me.m_CryptoKey)
+                    CLocalFileConctol.WriteToLocalFile(Me.m_ResultDevice, Me.m_DeviceManagementInfo, Me.m_DataFolder, Me.m_CryptoKey, False)
                 Else
                     ' Any LastError not listed here is reported as OtherError.
                     Select Case Me.m_LastError

@@ -227,6 +227,21 @@ Namespace MainControl
 
 
         ''' <summary>
+        ''' Loads from the local file under local file management, otherwise from the device.
+        ''' </summary>
+        ''' <returns>True when the device settings were loaded</returns>
+        Private Function executeLoad() As Boolean
+            If m_DeviceManagementInfo.IsLocalFileManagement Then
+                loadLocalMfpInfo()
+                ' No device sequence reports progress here, so the window's progress goes to the end.
+                m_Parent.OnNextProgress(100)
+            Else
+                loadMfpInfo()
+            End If
+            Return m_LoadResult
+        End Function
+
+        ''' <summary>
         ''' Load MFP information
         ''' </summary>
         ''' <remarks></remarks>

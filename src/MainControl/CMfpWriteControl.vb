@@ -115,6 +115,21 @@ Namespace MainControl
 
         End Function
 
+        ''' <summary>
+        ''' Writes to the local file under local file management, otherwise to the device.
+        ''' </summary>
+        ''' <returns>True when the write succeeded</returns>
+        Private Function executeWrite() As Boolean
+            If m_DeviceManagementInfo.IsLocalFileManagement Then
+                writeMfpToFile()
+                ' No device sequence reports progress here, so the window's progress goes to the end.
+                m_Parent.OnNextProgress(100)
+            Else
+                writeMfpInfo()
+            End If
+            Return m_LoadResult
+        End Function
+
         Private Sub writeMfpToFile()
 
             ' The device data is read back from the files after the write, whatever its result; if

@@ -11,7 +11,7 @@ Imports AddressData = DRADEVIO.bt.psa.v2.DataObject.Device.Address
 
 Namespace Utility
     Public Class CAbbr
-        Inherits CommonBase
+        Inherits Define.CommonBase
 
         Public Shared Function Validator(ByVal objAbbr As AddressData.CAbbr, ByRef strErrorResource As String, ByVal strUseBoxID As String) As Boolean
             strErrorResource = ""

@@ -29,7 +29,7 @@ Public Class CAddressSetting
     Private Shared Sub AllClearAbbr(ByVal objAbbrCollection As CAbbrCollection, ByVal objAbbrOriginalCollection As CAbbrCollection)
         'エラー項目は削除後書き込み、対象アドレスがEntryなら更新なければ新規追加とする
         Dim intIndex As Integer = 0
-        For Each objAbbr As CAbbr In objAbbrCollection
+        For Each objAbbr As Address.CAbbr In objAbbrCollection
             With objAbbr
                 If .IsError Then
                     .SetDefault(False)
@@ -70,7 +70,7 @@ Public Class CAddressSetting
     Private Shared Sub AllClearGroupAbbr(ByVal objGroupAbbrCollection As CGroupAbbrCollection, ByVal objGroupAbbrOriginalCollection As CGroupAbbrCollection)
         'エラー項目は削除後書き込み、対象アドレスがEntryなら更新なければ新規追加とする
         Dim intIndex As Integer = 0
-        For Each objGroupAbbr As CGroupAbbr In objGroupAbbrCollection
+        For Each objGroupAbbr As Address.CGroupAbbr In objGroupAbbrCollection
             With objGroupAbbr
                 If .IsError Then
                     .SetDefault(False)
@@ -105,7 +105,7 @@ Public Class CAddressSetting
     Private Shared Sub AllClearProgramKey(ByVal objProgramKeyCollection As CProgramKeyCollection, ByVal objProgramKeyOriginalCollection As CProgramKeyCollection)
         'エラー項目は削除後書き込み、対象アドレスがEntryなら更新なければ新規追加とする
         Dim intIndex As Integer = 0
-        For Each objProgramKey As CProgramKey In objProgramKeyCollection
+        For Each objProgramKey As Address.CProgramKey In objProgramKeyCollection
             With objProgramKey
                 If .IsError Then
                     .SetDefault(False)

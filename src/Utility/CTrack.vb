@@ -31,7 +31,7 @@ Public Class CTrack
     ''' <param name="objTrackCollection">確認する既存データまとまり</param>
     ''' <param name="strErrorResource">エラーメッセージ</param>
     ''' <returns>問題があればFalse</returns>
-    Public Shared Function Validator(ByVal objAuthSetting As CAuthSetting, _
+    Public Shared Function Validator(ByVal objAuthSetting As UserAuth.CAuthSetting, _
 									 ByVal objSecurity As CSecurity, _
                                      ByRef objTrackInfo As CTrackInfo, _
                                      ByVal intListIndex As Integer, _
@@ -81,7 +81,7 @@ Public Class CTrack
     ''' </summary>
     ''' <param name="objTrackCollection">確認するデータまとまり</param>
     ''' <remarks>ローカル情報のみ対象</remarks>
-    Public Shared Sub ImportDataValidator(ByVal objAuthSetting As CAuthSetting, ByVal objSecurity As CSecurity, ByVal objTrackCollection As CTrackInfoCollection)
+    Public Shared Sub ImportDataValidator(ByVal objAuthSetting As UserAuth.CAuthSetting, ByVal objSecurity As CSecurity, ByVal objTrackCollection As CTrackInfoCollection)
         Dim i As Integer
         Dim strErrorResource As String = ""
         i = 0
@@ -107,7 +107,7 @@ Public Class CTrack
     ''' </summary>
     ''' <param name="objTrackCollection">確認するデータまとまり</param>
     ''' <remarks>ローカル情報のみ対象</remarks>
-    Public Shared Sub AllValidator(ByVal objAuthSetting As CAuthSetting, ByVal objSecurity As CSecurity, ByVal objTrackCollection As CTrackInfoCollection, ByVal objOriginalTrackCollection As CTrackInfoCollection)
+    Public Shared Sub AllValidator(ByVal objAuthSetting As UserAuth.CAuthSetting, ByVal objSecurity As CSecurity, ByVal objTrackCollection As CTrackInfoCollection, ByVal objOriginalTrackCollection As CTrackInfoCollection)
         Dim i As Integer
         Dim strErrorResource As String = ""
         i = 0

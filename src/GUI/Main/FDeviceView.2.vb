@@ -14,7 +14,6 @@ Namespace GUI.Main
 
     Partial Public Class FDeviceView
         Inherits System.Windows.Forms.Form
-        Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction
 
 #Region "Windows フォーム デザイナで生成されたコード "
 

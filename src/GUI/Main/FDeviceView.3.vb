@@ -18,7 +18,6 @@ Imports DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Permanent.Parameter
 Namespace GUI.Main
 Partial Public Class FDeviceView
     Inherits System.Windows.Forms.Form
-    Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction
 
 #Region "変数"
 

@@ -11,7 +11,6 @@ Namespace GUI.Main
 
     Partial Public Class FDeviceView
         Inherits System.Windows.Forms.Form
-        Implements pluginAction
 
 #Region "Fields"
 

@@ -11,11 +11,8 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Utility
 Namespace GUI.Main
 Partial Public Class FDeviceView
     Inherits System.Windows.Forms.Form
-    Implements pluginAction
 
 #Region "Variable"
-
-    Public Property CanClose As Boolean
 
 #End Region
 

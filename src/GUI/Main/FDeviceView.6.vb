@@ -6,7 +6,6 @@ Imports DRADEVIO.bt.psa.v2.DataObject
 Namespace GUI.Main
     Partial Public Class FDeviceView
         Inherits System.Windows.Forms.Form
-        Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction
 
 #Region "閾申Φ變焙?"
 
@@ -82,11 +81,6 @@ Namespace GUI.Main
             ' Always reports alive.
             Return True
         End Function
-
-        Public Event OnAccess As EventHandler(Of Core.PluginAppInterface.pluginEvent.DeviceAccessEventArgs) Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction.OnAccess
-        Public Event OnDeviceInfoChanged As EventHandler(Of Core.PluginAppInterface.pluginEvent.DeviceInfoChangedEventArgs) Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction.OnDeviceInfoChanged
-        Public Event OnDeviceInfoEditLock As EventHandler(Of Core.PluginAppInterface.pluginEvent.EditLockEventArgs) Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction.OnDeviceInfoEditLock
-        Public Event OnExit As EventHandler(Of Core.PluginAppInterface.pluginEvent.DeviceAccessEventArgs) Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction.OnExit
 
         Public ReadOnly Property PluginId() As String Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction.PluginId
             Get

@@ -1,7 +1,6 @@
 Namespace GUI.Main
 Partial Public Class FDeviceView
     Inherits System.Windows.Forms.Form
-    Implements DRADEVIO.bt.psda.pluginAction.PluginImpl.pluginAction
 #Region "Windows フォーム デザイナで生成されたコード "
 
     Friend WithEvents treFunc As System.Windows.Forms.TreeView

@@ -17,7 +17,7 @@ Namespace GUI.MdiChild
 	''' <para>作成日　　　　：2009/04/15</para>
 	''' </summary>
 	Partial Public Class AbstractMfpView
-		Inherits UserControl
+		Inherits System.Windows.Forms.UserControl
 
 		''' <summary>
 		''' A delegate with no arguments and no return value; nothing in this file uses it.

@@ -1,4 +1,5 @@
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
+Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.Address
 ''' <summary>

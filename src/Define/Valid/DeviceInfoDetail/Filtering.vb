@@ -23,7 +23,7 @@ Namespace Define.Valid.DeviceInfoDetail
         ''' </summary>
         Public Shared Function Valids(ByVal objCheckObject As DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.CIPFiltering, ByVal objDefObject As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.DeviceInfoDetail.CFiltering) As Boolean
             'エラーリスト配列クリア
-            Define.Valid.Validater.ErrorLists.Clear()
+            Define.Validater.ErrorLists.Clear()
 
             Dim iLoopCnt1 As Integer
             Dim iLoopCnt2 As Integer
@@ -65,7 +65,7 @@ Namespace Define.Valid.DeviceInfoDetail
                                 '開始IPアドレス
                                 If chkDefineItem(mcAddressRange.StartAddress, objDefObject.Admission.AddressRangeList.AddressRange.StartAddress) = False Then
                                     'エラーの場合、要素数を代入
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt1
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt1
                                     ' ErrorArrayPoint is set just before this call so the error is
                                     ' tied to its row. The index is zero-based, so the first range
                                     ' is row 0.
@@ -75,7 +75,7 @@ Namespace Define.Valid.DeviceInfoDetail
                                 '終了IPアドレス
                                 If chkDefineItem(mcAddressRange.EndAddress, objDefObject.Admission.AddressRangeList.AddressRange.EndAddress) = False Then
                                     'エラーの場合、要素数を代入
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt1
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt1
                                     setErrorItem(Define.Constant.Fixed.FILTERING.Admission_AddressRangeList_AddressRange_EndAddress)
                                 End If
                                 mcAddressRange = Nothing
@@ -120,14 +120,14 @@ Namespace Define.Valid.DeviceInfoDetail
                                 '開始IPアドレス
                                 If chkDefineItem(mcAddressRange.StartAddress, objDefObject.Rejection.AddressRangeList.AddressRange.StartAddress) = False Then
                                     'エラーの場合、要素数を代入
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt2
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt2
                                     setErrorItem(Define.Constant.Fixed.FILTERING.Rejection_AddressRangeList_AddressRange_StartAddress)
                                 End If
 
                                 '終了IPアドレス
                                 If chkDefineItem(mcAddressRange.EndAddress, objDefObject.Rejection.AddressRangeList.AddressRange.EndAddress) = False Then
                                     'エラーの場合、要素数を代入
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt2
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt2
                                     setErrorItem(Define.Constant.Fixed.FILTERING.Rejection_AddressRangeList_AddressRange_EndAddress)
                                 End If
                                 mcAddressRange = Nothing
@@ -138,7 +138,7 @@ Namespace Define.Valid.DeviceInfoDetail
             End With
 
             'エラーリストが0件でなければ、戻り値にFalseを返す
-            If Define.Valid.Validater.ErrorLists.Count > 0 Then
+            If Define.Validater.ErrorLists.Count > 0 Then
                 ' False when any item in either section failed.
                 Return False
             Else

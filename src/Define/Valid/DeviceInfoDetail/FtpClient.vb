@@ -18,7 +18,7 @@ Namespace Define.Valid.DeviceInfoDetail
         ''' </summary>
         Public Shared Function Valids(ByVal objCheckObject As DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.CFtpClient, ByVal objDefObject As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.DeviceInfoDetail.CFtpClient) As Boolean
             'エラーリスト配列クリア
-            Define.Valid.Validater.ErrorLists.Clear()
+            Define.Validater.ErrorLists.Clear()
 
             With objCheckObject
                 '使用 有効/無効
@@ -52,7 +52,7 @@ Namespace Define.Valid.DeviceInfoDetail
             End With
 
             'エラーリストが0件でなければ、戻り値にFalseを返す
-            If Define.Valid.Validater.ErrorLists.Count > 0 Then
+            If Define.Validater.ErrorLists.Count > 0 Then
                 ' False when at least one item was recorded as failing.
                 Return False
             Else

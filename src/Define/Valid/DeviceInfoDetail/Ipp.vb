@@ -16,7 +16,7 @@ Namespace Define.Valid.DeviceInfoDetail
         ''' </summary>
         Public Shared Function Valids(ByVal objCheckObject As DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.CIpp, ByVal objDefObject As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.DeviceInfoDetail.CIpp) As Boolean
             'エラーリスト配列クリア
-            Define.Valid.Validater.ErrorLists.Clear()
+            Define.Validater.ErrorLists.Clear()
             Dim iLoopCnt As Integer
 
             With objCheckObject
@@ -110,19 +110,19 @@ Namespace Define.Valid.DeviceInfoDetail
                                 If chkDefineItem(.Index, objDefObject.OperationList.Operation.Index) = False Then
                                     ' Zero-based entry index, set before setErrorItem so the error
                                     ' is tied to this entry.
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt
                                     setErrorItem(Constant.Fixed.IPP.OperationList_Operation_Index)
                                 End If
 
                                 'TYPE
                                 If chkDefineItem(.Type, objDefObject.OperationList.Operation.Enable) = False Then
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt
                                     setErrorItem(Constant.Fixed.IPP.OperationList_Operation_Type)
                                 End If
 
                                 '実行許可 有効/無効
                                 If chkDefineItem(.Enable, objDefObject.OperationList.Operation.Enable) = False Then
-                                    Define.Valid.Validater.ErrorArrayPoint = iLoopCnt
+                                    Define.Validater.ErrorArrayPoint = iLoopCnt
                                     setErrorItem(Define.Constant.Fixed.IPP.OperationList_Operation_Enable)
                                 End If
                             End With
@@ -132,7 +132,7 @@ Namespace Define.Valid.DeviceInfoDetail
             End With
 
             'エラーリストが0件でなければ、戻り値にFalseを返す
-            If Define.Valid.Validater.ErrorLists.Count > 0 Then
+            If Define.Validater.ErrorLists.Count > 0 Then
                 Return False
             Else
                 Return True

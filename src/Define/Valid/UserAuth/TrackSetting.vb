@@ -5,6 +5,7 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Constant
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.Auth
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Valid.Check
+Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.UserAuth
     ''' <summary>
@@ -19,7 +20,7 @@ Namespace Define.Valid.UserAuth
         ''' objDefObject is shared definition data. Its Necessary flags are raised only for the
         ''' duration of a single check and are put back before the method returns.
         ''' </summary>
-        Public Shared Function Valid(ByVal objAuthSetting As CAuthSetting, ByVal objCheckObject As Parameter.CTrackSetting, ByVal objDefObject As Objects.Auth.CTrackSetting) As Boolean
+        Public Shared Function Valid(ByVal objAuthSetting As DataObject.Device.UserAuth.CAuthSetting, ByVal objCheckObject As Parameter.CTrackSetting, ByVal objDefObject As Objects.Auth.CTrackSetting) As Boolean
             ' Holds a field's original Necessary flag so it can be restored after the forced
             ' check.
             Dim Flg As Boolean

@@ -129,7 +129,7 @@ Public Class ChangeAuthModeSelectModePanel
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ChangeAuthModeSelectModePanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        myInit()
+        UpdateList()
 
         '------------------------------------------------------------
         '前の処理でnext押下後、戻るや、前に戻った場合に、選択されたものを

@@ -141,7 +141,7 @@ Namespace GUI.Main.ChangeAuthMode
         ''' <summary>
         ''' リストア設定データを取得または設定します。
         ''' </summary>
-        Public Property SuperRestoreSetting() As CSuperRestoreSetting Implements IWizardPanel.SuperRestoreSetting
+        Public Property SuperRestoreSetting() As SuperRestore.CSuperRestoreSetting
 
 
         ''************************************************************************************

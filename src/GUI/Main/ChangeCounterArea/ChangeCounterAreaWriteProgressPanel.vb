@@ -137,6 +137,21 @@ Public Class ChangeCounterAreaWriteProgressPanel
     End Sub
 
     ''' <summary>
+    ''' 開始タイマー処理：開始タイマーを止め、通信シーケンスのイベントを受け取り、画面のカルチャで
+    ''' 通信スレッドを開始して進捗タイマーを動かす。
+    ''' </summary>
+    Private Sub startByTimer(ByVal sender As Object)
+        m_StartTimer.Change(-1, -1)
+        AddHandler ComExecutable.NextProgress, AddressOf OnNextProgress
+        AddHandler ComExecutable.PauseProgress, AddressOf OnPauseProgress
+        AddHandler ComExecutable.TaskEnd, AddressOf TaskEnd
+        myThread = New System.Threading.Thread(AddressOf ComExecutable.Execute)
+        myThread.CurrentUICulture = culture
+        m_ProgressTimer = New System.Threading.Timer(AddressOf progressByTimer, Nothing, 300, TIMER_INTERVAL)
+        myThread.Start()
+    End Sub
+
+    ''' <summary>
     ''' True restarts ticks at once, and False halts them. m_ProgressTimer must already exist.
     ''' </summary>
     Private Sub OnPauseProgress(ByVal onOff As Boolean)

@@ -719,7 +719,7 @@ Namespace GUI.Main.Controls
         ''' Abbrの保存（タブ区切りテキスト）
         ''' </summary>
         ''' <param name="objAddress">アドレス帳情報</param>
-        Public Shared Sub SaveTabTextAbbr(ByVal objAddress As CAddress, ByVal objParameterInfo As CParameterInfo)
+        Public Shared Sub SaveTabTextAbbr(ByVal objAddress As Address.CAddress, ByVal objParameterInfo As CParameterInfo)
             Dim sbdContents As System.Text.StringBuilder = New System.Text.StringBuilder
             Dim objMessageBox As CMessageBox = New CMessageBox(objParameterInfo.MessageBoxTitle)
             Dim detData As Boolean = False
@@ -773,7 +773,7 @@ Namespace GUI.Main.Controls
         ''' Trackの保存（タブ区切りテキスト）
         ''' </summary>
         ''' <param name="objTrackCollection">トラック情報コレクション</param>
-        Public Shared Sub SaveTabTextTrack(ByVal objTrackCollection As CTrackInfoCollection, ByVal objParameterInfo As CParameterInfo, ByVal objAuthSetting As CAuthSetting)
+        Public Shared Sub SaveTabTextTrack(ByVal objTrackCollection As CTrackInfoCollection, ByVal objParameterInfo As CParameterInfo, ByVal objAuthSetting As DataObject.Device.UserAuth.CAuthSetting)
             Dim sbdContents As System.Text.StringBuilder = New System.Text.StringBuilder
             Dim objMessageBox As CMessageBox = New CMessageBox(objParameterInfo.MessageBoxTitle)
             Dim detData As Boolean = False

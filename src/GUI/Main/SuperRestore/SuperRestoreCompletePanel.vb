@@ -32,7 +32,7 @@ Public Class SuperRestoreCompletePanel
     ''' <returns>復元設定</returns>
     ''' <remarks>SuperRestoreSettingからコントロールへ表示変換を行う</remarks>
     '---------------------------------------------------------------------------
-    Public Property SuperRestoreSetting() As CSuperRestoreSetting Implements Library.IWizardPanel.SuperRestoreSetting
+    Public Property SuperRestoreSetting() As CSuperRestoreSetting Implements IWizardPanel.SuperRestoreSetting
         Get
             Call updateToData()
             Return Me.m_SuperRestoreSetting
@@ -99,7 +99,7 @@ Public Class SuperRestoreCompletePanel
     ''' <returns>常にFalseが返ります。</returns>
     ''' <remarks>前へボタンを常に非活性にするため</remarks>
     '---------------------------------------------------------------------------
-    Public ReadOnly Property EnableBack() As Boolean Implements Library.IWizardPanel.EnableBack
+    Public ReadOnly Property EnableBack() As Boolean Implements IWizardPanel.EnableBack
         Get
             ' This is the wizard's last page, so Back stays disabled and only Next is offered.
             Return False
@@ -113,7 +113,7 @@ Public Class SuperRestoreCompletePanel
     ''' <value>次へボタンの活性状態</value>
     ''' <returns>Trueの場合、ボタンは有効になります。</returns>
     '---------------------------------------------------------------------------
-    Public ReadOnly Property EnableNext() As Boolean Implements Library.IWizardPanel.EnableNext
+    Public ReadOnly Property EnableNext() As Boolean Implements IWizardPanel.EnableNext
         Get
             Return True
         End Get
@@ -126,7 +126,7 @@ Public Class SuperRestoreCompletePanel
     ''' <value>空文字固定</value>
     ''' <returns>キャンセルボタンキャプション</returns>
     '---------------------------------------------------------------------------
-    Public ReadOnly Property CaptionCancel() As String Implements Library.IWizardPanel.CaptionCancel
+    Public ReadOnly Property CaptionCancel() As String Implements IWizardPanel.CaptionCancel
         Get
             ' The empty caption goes with EnableCancel returning False, so the Cancel button has
             ' no text.
@@ -141,7 +141,7 @@ Public Class SuperRestoreCompletePanel
     ''' <value>次へボタンのキャプション</value>
     ''' <returns>次へボタンのキャプション</returns>
     '---------------------------------------------------------------------------
-    Public ReadOnly Property CaptionNext() As String Implements Library.IWizardPanel.CaptionNext
+    Public ReadOnly Property CaptionNext() As String Implements IWizardPanel.CaptionNext
         Get
             ' The Next button takes its caption from the btnComplete_AcsD resource and acts as the
             ' finish button.
@@ -157,7 +157,7 @@ Public Class SuperRestoreCompletePanel
     ''' <returns>常にFalseが返ります。</returns>
     ''' <remarks>キャンセルボタンは利用しないため</remarks>
     '---------------------------------------------------------------------------
-    Public ReadOnly Property EnableCancel() As Boolean Implements Library.IWizardPanel.EnableCancel
+    Public ReadOnly Property EnableCancel() As Boolean Implements IWizardPanel.EnableCancel
         Get
             Return False
         End Get
@@ -169,7 +169,7 @@ Public Class SuperRestoreCompletePanel
     ''' </summary>
     ''' <remarks>宣言のみ(IWizardPanel)</remarks>
     '---------------------------------------------------------------------------
-    Public Event OnNextEvent() Implements Library.IWizardPanel.OnNextEvent
+    Public Event OnNextEvent() Implements IWizardPanel.OnNextEvent
 #End Region
 
     '---------------------------------------------------------------------------

@@ -171,7 +171,7 @@ Public Class SuperRestoreConfirmPanel
     ''' ボタンのナビゲート
     ''' </summary>
     ''' <remarks></remarks>
-    Public Event OnNextEvent As Library.IWizardPanel.OnNextEventEventHandler Implements Library.IWizardPanel.OnNextEvent
+    Public Event OnNextEvent As IWizardPanel.OnNextEventEventHandler Implements IWizardPanel.OnNextEvent
 #End Region
 
 #Region "初期表示処理"

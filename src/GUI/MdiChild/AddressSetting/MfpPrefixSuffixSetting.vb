@@ -79,7 +79,7 @@ Namespace GUI.MdiChild.AddressSetting
 		''' NoChange. Any other pair returns the prefix flag. The setter writes the same flag to
 		''' both lists at the same index.
 		''' </summary>
-		Default Private Property EditFlagData(ByVal intIndex As Integer) As CEnumDefine.EEditFlag
+		Default Friend Property EditFlagData(ByVal intIndex As Integer) As CEnumDefine.EEditFlag
 			Get
 				Dim ePrefixFlag As CEnumDefine.EEditFlag = m_DeviceInfo.DeviceData.DeviceAdminSetting.PermanentSetting.Scan.PrefixSettingList(intIndex).EditFlag
 				Dim eSuffixFlag As CEnumDefine.EEditFlag = m_DeviceInfo.DeviceData.DeviceAdminSetting.PermanentSetting.Scan.SuffixSettingList(intIndex).EditFlag

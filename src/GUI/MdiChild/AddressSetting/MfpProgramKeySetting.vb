@@ -676,7 +676,7 @@ Namespace GUI.MdiChild.AddressSetting
         ' 引数：intObjectIndex                  [In]          選択IndexまたはObject Indexの動作に伴うIndex
         ' 戻値：プログラムキー情報                                     
         '-----------------------------------------------------------------------------------
-        Default Private Property GetObject(ByVal intObjectIndex As Integer) As CProgramKey
+        Default Friend Property GetObject(ByVal intObjectIndex As Integer) As CProgramKey
             Get
                 ' The index is a position in ProgramKeyCollection, not a list row; the setter
                 ' replaces the key in the device data.

@@ -206,7 +206,7 @@ Namespace GUI.MdiChild.AddressSetting
 
     End Sub
 
-    Default Private Property GetObject(ByVal intObjectIndex As Integer) As DataObject.Device.AdminSetting.Permanent.Parameter.CContentSetting
+    Default Friend Property GetObject(ByVal intObjectIndex As Integer) As DataObject.Device.AdminSetting.Permanent.Parameter.CContentSetting
       Get
         ' Indexed by object index (the item Tag), not by ListView position.
         Return m_DeviceInfo.DeviceData.DeviceAdminSetting.PermanentSetting.Scan.ContentSettingList(intObjectIndex)

@@ -1,7 +1,7 @@
 Namespace GUI.MdiChild.AddressSetting
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MfpTitleSetting
-    Inherits GUI.MdiChild.AddressSetting.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then

@@ -2,7 +2,7 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Utility
 
 Namespace GUI.MdiChild.AddressSetting
 Public Class MfpTitleSetting
-    Inherits GUI.MdiChild.AddressSetting.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
     '定数定義
     '
@@ -398,7 +398,7 @@ Public Class MfpTitleSetting
         Dim intIndex As Integer
         Dim objNowEditFlag As DataObject.Device.Common.CEnumDefine.EEditFlag
 
-        objEdit = New GUI.Setting.Address.SubjectContext.FSubjectEdit(Me.m_ParameterInfo, Me.m_DeviceInfo, Define.DefDevicePermanentSetting_Scan.CSubjectInfoList.CSubjectInfo.SubjectTitle)
+        objEdit = New GUI.Setting.Address.SubjectContext.FSubjectEdit(Me.m_ParameterInfo, Me.m_DeviceInfo, Define.Validater.DefDevicePermanentSetting_Scan.SubjectInfoList.SubjectInfo.SubjectTitle)
         ' This is -1 with no selection. The edit button is disabled in that case, so this handler
         ' is expected only with one item selected.
         intIndex = Me.SelectedObjectIndex(0)

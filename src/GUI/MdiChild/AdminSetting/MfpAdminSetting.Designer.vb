@@ -1,6 +1,6 @@
 Namespace GUI.MdiChild.AdminSetting
 Partial Class MfpAdminSetting
-    Inherits DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Library.AbstractMfpView
+    Inherits DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AbstractMfpView
 
     'UserControl はコンポーネント一覧に後処理を実行するために dispose をオーバーライドします。
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -8,7 +8,7 @@ Namespace GUI.MdiChild.AdminSetting
     ''' only that field. Edits are recorded through myControl and written back by GUIToObject.
     ''' </summary>
     Public Class MfpAdminSetting
-        Inherits DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Library.AbstractMfpView
+        Inherits DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AbstractMfpView
 
 #Region "クラス変数宣言"
 
@@ -24,7 +24,7 @@ Namespace GUI.MdiChild.AdminSetting
         '新規作成
         Public Sub New(ByVal _DeviceManagementInfo As DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement.CDeviceManagementInfo _
                      , ByVal _DeviceInfo As DRADEVIO.bt.psa.v2.DataObject.CDevice _
-                     , ByVal _ParameterInfo As Library.CParameterInfo)
+                     , ByVal _ParameterInfo As CParameterInfo)
             MyBase.New(_DeviceManagementInfo, _DeviceInfo, _ParameterInfo)
 
             InitializeComponent()

@@ -9,7 +9,7 @@ Namespace GUI.MdiChild.AdminSetting
 ''' picked in the list is shown.
 ''' </summary>
 Public Class MfpScannerSetting
-    Inherits DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.AbstractMfpView
+    Inherits DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AbstractMfpView
 
 #Region " メンバー変数 "
     Private myMessageBox As CMessageBox

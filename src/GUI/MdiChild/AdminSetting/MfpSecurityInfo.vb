@@ -138,7 +138,7 @@ Public Class MfpSecurityInfo
     ''' <summary>
     ''' The list is rebuilt from the current device data, and Update is always returned.
     ''' </summary>
-    Public Function ReviewSubItem() As CEnumDefine.EEditFlag
+    Public Function ReviewSubItem() As DataObject.Device.Common.CEnumDefine.EEditFlag
         Me.InitForm()
         Return CEnumDefine.EEditFlag.Update
     End Function

@@ -123,9 +123,9 @@ Public Class MfpAuthSetting
         ctlUserMethod.InitControl(Nothing, Me.ToolTip1, m_ParameterInfo) 'ユーザー認証
         ctlNetworkServer.InitControl(Nothing, Me.ToolTip1, m_ParameterInfo) 'サーバータイプ
         ' Only the AD control is also given the device information.
-        ctlActDirectName.InitControl(DefAuth_AuthSetting.AuthMode.ServerSetting.ActiveDirectoryDomainInfoList.ActiveDirectoryDomainInfo.ActiveDirectoryDomain, UserComponent.PsaInputText.ControlType.Text, Nothing, Me.ToolTip1, m_ParameterInfo, m_DeviceInfo) 'ActiveDirectoryデフォルトドメイン
-        ctlSmbName.InitControl(DefAuth_AuthSetting.AuthMode.ServerSetting.NtlmDomain, UserComponent.PsaInputText.ControlType.Text, Nothing, Me.ToolTip1, m_ParameterInfo) 'SMBデフォルトドメイン名
-        ctlNDSName.InitControl(DefAuth_AuthSetting.AuthMode.ServerSetting, UserComponent.PsaInputText.ControlType.Text, Nothing, Me.ToolTip1, m_ParameterInfo) 'NDSデフォルトツリー名
+        ctlActDirectName.InitControl(DefAuth_AuthSetting.AuthMode.ServerSetting.ActiveDirectoryDomainInfoList.ActiveDirectoryDomainInfo.ActiveDirectoryDomain, UserComponent.PsaInputText.ControlType.All, Nothing, Me.ToolTip1, m_ParameterInfo, m_DeviceInfo) 'ActiveDirectoryデフォルトドメイン
+        ctlSmbName.InitControl(DefAuth_AuthSetting.AuthMode.ServerSetting.NtlmDomain, UserComponent.PsaInputText.ControlType.All, Nothing, Me.ToolTip1, m_ParameterInfo) 'SMBデフォルトドメイン名
+        ctlNDSName.InitControl(DefAuth_AuthSetting.AuthMode.ServerSetting, UserComponent.PsaInputText.ControlType.All, Nothing, Me.ToolTip1, m_ParameterInfo) 'NDSデフォルトツリー名
         ctlCopy.InitControl(Me.ToolTip1, m_ParameterInfo) '外部ユーザのコピー操作を許可する
         ctlScan.InitControl(Me.ToolTip1, m_ParameterInfo) '外部ユーザのスキャン操作を許可する
         ctlFaxSend.InitControl(Me.ToolTip1, m_ParameterInfo) '外部ユーザのファックス操作を許可する

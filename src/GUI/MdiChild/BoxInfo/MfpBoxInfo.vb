@@ -140,7 +140,7 @@ Public Class MfpBoxInfo
       ' Only user boxes become rows; bulletin board and relay boxes count only toward the label.
       If Me.UserBoxCount > 0 Then
         For intIndex = 0 To Me.UserBoxCount - 1
-          objItem = .Items.Add(Me.GetItemData(Me.UserBoxObject(intIndex), Constant.BoxListItemNo.No))
+          objItem = .Items.Add(Me.GetItemData(Me.UserBoxObject(intIndex), CBox.SUBITEM_BOX_ID))
           With objItem
             ' Column 0 always holds the box number; later columns get a sub item only when
             ' visible, so sub item positions follow the visible columns, not ItemNo.
@@ -164,14 +164,14 @@ Public Class MfpBoxInfo
 
   Private Function GetItemData(ByVal objDeviceInfo As DataObject.Device.Box.CBoxInfo, ByVal intItemNo As Integer) As String
     With objDeviceInfo
-      Select Case CType(intItemNo, Constant.BoxListItemNo)
-        Case Constant.BoxListItemNo.No
+      Select Case intItemNo
+        Case CBox.SUBITEM_BOX_ID
           Return .BoxID
-        Case Constant.BoxListItemNo.Name
+        Case CBox.SUBITEM_BOX_NAME
           Return .ComInf.BoxName
-        Case Constant.BoxListItemNo.BoxAttribute
+        Case CBox.SUBITEM_BOX_ATTRIBUTE
           Return Me.m_ParameterInfo.GetBoxAttribute(.ComInf.BoxAttribute.Attribute)
-        Case Constant.BoxListItemNo.Owner
+        Case CBox.SUBITEM_OWNER
           Return .CreateInf.UserName
         ' An item number without a case gives an empty cell.
         Case Else

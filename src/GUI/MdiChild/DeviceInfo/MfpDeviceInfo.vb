@@ -50,6 +50,63 @@ Partial Public Class MfpDeviceInfo
     End Sub
 
     ''' <summary>
+    ''' 装置情報、機能ごとの最終アクセス日時、現在のステータスを表示する。ステータスは最後の
+    ''' アクセスに失敗していればエラー、そうでなければ待機中とする。
+    ''' </summary>
+    Private Sub updateDisplay()
+        With m_DeviceManagementInfo
+            lstDeviceBasicInfo.BeginUpdate()
+            lstDeviceBasicInfo.Items.Clear()
+            AddInfoRow(lstDeviceBasicInfo, "DeviceInfo_RegisterName", .RegisterName)
+            AddInfoRow(lstDeviceBasicInfo, "DeviceInfo_ModelName", .ModelName)
+            AddInfoRow(lstDeviceBasicInfo, "DeviceInfo_HostAddress", .HostAddress)
+            AddInfoRow(lstDeviceBasicInfo, "DeviceInfo_MacAddress", .MacAddress)
+            AddInfoRow(lstDeviceBasicInfo, "DeviceInfo_FWVersion", .FWVersion)
+            lstDeviceBasicInfo.EndUpdate()
+
+            lstLastAccess.BeginUpdate()
+            lstLastAccess.Items.Clear()
+            For i As Integer = 0 To .LoadConfigList.Count - 1
+                Dim config As CLoadConfig = .LoadConfigList.Item(i)
+                Dim strName As String = ""
+                Select Case config.FunctionKind
+                    Case DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.CEnumDefine.EFunction.Address
+                        strName = CResource.GetResource("Message_LastAccess_AddressSetting", "", "")
+                    Case DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.CEnumDefine.EFunction.Admin
+                        strName = CResource.GetResource("Message_LastAccess_AdminSetting", "", "")
+                    Case DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.CEnumDefine.EFunction.Authentication
+                        strName = CResource.GetResource("Message_LastAccess_AuthSetting", "", "")
+                    Case Else
+                        Continue For
+                End Select
+                Dim objItem As ListViewItem = lstLastAccess.Items.Add(strName)
+                SetAccessTime(objItem, config)
+            Next
+            lstLastAccess.EndUpdate()
+
+            Dim blnFault As Boolean = (.FaultStatus <> CDeviceManagementInfo.EFaultStatus.None)
+            Dim enmPrinter As CPrinterStatus.EDevicePrinterStatus = CPrinterStatus.EDevicePrinterStatus.READY
+            Dim enmScanner As CScannerStatus.EDeviceScannerStatus = CScannerStatus.EDeviceScannerStatus.READY
+            If blnFault Then
+                enmPrinter = CPrinterStatus.EDevicePrinterStatus.ERROR_OTHER
+                enmScanner = CScannerStatus.EDeviceScannerStatus.ERROR_OTHER
+            End If
+            lstDeviceStatus.BeginUpdate()
+            lstDeviceStatus.Items.Clear()
+            AddInfoRow(lstDeviceStatus, "DeviceStatus_Printer", CResource.GetResource("DeviceStatus_" & enmPrinter.ToString, "", "")).StateImageIndex = getIconIndex(enmPrinter)
+            AddInfoRow(lstDeviceStatus, "DeviceStatus_Scanner", CResource.GetResource("DeviceStatus_" & enmScanner.ToString, "", "")).StateImageIndex = getIconIndex(enmScanner)
+            lstDeviceStatus.EndUpdate()
+        End With
+    End Sub
+
+    ''' <summary>項目名（リソース）と値の一行を追加する</summary>
+    Private Function AddInfoRow(ByVal lstView As System.Windows.Forms.ListView, ByVal strNameResource As String, ByVal strValue As String) As System.Windows.Forms.ListViewItem
+        Dim objItem As System.Windows.Forms.ListViewItem = lstView.Items.Add(CResource.GetResource(strNameResource, "", ""))
+        objItem.SubItems.Add(strValue)
+        Return objItem
+    End Function
+
+    ''' <summary>
     ''' Either branch adds exactly one subitem, so the access-time column stays aligned.
     ''' </summary>
     Private Sub SetAccessTime(ByRef targetItem As System.Windows.Forms.ListViewItem, ByVal config As CLoadConfig)

@@ -25,7 +25,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 		''' <summary>表示されているページ番号（スクロールバー用）</summary>
 		Private mySelectedIndex As Integer
 		''' <summary>パラメーター情報</summary>
-		Private myParameterInfo As gspl.CParameterInfo
+		Private myParameterInfo As gspl.GUI.CParameterInfo
 		''' <summary>LDAPのIndex</summary>
 		Private myLdapIndex As Integer
 #End Region
@@ -33,7 +33,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 #Region "Constructor"
 		''' <summary>コンストラクタ</summary>
 		Public Sub New(ByVal objControl As Control, ByVal objOriginalDeviceAdminSetting As psav2.DataObject.Device.CDeviceAdminSetting, _
-						ByVal objSettingList As ListView, ByVal objParameterInfo As gspl.CParameterInfo, Optional intLdapIndex As Integer = -1)
+						ByVal objSettingList As ListView, ByVal objParameterInfo As gspl.GUI.CParameterInfo, Optional intLdapIndex As Integer = -1)
 			' The original settings are the saved copy, used only as the baseline in
 			' GetDefaultData; edits are written to the device passed to DataChengedProcess
 			' instead. intLdapIndex defaults to -1, which matches no LDAP server case in
@@ -309,7 +309,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 					strResult = process.CFaxSetting.GetDisplayData(myControl, enmType)
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-					strResult = fax.CMultiLineSetting.GetDisplayData(myControl, enmType)
+					strResult = process.Fax.CMultiLineSetting.GetDisplayData(myControl, enmType)
 
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
 					strResult = process.CSecurityInfo.GetDisplayData(myControl, enmType)
@@ -392,7 +392,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 					strResult = process.CFaxSetting.GetDefaultData(myOriginalDeviceAdminSetting, enmType, myControl)
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-					strResult = fax.CMultiLineSetting.GetDefaultData(myOriginalDeviceAdminSetting, enmType, myControl)
+					strResult = process.Fax.CMultiLineSetting.GetDefaultData(myOriginalDeviceAdminSetting, enmType, myControl)
 
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
 					strResult = process.CSecurityInfo.GetDefaultData(myOriginalDeviceAdminSetting, enmType, myControl)
@@ -487,7 +487,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 					strResult = process.CFaxSetting.GetDisplayValue(myControl, enmType)
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-					strResult = fax.CMultiLineSetting.GetDisplayValue(myControl, enmType)
+					strResult = process.Fax.CMultiLineSetting.GetDisplayValue(myControl, enmType)
 
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
 					strResult = process.CSecurityInfo.GetDisplayValue(myControl, enmType)
@@ -575,7 +575,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 					Return process.CFaxSetting.GetControl(myControl, enmType)
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-					Return fax.CMultiLineSetting.GetControl(myControl, enmType)
+					Return process.Fax.CMultiLineSetting.GetControl(myControl, enmType)
 
 
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
@@ -658,7 +658,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 					process.CFaxSetting.VisibleTargetPanel(myControl, enmType)
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-					fax.CMultiLineSetting.VisibleTargetPanel(myControl, enmType)
+					process.Fax.CMultiLineSetting.VisibleTargetPanel(myControl, enmType)
 
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
 					process.CSecurityInfo.VisibleTargetPanel(myControl, enmType)
@@ -723,7 +723,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 		End Sub
 
 		''' <summary>表示「データ変更」処理を行う</summary>
-		Public Sub DataChengedProcess(ByVal enmType As CConst.TypeAdminSetting, ByVal objParameterInfo As gspl.CParameterInfo, ByVal objDevice As psav2.DataObject.CDevice)
+		Public Sub DataChengedProcess(ByVal enmType As CConst.TypeAdminSetting, ByVal objParameterInfo As gspl.GUI.CParameterInfo, ByVal objDevice As psav2.DataObject.CDevice)
 			' The GUI values are copied into the working settings of objDevice, not into the saved
 			' copy held by this class. Change detection therefore keeps comparing against the
 			' saved values.
@@ -741,7 +741,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 					Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 						process.CFaxSetting.GUIToObject(myControl, .DeviceAdminSetting)
 					Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-						fax.CMultiLineSetting.GUIToObject(myControl, .DeviceAdminSetting)
+						process.Fax.CMultiLineSetting.GUIToObject(myControl, .DeviceAdminSetting)
 
 
 					Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
@@ -1114,7 +1114,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 
 #End Region
 		''' <summary>コントロールの初期化</summary>
-		Public Sub InitControl(ByVal enmFunctionTreeNodeType As CGsLpPh20PluginTypes.FunctionTreeNodeType, ByVal objParameterInfo As gspl.CParameterInfo)
+		Public Sub InitControl(ByVal enmFunctionTreeNodeType As CGsLpPh20PluginTypes.FunctionTreeNodeType, ByVal objParameterInfo As gspl.GUI.CParameterInfo)
 			' IsError値に関係なく正常値を表示し、チェックは行わない
 			'管理者情報
 			Select Case enmFunctionTreeNodeType
@@ -1132,7 +1132,7 @@ Namespace GUI.MdiChild.AdminSetting.Common
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxRootType
 					process.CFaxSetting.InitControl(myControl, objParameterInfo)
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminFaxMultiLineType
-					fax.CMultiLineSetting.InitControl(myControl, objParameterInfo)
+					process.Fax.CMultiLineSetting.InitControl(myControl, objParameterInfo)
 
 				Case CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSecurityRootType
 					process.CSecurityInfo.InitControl(myControl, objParameterInfo)

@@ -1,7 +1,7 @@
 Namespace GUI.MdiChild.AdminSetting.Network
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MfpEmailPopSetting
-    Inherits Common.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -15,7 +15,7 @@ Namespace GUI.MdiChild.AdminSetting.Network
 ''' that setting is shown below it.
 ''' </summary>
 Public Class MfpEmailPopSetting
-    Inherits Common.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
 #Region "初期表示"
 

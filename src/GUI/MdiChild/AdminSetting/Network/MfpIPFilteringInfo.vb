@@ -71,6 +71,19 @@ Partial Public Class MfpIPFilteringInfo
     End Sub
 
     ''' <summary>
+    ''' 許可・拒否それぞれのアドレス範囲一覧を作り、有効のときだけ「有効」表示を出す
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub InitForm()
+        With MyBase.m_DeviceInfo.DeviceData.DeviceAdminSetting.NetworkSetting.IPFiltering
+            CreateList(Me.lstAdmission, .Admission.AddressRangeList)
+            CreateList(Me.lstRejection, .Rejection.AddressRangeList)
+            Me.lblAdmissionEnable.Visible = .Admission.IsEnable
+            Me.lblRejectionEnable.Visible = .Rejection.IsEnable
+        End With
+    End Sub
+
+    ''' <summary>
     ''' フォームロード処理
     ''' </summary>
     ''' <param name="sender"></param>

@@ -7,7 +7,7 @@ Namespace GUI.MdiChild.AdminSetting.Network
 ''' per list row through myControl, and GUIToObject copies the editable values back.
 ''' </summary>
 Public Class MfpTcpSocketSetting
-    Inherits GUI.MdiChild.AdminSetting.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
 #Region "#Member variabls"
     'Common Variables

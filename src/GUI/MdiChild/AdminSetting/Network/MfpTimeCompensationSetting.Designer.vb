@@ -1,6 +1,6 @@
 Namespace GUI.MdiChild.AdminSetting.Network
 Partial Class MfpTimeCompensationSetting
-    Inherits GUI.MdiChild.AdminSetting.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
     'UserControl はコンポーネント一覧をクリーンアップするために dispose をオーバーライドします。
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -15,7 +15,7 @@ Namespace GUI.MdiChild.AdminSetting.Network
 ''' </summary>
 Public Class MfpTimeCompensationSetting
 
-    Inherits GUI.MdiChild.AdminSetting.AbstractMfpView
+    Inherits GUI.MdiChild.AbstractMfpView
 
 #Region " 変数 "
     ''' <summary>MessageBox表示クラス</summary>

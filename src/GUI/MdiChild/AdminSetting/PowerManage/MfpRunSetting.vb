@@ -386,6 +386,14 @@ Partial Public Class MfpRunSetting
         SetButtonsEnabled()
     End Sub
 
+    ''' <summary>
+    ''' ダブルクリックで選択行の稼働/休業を反転する
+    ''' </summary>
+    Private Sub lstDay_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        StatusChange(ChangeType.Reverse)
+        SetButtonsEnabled()
+    End Sub
+
     Private Sub StatusChange(ByVal enmChangeType As ChangeType)
         Dim blnStatus As Boolean
         For Each row As ListViewItem In lstDay.SelectedItems
@@ -405,7 +413,7 @@ Partial Public Class MfpRunSetting
             If mySettingInfo.ContainsKey(strDate) Then
                 mySettingInfo(strDate) = blnStatus
             Else
-                mySettingInfo.Add(strDate, True)
+                mySettingInfo.Add(strDate, blnStatus)
             End If
             '行を再描画
             DispListViewItem(row)

@@ -305,7 +305,7 @@ Public Class UCtlAdminBinaryDivision
         '必要なら後でをアフターチェックを行う
         UserComponent.CCheckBox.InitControl(Me.chkData_Acs, objToolTip)
         ' The entry's limits come from the scaled copy, not from the original define item.
-        txtItem.InitControl(objDefineItemCopy, UserComponent.PsaInputText.ControlType.Full, Me.lblTitleName_Acs, Nothing, objToolTip)
+        txtItem.InitControl(objDefineItemCopy, UserComponent.PsaInputText.ControlType.AdminBinaryDivision, Me.lblTitleName_Acs, Nothing, objToolTip)
 
     End Sub
 

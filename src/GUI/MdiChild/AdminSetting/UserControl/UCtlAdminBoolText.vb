@@ -107,7 +107,7 @@ Public Class UCtlAdminBoolText
         '@@@20100521 メモ帳化
         Me.txtData.txtData.ReadOnly = True
 
-        Me.txtData.InitControl(objDefineItem, DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.TEXT, Me.lblTitle_Acs, Nothing, Nothing)
+        Me.txtData.InitControl(objDefineItem, DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, Me.lblTitle_Acs, Nothing, Nothing)
 
     End Sub
 

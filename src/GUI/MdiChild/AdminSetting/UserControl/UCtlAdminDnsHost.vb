@@ -229,11 +229,11 @@ Public Class UCtlAdminDnsHost
 
 
         ' Each input is bound to its own label and all five share the caller's tooltip.
-        txtHost.InitControl(objDefineHostName, GUI.UserComponent.PsaInputText.ControlType.textbox, lblHost_Acs, Nothing, objToolTip)
-        txtDefaultDomain.InitControl(objDefineDefaultDomain, GUI.UserComponent.PsaInputText.ControlType.textbox, lblDefaultDomain_Acs, Nothing, objToolTip)
-        txtSearchDomain1.InitControl(objDefineSearchDomain1, GUI.UserComponent.PsaInputText.ControlType.textbox, lblSearchDomain1_Acs, Nothing, objToolTip)
-        txtSearchDomain2.InitControl(objDefineSearchDomain2, GUI.UserComponent.PsaInputText.ControlType.textbox, lblSearchDomain2_Acs, Nothing, objToolTip)
-        txtSearchDomain3.InitControl(objDefineSearchDomain3, GUI.UserComponent.PsaInputText.ControlType.textbox, lblSearchDomain3_Acs, Nothing, objToolTip)
+        txtHost.InitControl(objDefineHostName, GUI.UserComponent.PsaInputText.ControlType.All, lblHost_Acs, Nothing, objToolTip)
+        txtDefaultDomain.InitControl(objDefineDefaultDomain, GUI.UserComponent.PsaInputText.ControlType.All, lblDefaultDomain_Acs, Nothing, objToolTip)
+        txtSearchDomain1.InitControl(objDefineSearchDomain1, GUI.UserComponent.PsaInputText.ControlType.All, lblSearchDomain1_Acs, Nothing, objToolTip)
+        txtSearchDomain2.InitControl(objDefineSearchDomain2, GUI.UserComponent.PsaInputText.ControlType.All, lblSearchDomain2_Acs, Nothing, objToolTip)
+        txtSearchDomain3.InitControl(objDefineSearchDomain3, GUI.UserComponent.PsaInputText.ControlType.All, lblSearchDomain3_Acs, Nothing, objToolTip)
     End Sub
 #End Region
 

@@ -547,9 +547,9 @@ Public Class UCtlAdminIppAuthSetting
         GUI.UserComponent.CCheckBox.InitControl(Me.chkDoSetting_Acs, objToolTip)
         GUI.UserComponent.CComboBox.InitControl(objDefineIppAuthentication.AuthenticationType, Me.cmbAuthenticationType, Me.lblTitleName_Acs, objToolTip) '認証方式
         GUI.UserComponent.CCheckBox.InitControl(Me.chkEnablePassword_Acs, objToolTip)
-        Me.txtUserName.InitControl(objDefineIppAuthentication.UserName, GUI.UserComponent.PsaInputText.ControlType.AdminSetting, Me.lblUserName_Acs, Nothing, objToolTip)  'ユーザー名
-        Me.txtPassword.InitControl(objDefineIppAuthentication.Password, GUI.UserComponent.PsaInputText.ControlType.AdminSetting, Me.lblPassword_Acs, Nothing, objToolTip)  'パスワード
-        Me.txtRealm.InitControl(objDefineIppAuthentication.Realm, GUI.UserComponent.PsaInputText.ControlType.AdminSetting, Me.lblRealm_Acs, Nothing, objToolTip)    'レルム
+        Me.txtUserName.InitControl(objDefineIppAuthentication.UserName, GUI.UserComponent.PsaInputText.ControlType.All, Me.lblUserName_Acs, Nothing, objToolTip)  'ユーザー名
+        Me.txtPassword.InitControl(objDefineIppAuthentication.Password, GUI.UserComponent.PsaInputText.ControlType.All, Me.lblPassword_Acs, Nothing, objToolTip)  'パスワード
+        Me.txtRealm.InitControl(objDefineIppAuthentication.Realm, GUI.UserComponent.PsaInputText.ControlType.All, Me.lblRealm_Acs, Nothing, objToolTip)    'レルム
 
         ' 項目タイトル文字列取得
         Me.myAuthenticationTitle = Library.CResource.GetResource("ColumnName_IppAuthType", "", "")

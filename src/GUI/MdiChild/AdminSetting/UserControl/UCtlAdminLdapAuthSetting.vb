@@ -479,14 +479,14 @@ Public Class UCtlAdminLdapAuthSetting
         ' their settings from objDefineLdapCServer.
         GUI.UserComponent.CCheckBox.InitControl(Me.chkEnablePassword_Acs, objToolTip)
         Me.txtUserName.InitControl(objDefineLdapCServer.AuthenticationUserList.AuthenticationUser.User,
-                                     GUI.UserComponent.PsaInputText.ControlType.Text8,
+                                     GUI.UserComponent.PsaInputText.ControlType.All,
                                      Me.lblUserName_Acs, Nothing, objToolTip)
         Me.txtPassword.InitControl(objDefineLdapCServer.AuthenticationUserList.AuthenticationUser.Password,
-                                     GUI.UserComponent.PsaInputText.ControlType.Text8,
+                                     GUI.UserComponent.PsaInputText.ControlType.All,
                                      Me.lblPassword_Acs, Nothing, objToolTip)
 
         Me.txtDomainName.InitControl(objDefineLdapCServer.AuthenticationUserList.AuthenticationUser.DomainName,
-                                     GUI.UserComponent.PsaInputText.ControlType.Text1,
+                                     GUI.UserComponent.PsaInputText.ControlType.All,
                                      Me.lblDomainName_Acs, Nothing, objToolTip)
 
         ' 認証ラベルの取得

@@ -287,13 +287,13 @@ Namespace GUI.MdiChild.AdminSetting.UserControl
 
             '初期設定用サブルーチン
             Me.txtUserName.InitControl(objDefineUserName, _
-                PsaInputText.ControlType.Spread3, _
+                PsaInputText.ControlType.All, _
                 Me.lblUserName_Acs, _
                 Nothing, _
                 objToolTip)
 
             Me.txtPassword.InitControl(objDefinePassword, _
-                PsaInputText.ControlType.Spread3, _
+                PsaInputText.ControlType.All, _
                 Me.lblPassword_Acs, _
                 Nothing, _
                 objToolTip)

@@ -427,7 +427,7 @@ Public Class UCtlAdminNamePasswordV3
         CComboBox.InitControl(objDefineSecurityLevel, Me.cmbSecurityLevel, Me.lblSecurityLevel_Acs, objToolTip)
         CCheckBox.InitControl(Me.chkEnableAuthPassword_Acs, objToolTip)
         CCheckBox.InitControl(Me.chkEnablePrivatePassword_Acs, objToolTip)
-        Me.txtUserName.InitControl(objDefineUserName, PsaInputText.ControlType.UI, Me.lblUserName_Acs, Nothing, objToolTip)
+        Me.txtUserName.InitControl(objDefineUserName, PsaInputText.ControlType.All, Me.lblUserName_Acs, Nothing, objToolTip)
         Me.txtAuthPassword.InitControl(objDefineAuthPassword, PsaInputText.ControlType.Password, Me.lblAuthPassword_Acs, Nothing, objToolTip)
         Me.txtPrivPassword.InitControl(objDefinePrivPassword, PsaInputText.ControlType.Password, Me.lblPrivPassword_Acs, Nothing, objToolTip)
 

@@ -137,6 +137,21 @@ Public Class UCtlAdminOverTime
         Return CreateValueList(myInitValSetting, myInitEnablePass, myInitValPass)
     End Function
 
+    ''' <summary>
+    ''' Like GetValue: the controls while the panel is enabled, otherwise the values from SetData.
+    ''' </summary>
+    Public Sub GetData(ByRef _ValueSetting As Boolean, ByRef _EnablePassword As Boolean, ByRef _ValuePassword As String)
+        If Me.Enabled Then
+            _ValueSetting = chkSetting_Acs.Checked
+            _EnablePassword = chkEnable_Acs.Checked
+            _ValuePassword = txtPassword.Text
+        Else
+            _ValueSetting = myInitValSetting
+            _EnablePassword = myInitEnablePass
+            _ValuePassword = myInitValPass
+        End If
+    End Sub
+
 
 #End Region
 
@@ -146,6 +161,15 @@ Public Class UCtlAdminOverTime
     Private Sub SetControlEnabled(ByVal blnEnabled As Boolean)
         Me.lblPassword_Acs.Enabled = blnEnabled
         Me.txtPassword.Enabled = blnEnabled
+    End Sub
+
+    ''' <summary>
+    ''' The password switch is usable only while the setting is on, and the password box only
+    ''' while both are on.
+    ''' </summary>
+    Private Sub SetSettingControlEnabled(ByVal blnEnabled As Boolean)
+        Me.chkEnable_Acs.Enabled = blnEnabled
+        SetControlEnabled(blnEnabled And Me.chkEnable_Acs.Checked)
     End Sub
 
 
@@ -193,7 +217,7 @@ Public Class UCtlAdminOverTime
         '----------------------------------------------------------------------------------------------
         ' テキストボックスの初期化
         '----------------------------------------------------------------------------------------------
-        Me.txtPassword.InitControl(objDefinePassword, UserComponent.PsaInputText.ControlType.TxtNumeric, Me.lblPassword_Acs, Nothing, objToolTip)
+        Me.txtPassword.InitControl(objDefinePassword, UserComponent.PsaInputText.ControlType.AdminOverTimeEnablePassword, Me.lblPassword_Acs, Nothing, objToolTip)
 
     End Sub
 

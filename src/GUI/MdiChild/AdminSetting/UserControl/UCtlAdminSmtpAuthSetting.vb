@@ -452,13 +452,13 @@ Public Class UCtlAdminSmtpAuthSetting
         GUI.UserComponent.CCheckBox.InitControl(chkEnablePassword_Acs, objToolTip)
 
         'SMTP時間
-        txtSmtpTime.InitControl(objDefineEmailAuthentication.PopBeforeSmtpSetting, UserComponent.PsaInputText.ControlType.Only_Numeric, lblSmtpTime_Acs, Nothing, objToolTip)
+        txtSmtpTime.InitControl(objDefineEmailAuthentication.PopBeforeSmtpSetting, UserComponent.PsaInputText.ControlType.OnlyNumeric, lblSmtpTime_Acs, Nothing, objToolTip)
         'ユーザー名
-        txtUserName.InitControl(objDefineEmailAuthentication.SmtpAuthSetting.User, UserComponent.PsaInputText.ControlType.FreeInput_HalfSize_ExceptOnlyNumeric, lblUserName_Acs, Nothing, objToolTip)
+        txtUserName.InitControl(objDefineEmailAuthentication.SmtpAuthSetting.User, UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, lblUserName_Acs, Nothing, objToolTip)
         'パスワード
-        txtPassword.InitControl(objDefineEmailAuthentication.SmtpAuthSetting.Password, UserComponent.PsaInputText.ControlType.FreeInput_HalfSize_ExceptOnlyNumeric, lblPassword_Acs, Nothing, objToolTip)
+        txtPassword.InitControl(objDefineEmailAuthentication.SmtpAuthSetting.Password, UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, lblPassword_Acs, Nothing, objToolTip)
         'レルム
-        txtRealm.InitControl(objDefineEmailAuthentication.SmtpAuthSetting.Realm, UserComponent.PsaInputText.ControlType.FreeInput_HalfSize_ExceptOnlyNumeric, lblRealm_Acs, Nothing, objToolTip)
+        txtRealm.InitControl(objDefineEmailAuthentication.SmtpAuthSetting.Realm, UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, lblRealm_Acs, Nothing, objToolTip)
 
 
         ' These titles are used only in the summary text built by GetText.

@@ -150,7 +150,7 @@ Public Class FSingleEdit
     '* @Description <<コントロールの初期処理を行います。>>
     Private Sub InitControl()
 
-        txtName.InitControl(Define.Validater.DefAddress_GroupAbbr.Name, UserComponent.PsaInputText.ControlType.Edit, lblName_Acs, lblNecessary, ToolTip1)
+        txtName.InitControl(Define.Validater.DefAddress_GroupAbbr.Name, UserComponent.PsaInputText.ControlType.All, lblName_Acs, lblNecessary, ToolTip1)
 
         UserComponent.CRadioButton.InitControl(rdoScan_Acs, ToolTip1)
         UserComponent.CRadioButton.InitControl(rdoFax_Acs, ToolTip1)

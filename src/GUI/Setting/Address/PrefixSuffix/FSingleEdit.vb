@@ -125,8 +125,8 @@ Namespace GUI.Setting.Address.PrefixSuffix
         ''' </summary>
         Private Sub InitControl()
 
-            txtPrefix.InitControl(DefDevicePermanentSetting_Scan.PrefixInfoList.PrefixInfo.Prefix, PsaInputText.ControlType.TEXT, lblPrefix_Acs, lblNecessary, ttpEdit)
-            txtSuffix.InitControl(DefDevicePermanentSetting_Scan.SuffixInfoList.SuffixInfo.Suffix, PsaInputText.ControlType.TEXT, lblSuffix_Acs, lblNecessary, ttpEdit)
+            txtPrefix.InitControl(DefDevicePermanentSetting_Scan.PrefixInfoList.PrefixInfo.Prefix, PsaInputText.ControlType.All, lblPrefix_Acs, lblNecessary, ttpEdit)
+            txtSuffix.InitControl(DefDevicePermanentSetting_Scan.SuffixInfoList.SuffixInfo.Suffix, PsaInputText.ControlType.All, lblSuffix_Acs, lblNecessary, ttpEdit)
 
             ' Both labels get the required mark, although only one of the two values has to be
             ' filled.

@@ -103,7 +103,7 @@ Public Class FSingleEdit
     End Sub
     Private Sub InitControl()
         'Name
-        txtName.InitControl(DefAddress_ProgramKey.Name, UserComponent.PsaInputText.ControlType.Required, lblName_Acs, lblNecessary, ToolTip1)
+        txtName.InitControl(DefAddress_ProgramKey.Name, UserComponent.PsaInputText.ControlType.All, lblName_Acs, lblNecessary, ToolTip1)
 
         'SendMode
         CComboBox.InitControl(DefAddress_Abbr.SendConfiguration.AddressInfo.SendMode, _

@@ -90,7 +90,7 @@ Public Class FContentEdit
 
     Private Sub InitControl(ByVal _DefineItem As DEF.Parameter.CDefineItem)
 
-        Me.txtMailInfo.InitControl(_DefineItem, UserComponent.PsaInputText.ControlType.Normal, Me.lblTitle_Acs, Me.lblNecessary, Me.ttlMailAddInfo)
+        Me.txtMailInfo.InitControl(_DefineItem, UserComponent.PsaInputText.ControlType.All, Me.lblTitle_Acs, Me.lblNecessary, Me.ttlMailAddInfo)
         ' Runs after InitControl, which is handed this label, so the asterisk marking a required
         ' field goes after whatever text that call leaves.
         Me.lblTitle_Acs.Text = lblTitle_Acs.Text & "*"

@@ -103,7 +103,7 @@ Partial Public Class FSubjectEdit
     Private Sub InitControl(ByVal _DefineItem As Define.Objects.Defines.Parameter.CDefineItem)
         '題名テキストボックス初期化
         Call Me.txtMailInfo.InitControl(_DefineItem, _
-                                  PsaInputText.ControlType.Common, _
+                                  PsaInputText.ControlType.All, _
                                   lblTitle_Acs, lblNecessary, _
                                   ttlMailAddInfo)
         ' Runs after txtMailInfo.InitControl, which receives this label. The asterisk marks the

@@ -308,9 +308,9 @@ Public Class UCtlDetailFCode
         UserComponent.CCheckBox.InitControl(chkData_Acs, objToolTip)
 
         '遠隔アクセスSUB
-        txtSUB.InitControl(objDefineItem.TxSUB, UserComponent.PsaInputText.ControlType.LabelAndTextAndNecessary, lblSUB_Acs, objLabelNecessary, objToolTip)
+        txtSUB.InitControl(objDefineItem.TxSUB, UserComponent.PsaInputText.ControlType.All, lblSUB_Acs, objLabelNecessary, objToolTip)
         '遠隔アクセスPWD
-        txtPWD.InitControl(objDefineItem.TxPWD, UserComponent.PsaInputText.ControlType.LabelAndTextAndNecessary, lblPWD_Acs, objLabelNecessary, objToolTip)
+        txtPWD.InitControl(objDefineItem.TxPWD, UserComponent.PsaInputText.ControlType.All, lblPWD_Acs, objLabelNecessary, objToolTip)
     End Sub
 
 #End Region

@@ -225,12 +225,12 @@ Public Class UCtlDetailZoom
 
     End Sub
     ''' <summary>
-    ''' Both inputs are bound as DetailFloat fields with their axis labels. No required-field label
+    ''' Both inputs are bound as ZoomSetting fields with their axis labels. No required-field label
     ''' is passed for either.
     ''' </summary>
     Public Sub InitControl(ByVal objDefineItem As Define.Objects.Address.Parameter.ProgramKey.CZoom, ByRef objToolTip As System.Windows.Forms.ToolTip)
-        Me.txtX.InitControl(objDefineItem.XYZoom.X, GUI.UserComponent.PsaInputText.ControlType.DetailFloat, Me.lblXFloat_Acs, Nothing, objToolTip)
-        Me.txtY.InitControl(objDefineItem.XYZoom.Y, GUI.UserComponent.PsaInputText.ControlType.DetailFloat, Me.lblYFloat_Acs, Nothing, objToolTip)
+        Me.txtX.InitControl(objDefineItem.XYZoom.X, GUI.UserComponent.PsaInputText.ControlType.ZoomSetting, Me.lblXFloat_Acs, Nothing, objToolTip)
+        Me.txtY.InitControl(objDefineItem.XYZoom.Y, GUI.UserComponent.PsaInputText.ControlType.ZoomSetting, Me.lblYFloat_Acs, Nothing, objToolTip)
     End Sub
 #End Region
 

@@ -108,7 +108,7 @@ Public Class UCtlEmail
 
         ' The address box is a Text1 input labelled by lblAddress_Acs. Unlike the zoom inputs, it
         ' receives the caller's required-field label.
-        Me.txtAddress.InitControl(objDefine.ToInfo, GUI.UserComponent.PsaInputText.ControlType.Text1, Me.lblAddress_Acs, objLabelNecessary, objToolTip)
+        Me.txtAddress.InitControl(objDefine.ToInfo, GUI.UserComponent.PsaInputText.ControlType.All, Me.lblAddress_Acs, objLabelNecessary, objToolTip)
 
     End Sub
 

@@ -76,7 +76,7 @@ Namespace GUI.Setting.Address.UserControl
         Public Sub InitControl(ByVal objDefine As DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.Address.Parameter.Abbr.CFaxMode, ByRef objLabelNecessary As Label, ByRef objToolTip As ToolTip, ByVal blnSupportFax2nd As Boolean)
 
             'Label　必須
-            Call txtNumber.InitControl(objDefine.PhoneNumber, PsaInputText.ControlType.MULTLINE, lblNumber_Acs, objLabelNecessary, objToolTip)
+            Call txtNumber.InitControl(objDefine.PhoneNumber, PsaInputText.ControlType.FaxNumber, lblNumber_Acs, objLabelNecessary, objToolTip)
             Call CCheckBox.InitControl(chkG3_Acs, objToolTip)
             Call CCheckBox.InitControl(chkComm_Acs, objToolTip)
             Call CCheckBox.InitControl(chkCheck_Acs, objToolTip)

@@ -76,7 +76,7 @@ Public Class UCtlIfax
     '設定画面：アドレス帳
     '-----------------------------------------------------------------------------------------------------
     Call txtAddress.InitControl(objDefine.ToInfo, _
-                                UserComponent.PsaInputText.ControlType.Label, _
+                                UserComponent.PsaInputText.ControlType.All, _
                                 lblAddress_Acs, _
                                 objLabelNecessary, _
                                 objToolTip)

@@ -66,7 +66,7 @@ Namespace GUI.Setting.Address.UserControl
                 ByRef objToolTip As ToolTip, ByVal objParentType As FSelectList.DataType, ByVal objSecurity As DataObject.Device.AdminSetting.Permanent.CSecurity)
 
             ' データ範囲と入力必須の設定
-            Me.txtBox.InitControl(objDefine.Name, PsaInputText.ControlType.Normal, Me.lblTitleBoxName_Acs, Nothing, objToolTip)
+            Me.txtBox.InitControl(objDefine.Name, PsaInputText.ControlType.All, Me.lblTitleBoxName_Acs, Nothing, objToolTip)
 
             ' ToolTipテキスト設定処理 Like文字列の設定
             CRadioButton.InitControl(Me.rdoInputBox_Acs, objToolTip)

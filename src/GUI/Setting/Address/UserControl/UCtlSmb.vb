@@ -50,10 +50,10 @@ Public Class UCtlSmb
     Public Sub InitControl(ByVal objDefine As Plugin.GsLpPh20Plugin.Define.Objects.Address.Parameter.Abbr.CSmbMode, _
                            ByRef objLabelNecessary As System.Windows.Forms.Label, _
                            ByRef objToolTip As System.Windows.Forms.ToolTip)
-        txtHost.InitControl(objDefine.Host, GUI.UserComponent.PsaInputText.ControlType.TEXTBOX, lblHost_Acs, objLabelNecessary, objToolTip)
-        txtFilePath.InitControl(objDefine.Folder, GUI.UserComponent.PsaInputText.ControlType.TEXTBOX, lblFilePath_Acs, objLabelNecessary, objToolTip)
-        txtUserID.InitControl(objDefine.User, GUI.UserComponent.PsaInputText.ControlType.TEXTBOX, lblUserID_Acs, objLabelNecessary, objToolTip)
-        txtPassword.InitControl(objDefine.Password, GUI.UserComponent.PsaInputText.ControlType.TEXTBOX, lblPassword_Acs, objLabelNecessary, objToolTip)
+        txtHost.InitControl(objDefine.Host, GUI.UserComponent.PsaInputText.ControlType.All, lblHost_Acs, objLabelNecessary, objToolTip)
+        txtFilePath.InitControl(objDefine.Folder, GUI.UserComponent.PsaInputText.ControlType.All, lblFilePath_Acs, objLabelNecessary, objToolTip)
+        txtUserID.InitControl(objDefine.User, GUI.UserComponent.PsaInputText.ControlType.All, lblUserID_Acs, objLabelNecessary, objToolTip)
+        txtPassword.InitControl(objDefine.Password, GUI.UserComponent.PsaInputText.ControlType.All, lblPassword_Acs, objLabelNecessary, objToolTip)
     End Sub
     ''' <summary>
     ''' 参照ボタン押下イベント

@@ -318,6 +318,13 @@ Namespace GUI.Setting.Authentication.Track
             SetEnabledControl()
         End Sub
 
+        ''' <summary>上限値の数値は、そのチェックボックスがオンのときだけ入力できます</summary>
+        Private Sub SetEnabledControl()
+            Me.cmbTotalLimit.Enabled = Me.chkLimitTotal_Acs.Checked
+            Me.cmbColorLimit.Enabled = Me.chkLimitColor_Acs.Checked
+            Me.cmbBwLimit.Enabled = Me.chkLimitBw_Acs.Checked
+        End Sub
+
         ''' <summary>カラー上限値チェックボックスアクティブ時</summary>
         ''' <param name="sender">イベントソース</param>
         ''' <param name="e">イベントパラメータ</param>

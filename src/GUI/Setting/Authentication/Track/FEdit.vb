@@ -134,21 +134,21 @@ Namespace GUI.Setting.Authentication.Track
 
             '部門名
             txtTrackName.InitControl(Validater.DefAuth_TrackSetting.TrackName, _
-                                     UserComponent.PsaInputText.ControlType.Half, _
+                                     UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                                      lblTrackName_Acs, _
                                      lblNecessary, _
                                      ttpTrackEdit)
 
             '部門パスワード
             txtPassword.InitControl(Validater.DefAuth_TrackSetting.TrackPassword, _
-                                      UserComponent.PsaInputText.ControlType.Half, _
+                                      UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                                       lblNecessary, _
                                       ttpTrackEdit)
 
 
             '部門情報
             txtTrackInfo.InitControl(Validater.DefAuth_TrackSetting.TrackInfo, _
-                                      UserComponent.PsaInputText.ControlType.Normal, _
+                                      UserComponent.PsaInputText.ControlType.All, _
                                       lblNecessary, _
                                       ttpTrackEdit)
 

@@ -7,7 +7,7 @@ Namespace GUI.Setting.Authentication.User
     Partial Public Class FCounterLimit
 
         Private myParameterInfo As CParameterInfo
-        Private myDeviceInfo As BT.CDevice
+        Private myDeviceInfo As DataObject.CDevice
         Private myMessageBox As CMessageBox
         Private myUserInfoCollection As DEV.CUserInfoCollection
         Private myResultCounterLimitSetting As CResultCounterLimitSetting
@@ -15,7 +15,7 @@ Namespace GUI.Setting.Authentication.User
 #Region "Constructor"
 
         Public Sub New(ByVal _ParameterInfo As CParameterInfo, _
-              ByVal _DeviceInfo As BT.CDevice, _
+              ByVal _DeviceInfo As DataObject.CDevice, _
               ByVal _ResultCounterLimitSetting As CResultCounterLimitSetting)
             ' この呼び出しは、Windows フォーム デザイナで必要です。
             Me.InitializeComponent()
@@ -28,7 +28,7 @@ Namespace GUI.Setting.Authentication.User
 #Region "Initialize"
 
         Private Sub myInit(ByVal _ParameterInfo As CParameterInfo, _
-                    ByVal _DeviceInfo As BT.CDevice, _
+                    ByVal _DeviceInfo As DataObject.CDevice, _
                     ByVal _ResultCounterLimitSetting As CResultCounterLimitSetting)
 
             Me.myParameterInfo = _ParameterInfo
@@ -271,6 +271,13 @@ Namespace GUI.Setting.Authentication.User
 
         Private Sub chkLimitTotal_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLimitTotal_Acs.CheckedChanged
             Me.SetEnabledControl()
+        End Sub
+
+        ''' <summary>上限値の数値は、そのチェックボックスがオンのときだけ入力できます</summary>
+        Private Sub SetEnabledControl()
+            Me.cmbTotalLimit.Enabled = Me.chkLimitTotal_Acs.Checked
+            Me.cmbColorLimit.Enabled = Me.chkLimitColor_Acs.Checked
+            Me.cmbBwLimit.Enabled = Me.chkLimitBw_Acs.Checked
         End Sub
 
         Private Sub chkLimitColor_Acs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLimitColor_Acs.CheckedChanged

@@ -84,7 +84,7 @@ Public Class FEdit
     Private Sub InitControl()
         '項目名称を設定
         txtName.InitControl(Define.Validater.DefAuth_AuthUserSetting.UserName, _
-                            GUI.UserComponent.PsaInputText.ControlType.TextBox, _
+                            GUI.UserComponent.PsaInputText.ControlType.All, _
                             lblUserName_Acs, lblNecessary, _
                             ttpUserEdit)
 
@@ -168,6 +168,38 @@ Public Class FEdit
         ' This is reached only after validation has passed. Setting DialogResult closes the modal
         ' dialog.
         Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    ''' <summary>
+    ''' Focuses the field named by Define.Validater.ErrorItem_AUTH_USER_SETTING from the check just
+    ''' run, then shows the error message.
+    ''' </summary>
+    Private Sub SetFocusErrorControl(ByVal strErrorResource As String)
+        Select Case Define.Validater.ErrorItem_AUTH_USER_SETTING
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.UserName
+                txtName.Focus()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.Password
+                txtPassword.Focus()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.Address
+                txtMailAddress.Focus()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.TrackID, Define.Constant.Fixed.AUTH_USER_SETTING.TrackName
+                cmbTrackName.Focus()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.TotalPrint_LimitOn
+                ctlLimit.ControlTotalSetting.SetFocusDoSetting()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.TotalPrint_Limit
+                ctlLimit.ControlTotalSetting.SetFocusLimitValue()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.ColorPrint_LimitOn
+                ctlLimit.ControlColorSetting.SetFocusDoSetting()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.ColorPrint_Limit
+                ctlLimit.ControlColorSetting.SetFocusLimitValue()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.BwPrint_LimitOn
+                ctlLimit.ControlBwSetting.SetFocusDoSetting()
+            Case Define.Constant.Fixed.AUTH_USER_SETTING.BwPrint_Limit
+                ctlLimit.ControlBwSetting.SetFocusLimitValue()
+        End Select
+
+        'エラーメッセージ表示
+        myMessageBox.ShowErrorMsgBackDetail(strErrorResource, Define.Validater.ErrorFormatPatternValue)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

@@ -37,12 +37,12 @@ Namespace GUI.Setting.Authentication.UserControl
 
 
             ' Blank first entry so that an empty value can be selected and shown.
-            objComboBoxListItemCollection.Add(New Library.Combo.CComboBoxListItem("", ""))
+            objComboBoxListItemCollection.Add(New CComboBoxListItem("", ""))
 
             For Each objTrackInfo As DataObject.Device.UserAuth.CTrackInfo In objTrackInfoCollection
                 Dim objSetting As DataObject.Device.UserAuth.Parameter.CTrackSetting = objTrackInfo.TrackSetting
                 ' The name is both shown and stored, so SelectedValue is the track name itself.
-                objComboBoxListItemCollection.Add(New Library.Combo.CComboBoxListItem(objSetting.TrackName, objSetting.TrackName))
+                objComboBoxListItemCollection.Add(New CComboBoxListItem(objSetting.TrackName, objSetting.TrackName))
             Next
 
             With Me.cmbData

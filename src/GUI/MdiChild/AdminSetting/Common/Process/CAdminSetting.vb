@@ -117,17 +117,17 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process
 		Public Shared Sub InitControl(ByVal objControl As System.Windows.Forms.Control, ByVal objParameterInfo As CParameterInfo)
 			With GetControlType(objControl)
                 .ctlDeviceName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDeviceName), _
-                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.DISPLAY_STRING, .ToolTip1, objParameterInfo, False, True)
+                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
                 .ctlSerialNumber.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSerialNumber), _
-                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.TEXT_STRING, .ToolTip1, objParameterInfo, True, True)
+                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, True, True)
                 .ctlLocation.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlLocation), _
-                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.DISPLAY_STRING, .ToolTip1, objParameterInfo, False, True)
+                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
                 .ctlAdminName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlAdminName), _
-                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.TEXT_STRING, .ToolTip1, objParameterInfo, False, True)
+                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
                 .ctlAdminPhone.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlAdminPhone), _
-                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.CONTACT_PHONE, .ToolTip1, objParameterInfo, False, True)
+                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
                 .ctlAdminEmail.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlAdminEmail), _
-                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.DISPLAY_STRING, .ToolTip1, objParameterInfo, False, True)
+                    DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
 			End With
 		End Sub
 

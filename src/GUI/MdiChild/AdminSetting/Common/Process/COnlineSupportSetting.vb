@@ -198,32 +198,32 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process
             ' here needs a Case there.
             CType(objMyPanel.ctlSiteName, UCtlAdminText).InitControl( _
                     COnlineSupportSetting.GetDefineItem(CConst.TypeAdminSetting.ctlSiteName), _
-                      GUI.UserComponent.PsaInputText.ControlType.TextHalfSizeBasic, _
+                      GUI.UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             CType(objMyPanel.ctlSiteInfo, UCtlAdminText).InitControl( _
                     COnlineSupportSetting.GetDefineItem(CConst.TypeAdminSetting.ctlSiteInfo), _
-                      GUI.UserComponent.PsaInputText.ControlType.TextHalfSizeBasic, _
+                      GUI.UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             CType(objMyPanel.ctlProductURL, UCtlAdminText).InitControl( _
                     COnlineSupportSetting.GetDefineItem(CConst.TypeAdminSetting.ctlProductURL), _
-                      GUI.UserComponent.PsaInputText.ControlType.TextHalfSizeBasic, _
+                      GUI.UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             CType(objMyPanel.ctlCorpURL, UCtlAdminText).InitControl( _
                     COnlineSupportSetting.GetDefineItem(CConst.TypeAdminSetting.ctlCorpURL), _
-                      GUI.UserComponent.PsaInputText.ControlType.TextHalfSizeBasic, _
+                      GUI.UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             CType(objMyPanel.ctlSupplyInfo, UCtlAdminText).InitControl( _
                     COnlineSupportSetting.GetDefineItem(CConst.TypeAdminSetting.ctlSupplyInfo), _
-                      GUI.UserComponent.PsaInputText.ControlType.TextHalfSizeBasic, _
+                      GUI.UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             CType(objMyPanel.ctlOnlineURL, UCtlAdminText).InitControl( _
                     COnlineSupportSetting.GetDefineItem(CConst.TypeAdminSetting.ctlOnlineURL), _
-                      GUI.UserComponent.PsaInputText.ControlType.TextHalfSizeBasic, _
+                      GUI.UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             objMyPanel = Nothing

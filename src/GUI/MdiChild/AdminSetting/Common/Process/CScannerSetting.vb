@@ -146,7 +146,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process
             ' online-support fields.
             CType(objMyPanel.ctlTwainLockTime, UCtlAdminText).InitControl( _
                     CScannerSetting.GetDefineItem(CConst.TypeAdminSetting.ctlTwainLockTime), _
-                      GUI.UserComponent.PsaInputText.ControlType.Number, _
+                      GUI.UserComponent.PsaInputText.ControlType.OnlyNumeric, _
                       objMyPanel.ToolTip1, objParameterInfo, False, True)
 
             ' Combo items come from CAdmin.GetCompressMonoItemList and

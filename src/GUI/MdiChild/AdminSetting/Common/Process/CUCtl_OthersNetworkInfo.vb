@@ -18,11 +18,11 @@ Public Class CFaxSetting
     ''' <param name="objControl"> コントロール</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Shared Function GetControlType(ByVal objControl As System.Windows.Forms.Control) As UserControl.MfpFaxSetting
+    Private Shared Function GetControlType(ByVal objControl As System.Windows.Forms.Control) As MfpFaxSetting
         ' DirectCast does no conversion: any control that is not an MfpFaxSetting throws
         ' InvalidCastException here, and a Nothing argument comes back as Nothing, so the caller's
         ' first member access fails with NullReferenceException instead.
-        Return DirectCast(objControl, UserControl.MfpFaxSetting)
+        Return DirectCast(objControl, MfpFaxSetting)
     End Function
 
 #End Region
@@ -43,7 +43,7 @@ Public Class CFaxSetting
         Dim strData As String = ""
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpFaxSetting = GetControlType(objControl)
+        Dim objCtl As MfpFaxSetting = GetControlType(objControl)
 
         ' Each public method in this class switches on the same thirteen TypeAdminSetting values.
         ' A new fax field needs a case in every one of them, or it silently falls through to the
@@ -103,7 +103,7 @@ Public Class CFaxSetting
         Dim strData As String = ""
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpFaxSetting = GetControlType(objControl)
+        Dim objCtl As MfpFaxSetting = GetControlType(objControl)
 
         ' This is the text form of the same thirteen fields. It pairs with GetDisplayData, and the
         ' two must list the same types so that value and text stay in step.
@@ -159,7 +159,7 @@ Public Class CFaxSetting
                                       ByVal enmType As CConst.TypeAdminSetting) As System.Windows.Forms.Control
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpFaxSetting = GetControlType(objControl)
+        Dim objCtl As MfpFaxSetting = GetControlType(objControl)
 
         ' Returning inside each case skips the objCtl = Nothing line below. That line only runs
         ' when no case matched.
@@ -288,7 +288,7 @@ Public Class CFaxSetting
                                          ByVal enmType As CConst.TypeAdminSetting)
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpFaxSetting = GetControlType(objControl)
+        Dim objCtl As MfpFaxSetting = GetControlType(objControl)
         ' This only ever sets Visible to True. Nothing in this method hides a field, so hiding
         ' must be done before it is called or elsewhere. A type not listed changes nothing.
         Select Case enmType
@@ -357,7 +357,7 @@ Public Class CFaxSetting
                                   ByVal objParameterInfo As CParameterInfo)
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpFaxSetting = GetControlType(objControl)
+        Dim objCtl As MfpFaxSetting = GetControlType(objControl)
 
         ' Each field is set up from its definition item and an input kind, all sharing the same
         ' ToolTip1 and objParameterInfo. GetDefineItem returns Nothing for unlisted types, so a
@@ -366,10 +366,10 @@ Public Class CFaxSetting
             '--------------------------------------------------------------------------------------------------------
             '初期化（InitControl)
             '--------------------------------------------------------------------------------------------------------
-            .ctlFaxID.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlFaxID), UserComponent.PsaInputText.ControlType.Symbol, .ToolTip1, objParameterInfo, False, True)                   'Fax名称（FAXID）
+            .ctlFaxID.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlFaxID), UserComponent.PsaInputText.ControlType.AdminFaxID, .ToolTip1, objParameterInfo, False, True)                   'Fax名称（FAXID）
             ' The name field uses the Zenkaku input kind while the ID field above uses Symbol. The
             ' two parts of the fax name therefore accept different character sets.
-            .ctlFaxIdName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlFaxIdName), UserComponent.PsaInputText.ControlType.Zenkaku, .ToolTip1, objParameterInfo, False, True)            'Fax名称（FAXID名称）
+            .ctlFaxIdName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlFaxIdName), UserComponent.PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)            'Fax名称（FAXID名称）
             ' Selection fields take their choice list from CAdmin. The list must match the values
             ' the stored default can hold, or GetDefaultData can return a value with no matching
             ' entry.
@@ -379,9 +379,9 @@ Public Class CFaxSetting
             .ctlReceiveType.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlReceiveType), CAdmin.GetReceiveTypeItemList, .ToolTip1, objParameterInfo, True)                               '呼出し方法(受信方法）
             ' Receive count, redial count, redial interval and volume all use the Number input
             ' kind. Their ranges come from the definition items passed in.
-            .ctlNumberOfReceive.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNumberOfReceive), UserComponent.PsaInputText.ControlType.Number, .ToolTip1, objParameterInfo, False, True)  '受信回数
-            .ctlNumberOfRedial.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNumberOfRedial), UserComponent.PsaInputText.ControlType.Number, .ToolTip1, objParameterInfo, False, True)      '再ダイヤル回数
-            .ctlIntervalOfRedial.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIntervalOfRedial), UserComponent.PsaInputText.ControlType.Number, .ToolTip1, objParameterInfo, False, True)  '再ダイヤル間隔
+            .ctlNumberOfReceive.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNumberOfReceive), UserComponent.PsaInputText.ControlType.OnlyNumeric, .ToolTip1, objParameterInfo, False, True)  '受信回数
+            .ctlNumberOfRedial.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNumberOfRedial), UserComponent.PsaInputText.ControlType.OnlyNumeric, .ToolTip1, objParameterInfo, False, True)      '再ダイヤル回数
+            .ctlIntervalOfRedial.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIntervalOfRedial), UserComponent.PsaInputText.ControlType.OnlyNumeric, .ToolTip1, objParameterInfo, False, True)  '再ダイヤル間隔
             ' The switch-over control takes no input kind or item list. Its value is the combined
             ' string produced by CreateValueList, as used in GetDefaultData.
             .ctlAutoCircuitChange.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlAutoCircuitChange), .ToolTip1, objParameterInfo, True)                                      '外線自動切替
@@ -390,7 +390,7 @@ Public Class CFaxSetting
             ' therefore not used by this method.
             .ctlAnsweringDevice.InitControl(objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, .ToolTip1, objParameterInfo, True)                                               'FAXモード（留守番電話）
             .ctlSoundEnable.InitControl(objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, .ToolTip1, objParameterInfo, True)                                                   'サウンド音定期設定
-            .ctlSoundVolume.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSoundVolume), UserComponent.PsaInputText.ControlType.Number, .ToolTip1, objParameterInfo, False, True)       'サウンド音定期設定（音量）
+            .ctlSoundVolume.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSoundVolume), UserComponent.PsaInputText.ControlType.OnlyNumeric, .ToolTip1, objParameterInfo, False, True)       'サウンド音定期設定（音量）
 
         End With
 
@@ -474,10 +474,10 @@ Public Class CNetworkInfo
     ''' <param name="objControl"> コントロール</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Shared Function GetControlType(ByVal objControl As System.Windows.Forms.Control) As UserControl.MfpNetworkInfo
+    Private Shared Function GetControlType(ByVal objControl As System.Windows.Forms.Control) As MfpNetworkInfo
         ' This has the same cast rule as the fax class: a control that is not an MfpNetworkInfo
         ' throws InvalidCastException, and Nothing passes through as Nothing.
-        Return DirectCast(objControl, UserControl.MfpNetworkInfo)
+        Return DirectCast(objControl, MfpNetworkInfo)
     End Function
 
 #End Region
@@ -498,7 +498,7 @@ Public Class CNetworkInfo
         Dim strData As String = ""
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpNetworkInfo = GetControlType(objControl)
+        Dim objCtl As MfpNetworkInfo = GetControlType(objControl)
 
         ' No type is handled, so every call returns the empty string after the cast has checked
         ' the control's type.
@@ -531,7 +531,7 @@ Public Class CNetworkInfo
         Dim strData As String = ""
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpNetworkInfo = GetControlType(objControl)
+        Dim objCtl As MfpNetworkInfo = GetControlType(objControl)
 
         ' No type is handled, so every call returns the empty string. Callers cannot tell this
         ' apart from an empty field.
@@ -561,7 +561,7 @@ Public Class CNetworkInfo
                                       ByVal enmType As CConst.TypeAdminSetting) As System.Windows.Forms.Control
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpNetworkInfo = GetControlType(objControl)
+        Dim objCtl As MfpNetworkInfo = GetControlType(objControl)
 
         ' No type is handled, so the method always reaches the Return Nothing below.
         Select Case enmType
@@ -623,7 +623,7 @@ Public Class CNetworkInfo
                                          ByVal enmType As CConst.TypeAdminSetting)
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpNetworkInfo = GetControlType(objControl)
+        Dim objCtl As MfpNetworkInfo = GetControlType(objControl)
         ' No type is handled, so this leaves every field's visibility unchanged.
         Select Case enmType
         End Select
@@ -661,7 +661,7 @@ Public Class CNetworkInfo
                                   ByVal objParameterInfo As CParameterInfo)
 
         'コントロール変換
-        Dim objCtl As UserControl.MfpNetworkInfo = GetControlType(objControl)
+        Dim objCtl As MfpNetworkInfo = GetControlType(objControl)
 
         ' Nothing is initialised here. Apart from the cast, this method leaves the control as it
         ' was.

@@ -14,7 +14,7 @@ Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement
 '''------------------------------------------------------------------------------------
 Namespace GUI.MdiChild.AdminSetting.Network.IPFiltering
 	Partial Public Class MfpRejectionSetting
-		Inherits GUI.MdiChild.AdminSetting.AbstractMfpView
+		Inherits GUI.MdiChild.AbstractMfpView
 
 #Region "Enum"
 #End Region

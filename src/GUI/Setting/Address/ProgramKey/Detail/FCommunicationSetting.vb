@@ -160,10 +160,10 @@ Partial Public Class FCommunicationSetting
         CRadioButton.InitControl(rdoEntryFalse_Acs, ttpScanSetting)
 
         ' E-Mail通知先
-        ctlEmail.InitControl(DefAddress_ProgramKey.SendConfiguration.NotificationMode.EmailMode.ToInfo, PsaInputText.ControlType.MAIL, lblNecessary, ttpScanSetting)
+        ctlEmail.InitControl(DefAddress_ProgramKey.SendConfiguration.NotificationMode.EmailMode.ToInfo, PsaInputText.ControlType.All, lblNecessary, ttpScanSetting)
 
         ' ファイル名
-        ctlFileName.InitControl(DefAddress_ProgramKey.JobCommonConfiguration.JobInfo.JobName, PsaInputText.ControlType.ALLTEXT, lblNecessary, ttpScanSetting)
+        ctlFileName.InitControl(DefAddress_ProgramKey.JobCommonConfiguration.JobInfo.JobName, PsaInputText.ControlType.All, lblNecessary, ttpScanSetting)
 
         ' Eメールタイトル（参照ボタン）
         ctlEmailTitle.InitControl()
@@ -176,7 +176,7 @@ Partial Public Class FCommunicationSetting
         'Ｆコード指定送信
         ctlFCode.InitControl(DefAddress_ProgramKey.FaxConfiguration.FaxSendMode, lblNecessary, ttpScanSetting)
         'Password
-        ctlPasswordSend.InitControl(DefAddress_ProgramKey.FaxConfiguration.FaxSendMode.TxPWD, PsaInputText.ControlType.NUM, lblNecessary, ttpScanSetting)
+        ctlPasswordSend.InitControl(DefAddress_ProgramKey.FaxConfiguration.FaxSendMode.TxPWD, PsaInputText.ControlType.OnlyNumeric, lblNecessary, ttpScanSetting)
         ' 時間設定
         ctlTime.InitControl(DefAddress_ProgramKey.FaxConfiguration.FaxSendMode.Timer, ttpScanSetting)
 

@@ -208,7 +208,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Fax
             ' from GetDefineItem.
             objMultiLineSetting.ctlNumberOfReceive2nd.InitControl( _
                                             GetDefineItem(CConst.TypeAdminSetting.ctlNumberOfReceive2nd) _
-                                            , PsaInputText.ControlType.IT_NUMERIC _
+                                            , PsaInputText.ControlType.OnlyNumeric _
                                             , objMultiLineSetting.ToolTip1 _
                                             , objParameterInfo _
                                             , False _

@@ -192,7 +192,7 @@ Public Class CAppleTalkSetting
         ' #11228:PrinterName表示文字列の変更
         objAppleTalkSetting.ctlAppleTalkPrinterName.InitControl( _
                                                 GetDefineItem(CConst.TypeAdminSetting.ctlAppleTalkPrinterName) _
-                                                , PsaInputText.ControlType.IT_ALPHA _
+                                                , PsaInputText.ControlType.AlphabetAndNumeric _
                                                 , objAppleTalkSetting.ToolTip1 _
                                                 , objParameterInfo _
                                                 , False _
@@ -202,7 +202,7 @@ Public Class CAppleTalkSetting
         ' #11228:Zone表示文字列の変更
         objAppleTalkSetting.ctlAppleTalkZone.InitControl( _
                                                 GetDefineItem(CConst.TypeAdminSetting.ctlAppleTalkZone) _
-                                                , PsaInputText.ControlType.IT_ALPHA _
+                                                , PsaInputText.ControlType.AlphabetAndNumeric _
                                                 , objAppleTalkSetting.ToolTip1 _
                                                 , objParameterInfo _
                                                 , False _

@@ -180,7 +180,7 @@ Public Class CBonjourSetting
         ' #11230:BonjourName表示文字列の変更
         objBonjourSetting.ctlBonjourName.InitControl( _
                                                 GetDefineItem(CConst.TypeAdminSetting.ctlBonjourName) _
-                                                , PsaInputText.ControlType.IT_ALPHA _
+                                                , PsaInputText.ControlType.AlphabetAndNumeric _
                                                 , objBonjourSetting.ToolTip1 _
                                                 , objParameterInfo _
                                                 , False _

@@ -234,9 +234,9 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
             ctlSetting.ctlDnsServerAutoObtain.InitControl(objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, ctlSetting.ToolTip1, objParameterInfo, True)
             ' The server fields use the IP input type, so entries are checked as addresses against
             ' the shared server definition.
-            ctlSetting.ctlDNSServerSetting1.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDNSServerSetting1), GUI.UserComponent.PsaInputText.ControlType.IP, ctlSetting.ToolTip1, objParameterInfo, False, True)
-            ctlSetting.ctlDNSServerSetting2.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDNSServerSetting2), GUI.UserComponent.PsaInputText.ControlType.IP, ctlSetting.ToolTip1, objParameterInfo, False, True)
-            ctlSetting.ctlDNSServerSetting3.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDNSServerSetting3), GUI.UserComponent.PsaInputText.ControlType.IP, ctlSetting.ToolTip1, objParameterInfo, False, True)
+            ctlSetting.ctlDNSServerSetting1.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDNSServerSetting1), GUI.UserComponent.PsaInputText.ControlType.IpAddress, ctlSetting.ToolTip1, objParameterInfo, False, True)
+            ctlSetting.ctlDNSServerSetting2.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDNSServerSetting2), GUI.UserComponent.PsaInputText.ControlType.IpAddress, ctlSetting.ToolTip1, objParameterInfo, False, True)
+            ctlSetting.ctlDNSServerSetting3.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlDNSServerSetting3), GUI.UserComponent.PsaInputText.ControlType.IpAddress, ctlSetting.ToolTip1, objParameterInfo, False, True)
             ctlSetting.ctlDynamicDnsSetting.InitControl(objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, ctlSetting.ToolTip1, objParameterInfo, True)
             ctlSetting = Nothing
         End Sub

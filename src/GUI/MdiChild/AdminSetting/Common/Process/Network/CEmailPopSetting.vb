@@ -344,12 +344,12 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Server/Port No ( Text Box )
 			'-----------------------------------------------------------------------
 			Call objType.ctlMailReceiveServerAddress.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailReceiveServerAddress), _
-								GUI.UserComponent.PsaInputText.ControlType.TextBox_IpV4, _
+								GUI.UserComponent.PsaInputText.ControlType.IpAddress, _
 								objType.ToolTip1, _
 								objParameterInfo, _
 								False, True)
 			Call objType.ctlMailReceivePortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailReceivePortNo), _
-							GUI.UserComponent.PsaInputText.ControlType.TextBox_Port, _
+							GUI.UserComponent.PsaInputText.ControlType.PortNumber, _
 							objType.ToolTip1, _
 							objParameterInfo, _
 							False, True)
@@ -358,7 +358,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' UseSSL/TSL ( CheckBox )
 			'-----------------------------------------------------------------------
 			Call objType.ctlMailReceiveUserSslTsl.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailReceiveSslTslPortNo), _
-								GUI.UserComponent.PsaInputText.ControlType.TextBox_Port, _
+								GUI.UserComponent.PsaInputText.ControlType.PortNumber, _
 								objType.ToolTip1, _
 								objParameterInfo, _
 								objParameterInfo.ManageOnMessage, _

@@ -375,16 +375,16 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
                 ' The server address and sender address are set up alike, with the NotPassWord
                 ' input type.
                 .ctlMailSendServerAddress.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailSendServerAddress), _
-                    PsaInputText.ControlType.NotPassWord, .ToolTip1, objParameterInfo, False, True)
+                    PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
 
                 .ctlMailSendPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailSendPortNo), _
-                    PsaInputText.ControlType.PortNo, .ToolTip1, objParameterInfo, False, True)
+                    PsaInputText.ControlType.PortNumber, .ToolTip1, objParameterInfo, False, True)
 
                 ' The SSL/TLS control is set up from the port-number definition, not UserSslTsl,
                 ' because its text part holds the port. Its checkbox labels come from the Manage
                 ' on/off messages.
                 .ctlMailSendUserSslTsl.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailSendSslTslPortNo), _
-                    PsaInputText.ControlType.PortNo, .ToolTip1, objParameterInfo, _
+                    PsaInputText.ControlType.PortNumber, .ToolTip1, objParameterInfo, _
                     objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, _
                     CResource.GetResource("ColumnName_MailSendSslTslPortNo", "", ""), False, False, True)
 
@@ -396,12 +396,12 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
                 ' The limit size uses the NotZero input type, while the port fields use PortNo.
                 ' Its checkbox labels are the Manage on/off messages, like the SSL/TLS control.
                 .ctlMailSendServerLimit.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailSendServerLimit), _
-                    PsaInputText.ControlType.NotZero, .ToolTip1, objParameterInfo, _
+                    PsaInputText.ControlType.OnlyNumeric, .ToolTip1, objParameterInfo, _
                     objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, _
                     CResource.GetResource("ColumnName_MailSendLimit", "", ""), True, False, True)
 
                 .ctlMailSendFrom.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlMailSendFrom), _
-                    PsaInputText.ControlType.NotPassWord, .ToolTip1, objParameterInfo, False, True)
+                    PsaInputText.ControlType.All, .ToolTip1, objParameterInfo, False, True)
 
                 ' Authentication takes its definition group and type list directly instead of a
                 ' single item from GetDefineItem.

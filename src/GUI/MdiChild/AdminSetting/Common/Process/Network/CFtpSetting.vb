@@ -226,11 +226,11 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
         Public Shared Sub InitControl(ByVal objControl As Control, ByVal objParameterInfo As CParameterInfo)
             Dim objFtpSetting As GUI.MdiChild.AdminSetting.Network.MfpFtpSetting = CFtpSetting.GetControlType(objControl)
 
-            ' Address, port and timeout fields take their limits from GetDefineItem. Text4, Num5
-            ' and Num6 must stay paired with the matching setting.
+            ' Address, port and timeout fields take their limits from GetDefineItem. All,
+            ' PortNumber and OnlyNumeric must stay paired with the matching setting.
             objFtpSetting.ctlProxyServerAddress.InitControl( _
                 CFtpSetting.GetDefineItem(CConst.TypeAdminSetting.ctlProxyServerAddress) _
-                , ControlType.Text4 _
+                , ControlType.All _
                 , objFtpSetting.ToolTip1 _
                 , objParameterInfo _
                 , False _
@@ -239,7 +239,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 
             objFtpSetting.ctlProxyPortNo.InitControl( _
                 CFtpSetting.GetDefineItem(CConst.TypeAdminSetting.ctlProxyPortNo) _
-                , ControlType.Num5 _
+                , ControlType.PortNumber _
                 , objFtpSetting.ToolTip1 _
                 , objParameterInfo _
                 , False _
@@ -259,7 +259,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 
             objFtpSetting.ctlFtpPortNo.InitControl( _
                 CFtpSetting.GetDefineItem(CConst.TypeAdminSetting.ctlFtpPortNo) _
-                , ControlType.Num5 _
+                , ControlType.PortNumber _
                 , objFtpSetting.ToolTip1 _
                 , objParameterInfo _
                 , False _
@@ -268,7 +268,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 
             objFtpSetting.ctlFtpTimeOut.InitControl( _
                 CFtpSetting.GetDefineItem(CConst.TypeAdminSetting.ctlFtpTimeOut) _
-                , ControlType.Num6 _
+                , ControlType.OnlyNumeric _
                 , objFtpSetting.ToolTip1 _
                 , objParameterInfo _
                 , False _

@@ -403,9 +403,9 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 												ByVal objParameterInfo As CParameterInfo)
 
 			' The eight on/off items share OnMessage, OffMessage and the panel's ToolTip1. Text
-			' and URI items get their definition from GetDefineItem. Text items use
-			' ControlType.Type1 with False as the fifth argument, and URI items use
-			' ControlType.URI with True. The authentication item is passed its definition and type
+			' and URI items get their definition from GetDefineItem. Both use
+			' ControlType.All; text items pass False as the fifth argument and URI items pass
+			' True. The authentication item is passed its definition and type
 			' list directly, because GetDefineItem has no case for it.
 			Dim ctlIppSetting As MfpIppSetting = GetControlType(objControl)
 
@@ -468,7 +468,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer Name
 			ctlIppSetting.ctlIppPrinterName.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterName), _
-				UserComponent.PsaInputText.ControlType.Type1, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				False, _
@@ -476,7 +476,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Location
 			ctlIppSetting.ctlIppLocation.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppLocation), _
-				UserComponent.PsaInputText.ControlType.Type1, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				False, _
@@ -484,7 +484,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Information
 			ctlIppSetting.ctlIppInfo.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppInfo), _
-				UserComponent.PsaInputText.ControlType.Type1, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				False, _
@@ -492,7 +492,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 1
 			ctlIppSetting.ctlIppPrinterUri1.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri1), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -500,7 +500,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 2
 			ctlIppSetting.ctlIppPrinterUri2.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri2), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -508,7 +508,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 3
 			ctlIppSetting.ctlIppPrinterUri3.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri3), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -516,7 +516,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 4
 			ctlIppSetting.ctlIppPrinterUri4.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri4), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -524,7 +524,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 5
 			ctlIppSetting.ctlIppPrinterUri5.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri5), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -532,7 +532,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 6
 			ctlIppSetting.ctlIppPrinterUri6.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri6), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -540,7 +540,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 7
 			ctlIppSetting.ctlIppPrinterUri7.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri7), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _
@@ -548,7 +548,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 			' Printer URI 8
 			ctlIppSetting.ctlIppPrinterUri8.InitControl( _
 				GetDefineItem(CConst.TypeAdminSetting.ctlIppPrinterUri8), _
-				UserComponent.PsaInputText.ControlType.URI, _
+				UserComponent.PsaInputText.ControlType.All, _
 				ctlIppSetting.ToolTip1, _
 				objParameterInfo, _
 				True, _

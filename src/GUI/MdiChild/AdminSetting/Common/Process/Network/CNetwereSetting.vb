@@ -288,7 +288,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
             ctlControl.ctlPServerQueueScanRate. _
                    InitControl( _
                    GetDefineItem(CConst.TypeAdminSetting.ctlPServerQueueScanRate), _
-                   UserComponent.PsaInputText.ControlType.NumberZeroLimitSix, _
+                   UserComponent.PsaInputText.ControlType.OnlyNumeric, _
                    ctlControl.ToolTip1, objParameterInfo, False, True)
             'pServerモード
             ctlControl.ctlPServerMode. _
@@ -300,32 +300,32 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
             ctlControl.ctlPServerFileServer. _
                     InitControl( _
                     GetDefineItem(CConst.TypeAdminSetting.ctlPServerFileServer), _
-                    UserComponent.PsaInputText.ControlType.String, _
+                    UserComponent.PsaInputText.ControlType.All, _
                     ctlControl.ToolTip1, objParameterInfo, _
                     False, True)
             'NDS/DSコンテキスト
             ctlControl.ctlPServerNdsContext. _
                     InitControl( _
                     GetDefineItem(CConst.TypeAdminSetting.ctlPServerNdsContext), _
-                    UserComponent.PsaInputText.ControlType.String, _
+                    UserComponent.PsaInputText.ControlType.All, _
                     ctlControl.ToolTip1, objParameterInfo, False, True)
             'NDS/DSツリー
             ctlControl.ctlPServerNdsTree. _
                     InitControl( _
                     GetDefineItem(CConst.TypeAdminSetting.ctlPServerNdsTree), _
-                    UserComponent.PsaInputText.ControlType.String, _
+                    UserComponent.PsaInputText.ControlType.All, _
                     ctlControl.ToolTip1, objParameterInfo, False, True)
             'NPrinter名
             ctlControl.ctlNPrinterPrinterName. _
                     InitControl( _
                     GetDefineItem(CConst.TypeAdminSetting.ctlNPrinterPrinterName), _
-                    UserComponent.PsaInputText.ControlType.String, _
+                    UserComponent.PsaInputText.ControlType.All, _
                     ctlControl.ToolTip1, objParameterInfo, False, True)
             'NPrinter番号
             ctlControl.ctlNPrinterPrinterNo. _
                     InitControl( _
                     GetDefineItem(CConst.TypeAdminSetting.ctlNPrinterPrinterNo), _
-                    UserComponent.PsaInputText.ControlType.NumberUnlimit, _
+                    UserComponent.PsaInputText.ControlType.OnlyNumeric, _
                     ctlControl.ToolTip1, objParameterInfo, objParameterInfo.MsgFuncAUTO, True)
             ctlControl = Nothing
         End Sub

@@ -434,7 +434,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 
                 ' Snmp udp port no
                 .ctlSnmpUdpPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSnmpUdpPortNo), _
-                                                UserComponent.PsaInputText.ControlType.NUMBER_1, _
+                                                UserComponent.PsaInputText.ControlType.PortNumber, _
                                                 .ToolTip1, _
                                                 objParameterInfo, _
                                                 False, _
@@ -450,28 +450,28 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
 
                 ' Snmp read community name
                 .ctlSnmpReadCommunityName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSnmpReadCommunityName), _
-                                                UserComponent.PsaInputText.ControlType.ALPHANUMERIC_1, _
+                                                UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                                                 .ToolTip1, _
                                                 objParameterInfo, _
                                                 False, _
                                                 True)
                 ' Snmp write community name
                 .ctlSnmpWriteCommunityName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSnmpWriteCommunityName), _
-                                                UserComponent.PsaInputText.ControlType.ALPHANUMERIC_1, _
+                                                UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                                                 .ToolTip1, _
                                                 objParameterInfo, _
                                                 False, _
                                                 True)
                 ' Snmp context name
                 .ctlSnmpContextName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSnmpContextName), _
-                                                UserComponent.PsaInputText.ControlType.ALPHANUMERIC_1, _
+                                                UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                                                 .ToolTip1, _
                                                 objParameterInfo, _
                                                 False, _
                                                 True)
                 ' Snmp discovery user check/text
                 .ctlSnmpDiscoveryUser.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSnmpDiscoveryUserName), _
-                                                  UserComponent.PsaInputText.ControlType.ALPHANUMERIC_1, _
+                                                  UserComponent.PsaInputText.ControlType.AlphabetAndNumeric, _
                                                   .ToolTip1, _
                                                   objParameterInfo, _
                                                   objParameterInfo.OnMessage, _

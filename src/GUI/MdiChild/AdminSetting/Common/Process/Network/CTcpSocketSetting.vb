@@ -206,18 +206,18 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
                 ' The enable switch takes only on/off messages and no definition item.
                 .ctlTcpSocketEnable.InitControl(objParameterInfo.OnMessage, objParameterInfo.OffMessage, .ToolTip1, objParameterInfo, True)
                 .ctlTcpSocketPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketPortNo), _
-                                                     Gui.UserComponent.PsaInputText.ControlType.Number, _
+                                                     Gui.UserComponent.PsaInputText.ControlType.PortNumber, _
                                                      .ToolTip1, objParameterInfo, False, True)
                 .ctlTcpSocketUserSslTsl.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketSslPortNo), objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, objParameterInfo, True, True)
                 .ctlTcpSocketSslPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketSslPortNo), _
-                                                     Gui.UserComponent.PsaInputText.ControlType.General, _
+                                                     Gui.UserComponent.PsaInputText.ControlType.PortNumber, _
                                                      .ToolTip1, objParameterInfo, True, True)
                 ' The ASCII mode control is given the AsciiModePortNo definition and a port column
                 ' caption, because it also edits the port number.
                 .ctlTcpSocketAsciiMode.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketAsciiModePortNo), _
-                                                     Gui.UserComponent.PsaInputText.ControlType.Number, _
+                                                     Gui.UserComponent.PsaInputText.ControlType.PortNumber, _
                                                      .ToolTip1, objParameterInfo, objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, _
-                                                     CResource.GetResource("ColumnName_AsciiModePortNo", "", ""), True, False, True)
+                                                     Library.CResource.GetResource("ColumnName_AsciiModePortNo", "", ""), True, False, True)
             End With
 
             ctl = Nothing

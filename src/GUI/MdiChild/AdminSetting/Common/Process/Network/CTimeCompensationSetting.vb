@@ -174,13 +174,13 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
                 ' The enable switch is set up from on/off messages alone and takes no definition
                 ' item.
                 .ctlNtpEnable.InitControl(objParameterInfo.OnMessage, objParameterInfo.OffMessage, .ToolTip1, objParameterInfo, True)
-                ' The server address uses the IPAddressFQDN input type, while the port below uses
-                ' Number.
+                ' The server address uses the IpAddress input type, while the port below uses
+                ' PortNumber.
                 .ctlNtpServerAddress.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNtpServerAddress), _
-                                                     Gui.UserComponent.PsaInputText.ControlType.IPAddressFQDN, _
+                                                     Gui.UserComponent.PsaInputText.ControlType.IpAddress, _
                                                      .ToolTip1, objParameterInfo, False, True)
                 .ctlNtpPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNtpPortNo), _
-                                                     Gui.UserComponent.PsaInputText.ControlType.Number, _
+                                                     Gui.UserComponent.PsaInputText.ControlType.PortNumber, _
                                                      .ToolTip1, objParameterInfo, False, True)
             End With
 

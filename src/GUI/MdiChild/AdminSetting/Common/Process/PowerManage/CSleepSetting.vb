@@ -162,10 +162,10 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.PowerManage
             ' GetDefineItem, which reads Define.Validater's power settings.
             objCtlType.ctlSavePowerKey.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSavePowerKey), _
                                                     Utility.CAdmin.GetPowerSaveKeyItemList(), objCtlType.ToolTip1, objParameterInfo, True)
-            objCtlType.ctlLowPowerValue.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlLowPowerValue), GUI.UserComponent.PsaInputText.ControlType.psaInputTextAllNumeric, objCtlType.ToolTip1, objParameterInfo, False, True)
+            objCtlType.ctlLowPowerValue.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlLowPowerValue), GUI.UserComponent.PsaInputText.ControlType.OnlyNumeric, objCtlType.ToolTip1, objParameterInfo, False, True)
             ' Sleep mode alone also receives the on and off messages, matching the enable flag it
             ' carries alongside its value.
-            objCtlType.ctlSleepMode.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSleepMode), GUI.UserComponent.PsaInputText.ControlType.psaInputTextAllNumeric, objCtlType.ToolTip1, objParameterInfo, objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, "", False, False, True)
+            objCtlType.ctlSleepMode.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSleepMode), GUI.UserComponent.PsaInputText.ControlType.OnlyNumeric, objCtlType.ToolTip1, objParameterInfo, objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, "", False, False, True)
             objCtlType = Nothing
         End Sub
 

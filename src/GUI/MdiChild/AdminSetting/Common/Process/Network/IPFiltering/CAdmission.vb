@@ -204,19 +204,19 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network.IPFiltering
                 ' definitions. The ranges differ only in which control receives them.
                 .ctlIPFilteringAdmissionRange1.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange1) _
                                                        , GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange1, False) _
-                                                       , PsaInputText.ControlType.cttIPAddress, .ToolTip1, objParameterInfo, True)
+                                                       , PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
                 .ctlIPFilteringAdmissionRange2.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange2) _
                                                       , GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange2, False) _
-                                                      , PsaInputText.ControlType.cttIPAddress, .ToolTip1, objParameterInfo, True)
+                                                      , PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
                 .ctlIPFilteringAdmissionRange3.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange3) _
                                                        , GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange3, False) _
-                                                       , PsaInputText.ControlType.cttIPAddress, .ToolTip1, objParameterInfo, True)
+                                                       , PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
                 .ctlIPFilteringAdmissionRange4.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange4) _
                                                        , GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange4, False) _
-                                                       , PsaInputText.ControlType.cttIPAddress, .ToolTip1, objParameterInfo, True)
+                                                       , PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
                 .ctlIPFilteringAdmissionRange5.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange5) _
                                                        , GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringAdmissionRange5, False) _
-                                                       , PsaInputText.ControlType.cttIPAddress, .ToolTip1, objParameterInfo, True)
+                                                       , PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
             End With
             objMfpAdmissionSetting = Nothing
         End Sub

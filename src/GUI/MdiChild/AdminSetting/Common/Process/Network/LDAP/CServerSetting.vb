@@ -2,6 +2,7 @@ Imports DRADEVIO.bt.psa.v2.DataObject
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.Network.LDAP
+Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.Common.CConst
 
 Namespace GUI.MdiChild.AdminSetting.Common.Process.Network.LDAP
 
@@ -325,20 +326,20 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network.LDAP
             Dim objLdapSetting As MfpServerSetting = GetControlType(objControl)
 
             ' サーバ表示名
-            objLdapSetting.ctlLdapServerName.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapServerName), UserComponent.PsaInputText.ControlType.Text, objLdapSetting.ToolTip1, objParameterInfo, False, True)
+            objLdapSetting.ctlLdapServerName.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapServerName), UserComponent.PsaInputText.ControlType.All, objLdapSetting.ToolTip1, objParameterInfo, False, True)
             ' アドレス
-            objLdapSetting.ctlLdapServerAddress.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapServerAddress), UserComponent.PsaInputText.ControlType.Text, objLdapSetting.ToolTip1, objParameterInfo, False, True)
+            objLdapSetting.ctlLdapServerAddress.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapServerAddress), UserComponent.PsaInputText.ControlType.All, objLdapSetting.ToolTip1, objParameterInfo, False, True)
             ' ポート番号
-            objLdapSetting.ctlLdapPortNo.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapPortNo), UserComponent.PsaInputText.ControlType.Number, objLdapSetting.ToolTip1, objParameterInfo, False, True)
+            objLdapSetting.ctlLdapPortNo.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapPortNo), UserComponent.PsaInputText.ControlType.PortNumber, objLdapSetting.ToolTip1, objParameterInfo, False, True)
 
             'SSLを使用する
-            objLdapSetting.ctlLdapSslOn.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapSslPortNo), UserComponent.PsaInputText.ControlType.Number, objLdapSetting.ToolTip1, objParameterInfo, objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, Library.CResource.GetResource("ColumnName_LdapPortNo", "", ""), False, False, True)
+            objLdapSetting.ctlLdapSslOn.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapSslPortNo), UserComponent.PsaInputText.ControlType.PortNumber, objLdapSetting.ToolTip1, objParameterInfo, objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, Library.CResource.GetResource("ColumnName_LdapPortNo", "", ""), False, False, True)
 
             ' サーチベース
-            objLdapSetting.ctlLdapSearchBase.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapSearchBase), UserComponent.PsaInputText.ControlType.Text, objLdapSetting.ToolTip1, objParameterInfo, False, True)
+            objLdapSetting.ctlLdapSearchBase.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapSearchBase), UserComponent.PsaInputText.ControlType.All, objLdapSetting.ToolTip1, objParameterInfo, False, True)
             ' 最大検索件数
 
-            objLdapSetting.ctlLdapMaxResult.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapMaxResult), UserComponent.PsaInputText.ControlType.NumberOnly, objLdapSetting.ToolTip1, objParameterInfo, False, True)
+            objLdapSetting.ctlLdapMaxResult.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapMaxResult), UserComponent.PsaInputText.ControlType.OnlyNumeric, objLdapSetting.ToolTip1, objParameterInfo, False, True)
             ' 認証設定
             objLdapSetting.ctlLdapAuthSetting.InitControl(Define.Validater.DefDeviceInfoDetail_Ldap.ServerList.Server, Utility.CAdmin.GetLdapAuthMethodItemList, objParameterInfo, objLdapSetting.ToolTip1, True)
             'Authentication Server認証方式
@@ -346,7 +347,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network.LDAP
             ' リファラル
             objLdapSetting.ctlLdapReferral.InitControl(objParameterInfo.MsgFuncON, objParameterInfo.MsgFuncOFF, objLdapSetting.ToolTip1, objParameterInfo, True)
             ' タイムアウト
-            objLdapSetting.ctlLdapTimeOut.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapTimeOut), UserComponent.PsaInputText.ControlType.NumberOnly, objLdapSetting.ToolTip1, objParameterInfo, False, True)
+            objLdapSetting.ctlLdapTimeOut.InitControl(GetDefineItem(TypeAdminSetting.ctlLdapTimeOut), UserComponent.PsaInputText.ControlType.OnlyNumeric, objLdapSetting.ToolTip1, objParameterInfo, False, True)
 
             objLdapSetting = Nothing
 
