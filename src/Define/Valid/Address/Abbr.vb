@@ -1,5 +1,4 @@
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.Address
 ''' <summary>

@@ -1,7 +1,6 @@
 Option Strict On
 
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
-Imports ValidateAction = DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
 
 Namespace Define.Valid.Check
     ''' <summary>

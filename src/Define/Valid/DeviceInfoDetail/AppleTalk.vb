@@ -1,5 +1,4 @@
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
-Imports ValidateAction = DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
 
 Namespace Define.Valid.DeviceInfoDetail
     ''' <summary>

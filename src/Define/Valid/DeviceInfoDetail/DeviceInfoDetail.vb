@@ -2,7 +2,6 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Constant
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Valid.Check
 Imports DRADEVIO.bt.psa.v2.DataObject
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.DeviceInfoDetail
 

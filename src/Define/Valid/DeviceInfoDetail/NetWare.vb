@@ -1,7 +1,6 @@
 Option Strict On
 
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Valid.Check.CommonCheck
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.DeviceInfoDetail
 

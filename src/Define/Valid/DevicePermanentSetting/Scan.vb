@@ -2,7 +2,6 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Constant
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Permanent.Parameter
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Permanent
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.DevicePermanentSetting
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.DevicePermanentSetting
 ''' <summary>

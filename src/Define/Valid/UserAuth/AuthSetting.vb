@@ -2,7 +2,6 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Valid.Check.CommonCheck
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.UserAuth.Parameter
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Constant.Fixed
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.UserAuth
 ''' <summary>

@@ -5,7 +5,6 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Constant
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects.Auth
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Valid.Check
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Validater
 
 Namespace Define.Valid.UserAuth
 

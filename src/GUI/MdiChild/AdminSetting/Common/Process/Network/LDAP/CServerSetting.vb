@@ -2,7 +2,6 @@ Imports DRADEVIO.bt.psa.v2.DataObject
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define.Objects
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.Network.LDAP
-Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.MdiChild.AdminSetting.Common.CConst
 
 Namespace GUI.MdiChild.AdminSetting.Common.Process.Network.LDAP
 
