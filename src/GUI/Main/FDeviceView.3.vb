@@ -304,6 +304,7 @@ Partial Public Class FDeviceView
         Dim objGrandChildNode As TreeNode
         Dim objGreatGrandChildNode As TreeNode
         objChildNode = AddNode(AdminRootNode, 15, 39)
+        objChildNode = AddNode(AdminRootNode, 16, 6)
 
         'Fax含有モデルのみ搭載
         If m_DeviceInfo.DeviceData.DeviceAdminSetting.DeviceDetailInfo.SupportFunction.IsSupportFax = True Then
@@ -329,6 +330,7 @@ Partial Public Class FDeviceView
             objGrandChildNode = AddNode(objChildNode, 30, 19)
             objGrandChildNode = AddNode(objChildNode, 31, 20)
             objGrandChildNode = AddNode(objChildNode, 32, 21)
+            objGrandChildNode = AddNode(objChildNode, 33, 22)
             objGrandChildNode = AddNode(objChildNode, 34, 23)
 
             ' ADSとパスワード変更ソフトを除く
