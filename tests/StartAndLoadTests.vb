@@ -1,4 +1,6 @@
-' Jobs 1, 2, 3 and 10: start the plug-in as the host does, load from and write to the (simulated) device, close.
+' Jobs 1-3 and 10: start the plug-in as the host does, load from and write to the (simulated) device
+' through the window's own handlers, close with the unsaved-changes question; load and write errors.
+Imports System.Reflection
 Imports DRADEVIO.bt.psda.Core.DataContainer.BeanDefine
 Imports DRADEVIO.bt.psda.pluginAction.PluginImpl
 Imports DRADEVIO.bt.psa.v2.DataObject
@@ -6,24 +8,26 @@ Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Main
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.MainControl
+Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement
 Imports DRADEVIO.bt.psa.v2.SdkLib.ComSequence.CSdkSequence
 
 Public Class StartAndLoadTests
 
-    <Fact>
-    Public Sub Start_LoadsDeviceIntoWindow_AndCloseReleasesLockAndExits()
-        Using env As New TestEnv()
-            Dim info = env.Info()
-            Dim plugin As New CGsLpPh20Plugin(info, env.DataFolder)
-            Dim action As pluginAction = plugin.CreatePluginAction()
-            Assert.NotNull(action)
-            Dim accessEnds As New List(Of Object)
-            Dim locks As New List(Of Boolean)
-            Dim exited As Boolean = False
-            AddHandler action.OnAccess, Sub(s, e) If e.IsEnd Then accessEnds.Add(e.AccessInfo.GetValueAsString("Status"))
-            AddHandler action.OnDeviceInfoEditLock, Sub(s, e) locks.Add(e.IsRelease)
-            AddHandler action.OnExit, Sub(s, e) exited = True
+    ''' <summary>The device window as the host opens it, with the events it reports.</summary>
+    Private Class Window
+        Public Plugin As CGsLpPh20Plugin
+        Public View As Form
+        Public ReadOnly AccessEnds As New List(Of String)
+        Public ReadOnly Locks As New List(Of Boolean)
+        Public Exited As Boolean
 
+        Public Sub New(env As TestEnv, info As CDeviceManagementInfo)
+            Plugin = New CGsLpPh20Plugin(info, env.DataFolder)
+            Dim action As pluginAction = Plugin.CreatePluginAction()
+            Assert.NotNull(action)
+            AddHandler action.OnAccess, Sub(s, e) If e.IsEnd Then AccessEnds.Add(e.AccessInfo.GetValueAsString("Status"))
+            AddHandler action.OnDeviceInfoEditLock, Sub(s, e) Locks.Add(e.IsRelease)
+            AddHandler action.OnExit, Sub(s, e) Exited = True
             Dim device As New Bean()
             device.SetValue("Key", info.HostAddress)
             device.SetValue("RegistrationName", info.RegisterName)
@@ -32,27 +36,113 @@ Public Class StartAndLoadTests
             appContext.SetValue("pluginid", "GsLpPh20Plugin")
             action.SetTargetDevice(device)
             Assert.True(action.Init(appContext, New Bean()))
-            Dim view = DirectCast(action, Form)
-            view.Show()
+            View = DirectCast(action, Form)
+            View.Show()
             Assert.True(action.Execute(Nothing))
+            Assert.True(TestEnv.PumpUntil(Function() AccessEnds.Count = 1, 90), "the first load did not end")
+        End Sub
+
+        Public Function Find(Of T As Control)(name As String) As T
+            Return DirectCast(View.Controls.Find(name, True).Single(), T)
+        End Function
+
+        Public Function FindMenu(name As String) As ToolStripItem
+            Dim all As Func(Of ToolStripItemCollection, IEnumerable(Of ToolStripItem)) = Function(items) items.Cast(Of ToolStripItem)().SelectMany(Function(i) {i}.Concat(If(TypeOf i Is ToolStripMenuItem, all(DirectCast(i, ToolStripMenuItem).DropDownItems), {})))
+            Return all(Find(Of MenuStrip)("mnuMain").Items).Single(Function(i) i.Name = name)
+        End Function
+
+        ''' <summary>The settings the window works on (what its views show and edit).</summary>
+        Public ReadOnly Property Device As CDevice
+            Get
+                Return DirectCast(GetType(FDeviceView).GetField("m_DeviceInfo", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(View), CDevice)
+            End Get
+        End Property
+    End Class
+
+    Private Shared Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
+    End Function
+
+    <Fact>
+    Public Sub Start_LoadsDeviceIntoWindow_CloseReleasesLockAndExits()
+        Using env As New TestEnv()
+            Dim w As New Window(env, env.Info())
             Try
-                Assert.True(TestEnv.PumpUntil(Function() accessEnds.Count > 0, 90), "the first load did not end")
-                Assert.Equal("0", accessEnds(0))
-                Assert.Equal({False}, locks)
-                Dim tree = DirectCast(view.Controls.Find("treFunc", True).Single(), TreeView)
-                Assert.True(tree.Nodes.Count >= 3, "the function tree is empty")
-                Assert.False(view.IsDisposed)
+                Assert.Equal({"0"}, w.AccessEnds)
+                Assert.Equal({False}, w.Locks)
+                Assert.Equal(2000, w.Device.DeviceData.Address.AbbrCollection.Count)
+                Assert.True(w.Find(Of TreeView)("treFunc").Nodes.Count >= 3, "the function tree is empty")
             Finally
-                view.Close()
+                w.View.Close()
             End Try
-            Assert.True(TestEnv.PumpUntil(Function() exited, 10), "no exit event")
-            Assert.Equal({False, True}, locks)
-            Assert.Null(plugin.PluginAction)
+            Assert.True(TestEnv.PumpUntil(Function() w.Exited, 10), "no exit event")
+            Assert.Equal({False, True}, w.Locks)
+            Assert.Null(w.Plugin.PluginAction)
         End Using
     End Sub
 
     <Fact>
-    Public Sub Load_WithWrongAdminPassword_ShowsLoadErrorAndGivesNothing()
+    Public Sub WindowWrite_OnlyAfterEdit_WritesConfirmedClear_ReloadReadsDevice_CloseAsksForUnsaved()
+        Using env As New TestEnv()
+            Dim info = env.Info()
+            Dim plugin = env.Plugin(info)
+            Using seedView As New FDeviceView(plugin)
+                Dim seed = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, seedView).LoadDeviceSetting()
+                seed.DeviceData.Address.AbbrCollection(0).Name = "Sales"
+                seed.DeviceData.Address.AbbrCollection(0).EditFlag = CEnumDefine.EEditFlag.Add
+                Assert.NotNull(New CMfpWriteControl(info, seed, plugin.LogFolderPath, plugin.DataFolderPath, plugin.CryptoKey, False, seedView).WriteDeviceSetting(True))
+            End Using
+            Dim w As New Window(env, env.Info())
+            Using watcher As New DialogWatcher(DialogResult.Yes)
+                Try
+                    Assert.Equal("Sales", w.Device.DeviceData.Address.AbbrCollection(0).Name)
+                    Dim write = w.Find(Of Button)("btnWrite_AcsD")
+                    Assert.False(write.Enabled, "nothing edited yet")
+
+                    ' Edit > clear address settings, on the speed dial view, answered Yes.
+                    Dim tree = w.Find(Of TreeView)("treFunc")
+                    tree.SelectedNode = AllNodes(tree.Nodes).First(Function(n) n.Tag.Equals(CGsLpPh20PluginTypes.FunctionTreeNodeType.AddressSpeedDialType))
+                    Application.DoEvents()
+                    w.FindMenu("mnuAddressSettingClear").PerformClick()
+                    Assert.Equal({Library.CResource.GetResource("Message_DeleteAllAddress")}, watcher.Texts)
+                    Assert.Equal("", w.Device.DeviceData.Address.AbbrCollection(0).Name)
+                    Assert.True(write.Enabled)
+
+                    ' Write, confirmed in FWriteConfirm.
+                    watcher.Answer = DialogResult.OK
+                    write.PerformClick()
+                    Assert.True(TestEnv.PumpUntil(Function() w.AccessEnds.Count = 2, 90), "the write did not end")
+                    Assert.Contains("FWriteConfirm", watcher.Texts)
+                    Assert.Equal("0", w.AccessEnds(1))
+
+                    ' Load (confirmed in FLoadConfirm) shows what the device now holds, not the working copy.
+                    w.Device.DeviceData.Address.AbbrCollection(0).Name = "not written"
+                    w.Find(Of Button)("btnLoad_AcsD").PerformClick()
+                    Assert.True(TestEnv.PumpUntil(Function() w.AccessEnds.Count = 3, 90), "the load did not end")
+                    Assert.Equal("0", w.AccessEnds(2))
+                    Assert.Equal("", w.Device.DeviceData.Address.AbbrCollection(0).Name)
+
+                    ' Closing with an unsaved edit asks first: No keeps the window open.
+                    With w.Device.DeviceData.Address.AbbrCollection(1)
+                        .Name = "Unsaved"
+                        .EditFlag = CEnumDefine.EEditFlag.Add
+                    End With
+                    watcher.Answer = DialogResult.No
+                    Dim asked = watcher.Texts.Count
+                    w.View.Close()
+                    Assert.Equal(asked + 1, watcher.Texts.Count)
+                    Assert.False(w.View.IsDisposed OrElse w.Exited)
+                Finally
+                    watcher.Answer = DialogResult.Yes
+                    w.View.Close()
+                End Try
+                Assert.True(TestEnv.PumpUntil(Function() w.Exited, 10), "no exit event")
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Load_WithWrongAdminPasswordOrUnreachableHost_ShowsLoadErrorAndGivesNothing()
         Using env As New TestEnv()
             env.SetDevicePassword("secret")
             Dim info = env.Info(password:="wrong")
@@ -63,19 +153,17 @@ Public Class StartAndLoadTests
                 Assert.Equal(ESDKLIBERROR.ComSequencLoginError, control.LastError)
                 Assert.Equal({Library.CResource.GetResource("Message_LoadError", "", "")}, watcher.Texts)
 
-                ' The right password loads the device's settings, the working copies apart from the loaded one.
-                info.AdminInfo.Password = "secret"
-                Dim device As CDevice = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, view).LoadDeviceSetting()
-                Assert.NotNull(device)
-                Assert.Equal(2000, device.DeviceData.Address.AbbrCollection.Count)
-                Assert.NotSame(device.DeviceData, device.DeviceDataB02)
-                Assert.Equal(1, watcher.Texts.Count)
+                info.HostAddress = "printer.invalid"
+                control = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, view)
+                Assert.Null(control.LoadDeviceSetting())
+                Assert.Equal(ESDKLIBERROR.ComSequencConnectError, control.LastError)
+                Assert.Equal(2, watcher.Texts.Count)
             End Using
         End Using
     End Sub
 
     <Fact>
-    Public Sub Write_StoresEditedEntryOnDevice_AndNextLoadReadsIt()
+    Public Sub Write_ToDeviceWhosePasswordChanged_IsRefused_AndDeviceKeepsItsSettings()
         Using env As New TestEnv()
             Dim info = env.Info()
             Dim plugin = env.Plugin(info)
@@ -85,21 +173,16 @@ Public Class StartAndLoadTests
                     .Name = "Sales"
                     .EditFlag = CEnumDefine.EEditFlag.Add
                 End With
-                Dim ok As Boolean
-                Dim written = New CMfpWriteControl(info, device, plugin.LogFolderPath, plugin.DataFolderPath, plugin.CryptoKey, False, view).WriteDeviceSetting(ok)
-                Assert.True(ok)
-                Assert.Equal("Sales", written.DeviceData.Address.AbbrCollection(4).Name)
-
-                Dim reloaded = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, view).LoadDeviceSetting()
-                Assert.Equal("Sales", reloaded.DeviceData.Address.AbbrCollection(4).Name)
-                Assert.Equal("", reloaded.DeviceData.Address.AbbrCollection(5).Name)
-
-                ' A device that changed its password refuses the next write.
                 env.SetDevicePassword("changed")
-                Dim failing As New CMfpWriteControl(info, reloaded, plugin.LogFolderPath, plugin.DataFolderPath, plugin.CryptoKey, False, view)
+                Dim ok As Boolean
+                Dim failing As New CMfpWriteControl(info, device, plugin.LogFolderPath, plugin.DataFolderPath, plugin.CryptoKey, False, view)
                 Assert.Null(failing.WriteDeviceSetting(ok))
                 Assert.False(ok)
                 Assert.Equal(ESDKLIBERROR.ComSequencLoginError, failing.LastError)
+
+                info.AdminInfo.Password = "changed"
+                Dim reloaded = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, view).LoadDeviceSetting()
+                Assert.Equal("", reloaded.DeviceData.Address.AbbrCollection(4).Name)
             End Using
         End Using
     End Sub

@@ -44,6 +44,13 @@ Friend Class TestEnv
         Return result
     End Function
 
+    ''' <summary>Reads every setting definition, as the device view does after the first load.</summary>
+    Public Shared Sub InitDefinitions()
+        For Each init In GetType(Define.Validater).GetMethods().Where(Function(m) m.Name.StartsWith("Init") AndAlso m.GetParameters().Length = 0)
+            init.Invoke(Nothing, Nothing)
+        Next
+    End Sub
+
     Public Sub SetDevicePassword(password As String)
         Dim folder As String = Path.Combine(Root, "devices", "127.0.0.1")
         Directory.CreateDirectory(folder)
@@ -68,26 +75,54 @@ Friend Class TestEnv
     End Sub
 End Class
 
-''' <summary>Answers every modal dialog the plug-in opens on this thread and keeps its text.</summary>
+''' <summary>Answers every modal dialog the plug-in opens on this thread and keeps its text: a file dialog gets
+''' FileName, the key dialog gets Key, any other dialog (message boxes) is closed with the given answer.</summary>
 Friend Class DialogWatcher
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
-    Private ReadOnly m_Answer As DialogResult
+    Public Property FileName As String
+    Public Property Key As String
+    ''' <summary>Called on every tick for an open wizard (a modal form that stays open over several steps).</summary>
+    Public Property Wizard As Action(Of Form)
+    Public Property Answer As DialogResult
+    Private ReadOnly m_Handled As New HashSet(Of Form)
     Private WithEvents m_Timer As New Timer With {.Interval = 50}
 
     Public Sub New(Optional answer As DialogResult = DialogResult.OK)
-        m_Answer = answer
+        Me.Answer = answer
         m_Timer.Start()
     End Sub
 
+    Private Shared Function Field(target As Object, name As String) As Object
+        Return target.GetType().BaseType.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(target)
+    End Function
+
     Private Sub Tick(sender As Object, e As EventArgs) Handles m_Timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal Then Continue For
-            ' A message box keeps its text in a field of its own form.
-            Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Texts.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
-            f.DialogResult = m_Answer
+            If Wizard IsNot Nothing AndAlso f.GetType().Name = "FWizardMain" Then
+                ' Its steps are driven only while no message box of its own is open.
+                If f.Visible AndAlso Not Application.OpenForms.Cast(Of Form)().Any(Function(o) o IsNot f AndAlso o.Modal AndAlso o.Visible) Then Wizard.Invoke(f)
+                Continue For
+            End If
+            If Not f.Modal OrElse Not f.Visible OrElse Not m_Handled.Add(f) Then Continue For
+            Texts.Add(f.GetType().Name)
+            If f.GetType().Name = "DialogForm" Then
+                ' Mono's file dialog form: type the name and press Save/Open as a user does.
+                Dim dialog = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                DirectCast(Field(dialog, "fileNameComboBox"), ComboBox).Text = FileName
+                DirectCast(Field(dialog, "openSaveButton"), Button).PerformClick()
+            ElseIf TypeOf f Is DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Main.FileIO.FInputCryptoKey Then
+                For Each box In {"txtPassword", "txtPasswordConfirm"}
+                    f.Controls.Find(box, True).Single().Text = Key
+                Next
+                DirectCast(f.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+            Else
+                ' A message box keeps its text in a field of its own form.
+                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If text IsNot Nothing Then Texts(Texts.Count - 1) = CStr(text.GetValue(f))
+                f.DialogResult = Answer
+            End If
         Next
     End Sub
 

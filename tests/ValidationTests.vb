@@ -33,29 +33,67 @@ Public Class ValidationTests
     End Sub
 
     <Fact>
-    Public Sub AdminCheck_AcceptsDeviceDefaults_RefusesOutOfRangePortAndSleepTime()
+    Public Sub AdminCheck_AcceptsDeviceDefaults_FlagsOutOfRangeFtpPortAndSleepTime()
         Using env As New TestEnv()
             Dim info = env.Info()
             Dim plugin = env.Plugin(info)
-            Validater.InitDevicePermanentSetting_RawPort()
-            Validater.InitDevicePermanentSetting_Power()
+            TestEnv.InitDefinitions()
             Using view As New FDeviceView(plugin)
                 Dim device = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, view).LoadDeviceSetting()
                 Dim admin = device.DeviceData.DeviceAdminSetting
-                Dim errors As New ArrayList
-                Dim r = CAdmin.Validator(admin, errors, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminRawType, device)
-                Assert.True(r, String.Join(" | ", errors.Cast(Of ArrayList)().SelectMany(Function(l) l.Cast(Of Object)()).Select(Function(i) String.Join(",", i.GetType().GetProperties().Select(Function(pp) pp.Name \& "=" \& Convert.ToString(pp.GetValue(i)))))))
-                Assert.True(CAdmin.Validator(admin, errors, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSleepSettingType, device))
-                Assert.Empty(errors)
+                Dim parameters As New GUI.CParameterInfo(info, plugin.MessageBoxTitle, plugin.DataFolderPath, plugin.HelpFolderPath, device)
+                admin.NetworkSetting.FtpClient.PortNo = "65535"
+                admin.PermanentSetting.Power.SleepMode.Value = "240"
+                CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
+                Assert.Empty(parameters.AdminErrorList)
 
-                admin.NetworkSetting.RawPort.PortSettingList(0).PortNo = "65536"
-                Assert.False(CAdmin.Validator(admin, errors, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminRawType, device))
-                Assert.Single(errors)
+                admin.NetworkSetting.FtpClient.PortNo = "65536"
+                CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
+                Dim ftpErrors As Integer = parameters.AdminErrorList.Count
+                Assert.True(ftpErrors > 0)
 
                 admin.PermanentSetting.Power.SleepMode.Value = "241"
-                Assert.False(CAdmin.Validator(admin, errors, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminSleepSettingType, device))
-                Assert.Equal(2, errors.Count)
+                CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
+                Assert.True(parameters.AdminErrorList.Count > ftpErrors)
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserCheck_RefusesTooLongName_WeakPassword_UnknownTrack_DuplicateName()
+        Using env As New TestEnv()
+            env.Plugin(env.Info())
+            Validater.InitAuth_AuthUserSetting()
+            Dim data As New CDeviceData
+            With data.Authentication
+                .AuthSetting.AuthMode.AuthType = "Device"
+                Dim track As New UserAuth.CTrackInfo With {.EditFlag = Common.CEnumDefine.EEditFlag.Setting}
+                track.TrackSetting.TrackName = "sales"
+                .TrackCollection.Add(track)
+                For Each name In {"alice", "bob"}
+                    Dim existing As New UserAuth.CUserInfo With {.EditFlag = Common.CEnumDefine.EEditFlag.Setting}
+                    existing.AuthUserSetting.UserName = name
+                    .UserCollection.Add(existing)
+                Next
+            End With
+            data.DeviceAdminSetting.PermanentSetting.Security.IsPasswordAgreement = True
+            Dim user As New UserAuth.CUserInfo
+            Dim check = Function(name As String, password As String, trackName As String) As String
+                            Dim message As String = Nothing
+                            user.AuthUserSetting.UserName = name
+                            user.AuthUserSetting.Password = password
+                            user.AuthUserSetting.TrackName = trackName
+                            ' The user edited is the list's second entry (bob's place).
+                            CUser.Validator(user, data.DeviceAdminSetting.PermanentSetting.Security, data.Authentication.AuthSetting, 1, data.Authentication.UserCollection, data.Authentication.TrackCollection, True, message)
+                            Return message
+                        End Function
+            Assert.Equal("", check(New String("b"c, 19), "secret12", "sales"))
+            Assert.Equal("", check("bob", "secret12", ""))
+            Assert.NotEqual("", check(New String("b"c, 20), "secret12", "sales"))
+            Assert.Equal("Error_PasswordAgreement", check("carol", "aaaaaaaa", "sales"))
+            Assert.Equal("ValidateError_TrackNameNoEntry", check("carol", "secret12", "support"))
+            Assert.Equal("ValidateError_UserNameDuplicated", check("alice", "secret12", "sales"))
+            Assert.Equal(Common.CEnumDefine.EEditFlag.DuplicateError.ToString(), user.EditFlag.ToString())
         End Using
     End Sub
 End Class

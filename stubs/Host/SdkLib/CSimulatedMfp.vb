@@ -119,6 +119,16 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
                     .WeeklyTimer.WeeklyTimerSettingList.Add(New AdminSetting.Permanent.Parameter.CWeeklyTimerSetting With {.Week = day})
                 Next
             End With
+            With data.DeviceAdminSetting.PermanentSetting.WorkingDaySetting
+                ' The operating-day calendar: a year of days from the first of this month, Monday to Friday on.
+                Dim first As New Date(Date.Today.Year, Date.Today.Month, 1)
+                .Year = first.Year.ToString()
+                .Month = first.Month.ToString()
+                For i As Integer = 0 To 364
+                    Dim day As Date = first.AddDays(i)
+                    .WorkingDaySettingList.Add(New AdminSetting.Permanent.Parameter.CWorkingDay With {.Year = day.Year.ToString(), .Month = day.Month.ToString(), .Day = day.Day.ToString(), .IsEnable = day.DayOfWeek <> DayOfWeek.Saturday AndAlso day.DayOfWeek <> DayOfWeek.Sunday})
+                Next
+            End With
             FactoryNetwork(data.DeviceAdminSetting.NetworkSetting)
             Return data
         End Function

@@ -88,13 +88,13 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.Parameter
     <Serializable()> Public Class CBinaryDivision : Inherits CEnableSetting
         Public Property DivisionSize As String = ""
 
-        ''' <summary>The division size as the screens show and enter it.</summary>
+        ''' <summary>The division size as the screens show and enter it: in hundreds of kbyte.</summary>
         Public Property DispDivisionSize As String
             Get
-                Return DivisionSize
+                Return If(DivisionSize = "", "", CStr(CInt(DivisionSize) \ 100))
             End Get
             Set(value As String)
-                DivisionSize = value
+                DivisionSize = If(value = "", "", CStr(CInt(value) * 100))
             End Set
         End Property
     End Class

@@ -1,0 +1,201 @@
+' Jobs 5 and 7: the rules of the plug-in's own edit code (paste, defaults, links, search, counters, list columns).
+Imports DRADEVIO.bt.psa.v2.DataObject
+Imports DRADEVIO.bt.psa.v2.DataObject.Device
+Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common
+Imports DRADEVIO.bt.psa.v2.DataObject.Device.UserAuth
+Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Setting.Authentication
+Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Utility
+Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement
+Imports EEditFlag = DRADEVIO.bt.psa.v2.DataObject.Device.Common.CEnumDefine.EEditFlag
+
+Public Class EditTests
+
+    Private Shared Function NewUser(name As String, Optional flag As EEditFlag = EEditFlag.Setting) As CUserInfo
+        Dim user As New CUserInfo With {.EditFlag = flag}
+        user.AuthUserSetting.UserName = name
+        Return user
+    End Function
+
+    <Fact>
+    Public Sub AbbrPaste_TakesOnlyFreeSlotsFromStartRow_AndDropsWhatDoesNotFit()
+        Dim target As New Address.CAbbrCollection
+        For i As Integer = 1 To 6
+            target.Add(New Address.CAbbr With {.AbbrNo = i.ToString(), .EditFlag = If(i = 5, EEditFlag.Setting, EEditFlag.None)})
+        Next
+        Dim copied As New Address.CAbbrCollection
+        For Each name As String In {"a", "b", "c"}
+            copied.Add(New Address.CAbbr With {.AbbrNo = "99", .Name = name, .EditFlag = EEditFlag.Setting})
+        Next
+
+        Assert.Equal(2, CAbbr.AddressAbbr(copied, target, 3))
+        Assert.Equal({"", "", "", "a", "", "b"}, target.Select(Function(a) a.Name))
+        Assert.Equal("4", target(3).AbbrNo)
+        Assert.Equal("6", target(5).AbbrNo)
+        Assert.Equal(EEditFlag.Add, target(5).EditFlag)
+        ' The list is full from the start row on: nothing more is pasted.
+        Assert.Equal(0, CAbbr.AddressAbbr(copied, target, 3))
+    End Sub
+
+    <Fact>
+    Public Sub UserPaste_SkipsDuplicates_ClearsPasswordForServerAuth_KeepsOnlyKnownTrack_ZeroesLimitsOff()
+        Dim device As New CDevice
+        With device.DeviceData.Authentication
+            .AuthSetting.AuthMode.AuthType = "Server"
+            .AuthSetting.TrackMode.TrackType = "OnWithUserAuthentication"
+            .UserCollection.Add(NewUser("alice"))
+            Dim track As New CTrackInfo With {.EditFlag = EEditFlag.Setting}
+            track.TrackSetting.TrackName = "sales"
+            .TrackCollection.Add(track)
+        End With
+        Dim copied As New CUserInfoCollection
+        copied.Add(NewUser("alice"))
+        For Each pair In {({"bob", "sales"}), ({"carol", "unknown"})}
+            Dim copy = NewUser(pair(0))
+            With copy.AuthUserSetting
+                .Password = "pw"
+                .TrackName = pair(1)
+                .TotalPrint.IsLimitOn = False
+                .TotalPrint.Limit = "500"
+                .BwPrint.IsLimitOn = True
+                .BwPrint.Limit = "300"
+            End With
+            copied.Add(copy)
+        Next
+
+        Dim pasted = CUser.GetPasteEnableData(New CDeviceManagementInfo, copied, device, New CDeviceManagementInfo)
+        Assert.Equal({"bob", "carol"}, pasted.Cast(Of CUserInfo)().Select(Function(u) u.AuthUserSetting.UserName))
+        Assert.All(pasted.Cast(Of CUserInfo)(), Sub(u) Assert.Equal("", u.AuthUserSetting.Password))
+        Assert.Equal("sales", pasted(0).AuthUserSetting.TrackName)
+        Assert.Equal("", pasted(1).AuthUserSetting.TrackName)
+        Assert.Equal("0", pasted(0).AuthUserSetting.TotalPrint.Limit)
+        Assert.Equal("300", pasted(0).AuthUserSetting.BwPrint.Limit)
+    End Sub
+
+    <Fact>
+    Public Sub TrackSlots_FollowAuthenticationAndTrackModes()
+        Dim auth As New CAuthentication
+        auth.AuthCapability.MaxEntry = "1000"
+        auth.AuthSetting.AuthMode.AssignedAuthUser = "200"
+        For Each modes In {({"None", "None", 0}), ({"None", "Name", 1000}), ({"Device", "None", 0}), ({"Device", "Name", 800})}
+            auth.AuthSetting.AuthMode.AuthType = CStr(modes(0))
+            auth.AuthSetting.TrackMode.TrackType = CStr(modes(1))
+            Assert.Equal(CInt(modes(2)), CTrack.GetMaxCount(auth))
+        Next
+        ' Entries and entries in error both take slots.
+        auth.TrackCollection.Add(New CTrackInfo With {.EditFlag = EEditFlag.Setting})
+        auth.TrackCollection.Add(New CTrackInfo With {.EditFlag = EEditFlag.Error})
+        Assert.Equal(798, CTrack.GetEmptyCount(auth))
+    End Sub
+
+    <Fact>
+    Public Sub GroupLosingItsLastSpeedDial_IsDeleted_AndItsProgramKeyRemoved()
+        Dim groups As New Address.CGroupAbbrCollection
+        groups.Add(New Address.CGroupAbbr With {.GroupAbbrNo = "1", .Name = "two", .EditFlag = EEditFlag.Setting})
+        groups(0).AbbrNoList.AddRange({"7", "8"})
+        groups.Add(New Address.CGroupAbbr With {.GroupAbbrNo = "2", .Name = "one", .EditFlag = EEditFlag.Setting})
+        groups(1).AbbrNoList.Add("7")
+        Dim keys As New Address.CProgramKeyCollection
+        keys.Add(New Address.CProgramKey With {.KeyNo = "1", .Name = "to group 2", .EditFlag = EEditFlag.Setting})
+        keys(0).SendConfiguration.AddressInfo.SendMode = "GroupAbbr"
+        keys(0).SendConfiguration.AddressInfo.GroupAbbrNo = "2"
+
+        Assert.True(CGroupAbbr.IsFoundLinkAbbrData(groups, "007"))
+        CGroupAbbr.RemoveAbbrData(groups, "007", keys)
+
+        Assert.Equal({"8"}, groups(0).AbbrNoList.Cast(Of String)())
+        Assert.Equal(EEditFlag.Edit, groups(0).EditFlag)
+        Assert.Equal(EEditFlag.Delete, groups(1).EditFlag)
+        Assert.Equal("", groups(1).Name)
+        Assert.Equal(EEditFlag.RemoveOrdersBy1stImport, keys(0).EditFlag)
+        Assert.Equal("", keys(0).Name)
+        Assert.False(CGroupAbbr.IsFoundLinkAbbrData(groups, "7"))
+    End Sub
+
+    <Fact>
+    Public Sub CounterClear_MarksOnlyEntries_AndFlagsUneditedOnesUpdated()
+        Dim setting As New CResultCounterLimitSetting
+        Dim users = {NewUser("a", EEditFlag.Non), NewUser("b", EEditFlag.Add), NewUser("c", EEditFlag.Delete)}
+        For Each u In users
+            setting.UpdateCounterClearSettingUser(u)
+        Next
+        Assert.Equal({True, True, False}, users.Select(Function(u) u.IsExecuteCounterClear))
+        Assert.Equal({"Update", "Add", "Delete"}, users.Select(Function(u) u.EditFlag.ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub ListColumnSetting_MovesAndHidesColumns_WithinBounds_FirstColumnFixed()
+        Dim columns = CUser.CreateListColumns()
+        Dim titles = columns.Cast(Of Object)().Select(Function(c) CStr(c.HeaderTitle)).ToList()
+        Using dialog As New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Common.FListColumnSetting(columns, "")
+            dialog.Show()
+            Dim list = DirectCast(dialog.Controls.Find("clbListColumn", True).Single(), ListBox)
+            Dim click = Sub(name As String) DirectCast(dialog.Controls.Find(name, True).Single(), Button).PerformClick()
+            Assert.Equal(titles.Count - 1, list.Items.Count)
+            list.SelectedIndex = 1
+            click("btnUp")
+            click("btnUnset")
+            click("btnUp")
+            list.SelectedIndex = list.Items.Count - 1
+            click("btnDown")
+            click("btnOK")
+            Assert.Equal(DialogResult.OK, dialog.DialogResult)
+            Dim result = dialog.ListColumnCollection.Cast(Of Object)().ToList()
+            Assert.Equal({titles(0), titles(2), titles(1)}.Concat(titles.Skip(3)), result.Select(Function(c) CStr(c.HeaderTitle)))
+            Assert.False(CBool(result(1).ColumnVisible))
+            Assert.True(CBool(result(2).ColumnVisible))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProgramKeyDelete_KeepsNumberAndGroup_ResetsToTheGroupsDefaults()
+        Dim scan As New Address.CProgramKey With {.KeyNo = "7", .Name = "to sales", .EditFlag = EEditFlag.Setting}
+        scan.SendConfiguration.SendGroup = "Scan"
+        scan.SendConfiguration.AddressInfo.SendMode = "Email"
+        scan.ScanConfiguration.FileFormat = "Pdf"
+        Dim fax As New Address.CProgramKey With {.KeyNo = "8", .Name = "fax", .EditFlag = EEditFlag.Updated}
+        fax.SendConfiguration.SendGroup = "Fax"
+
+        CProgramKey.DeleteProgramKey(scan)
+        CProgramKey.DeleteProgramKey(fax)
+
+        Assert.Equal({"7", "", "Scan", "RemoveOrdersBy1stImport"}, {scan.KeyNo, scan.Name, scan.SendConfiguration.SendGroup, scan.EditFlag.ToString()})
+        Assert.NotEqual("Email", scan.SendConfiguration.AddressInfo.SendMode)
+        Assert.Equal({"Tiff", "TextPhoto"}, {scan.ScanConfiguration.FileFormat, scan.ScanConfiguration.OriginalImage.Type})
+        Assert.Equal({"8", "Fax", "Removed"}, {fax.KeyNo, fax.SendConfiguration.SendGroup, fax.EditFlag.ToString()})
+        Assert.Equal({"Fine", "Text"}, {fax.ScanConfiguration.Resolution.Type, fax.ScanConfiguration.OriginalImage.Type})
+
+        ' Set default keeps the key's name.
+        fax.Name = "fax 2"
+        CProgramKey.SettingDefault(fax)
+        Assert.Equal("fax 2", fax.Name)
+    End Sub
+
+    <Fact>
+    Public Sub Search_FindsNextMatchIgnoringCase_WrapsAround_ReportsNoMatch()
+        Using owner As New Form With {.Size = New Size(400, 300)}, list As New ListView With {.View = View.Details, .Dock = DockStyle.Fill, .Parent = owner}, watcher As New DialogWatcher()
+            list.Columns.Add("state", 60)
+            list.Columns.Add("name", 150)
+            For Each name In {"Sales", "Admin", "sales team"}
+                list.Items.Add(New ListViewItem({"", name}))
+            Next
+            owner.Show()
+            Using dialog As New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Common.FFindKeyWord("title", "", list, 1, -1, "SALES")
+                dialog.Show()
+                Dim find = DirectCast(dialog.Controls.Find("btnFind_AcsD", True).Single(), Button)
+                ' The search starts after the focused row.
+                list.Items(1).Focused = True
+                Dim found As New List(Of Integer)
+                For i As Integer = 1 To 3
+                    find.PerformClick()
+                    found.Add(list.SelectedIndices(0))
+                Next
+                Assert.Equal({2, 0, 2}, found)
+                Assert.Empty(watcher.Texts)
+                dialog.FindWord = "zzz"
+                find.PerformClick()
+                Assert.Equal({DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Library.CResource.GetResource("Message_FindKeyWordNotFound")}, watcher.Texts)
+                Assert.Equal(2, list.SelectedIndices(0))
+            End Using
+        End Using
+    End Sub
+End Class
