@@ -18,6 +18,11 @@ Namespace DRADEVIO.Stubs
             Return t = "true" OrElse t = "1" OrElse t = "on"
         End Function
 
+        ''' <summary>An on/off item stored as "True"/"False" text, in any case.</summary>
+        Friend Function IsTrue(ByVal value As String) As Boolean
+            Return String.Equals(value, Boolean.TrueString, StringComparison.OrdinalIgnoreCase)
+        End Function
+
         Friend Function OnText(ByVal value As Boolean) As String
             Return If(value, "true", "false")
         End Function

@@ -74,7 +74,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
 
         Public Property IsEnableScanSetting As Boolean
             Get
-                Return AddressUtil.IsOn(EnableScanSetting)
+                Return DRADEVIO.Stubs.IsTrue(EnableScanSetting)
             End Get
             Set(ByVal value As Boolean)
                 EnableScanSetting = AddressUtil.OnText(value)
@@ -83,7 +83,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
 
         Public Property IsEnableCommunicationSetting As Boolean
             Get
-                Return AddressUtil.IsOn(EnableCommunicationSetting)
+                Return DRADEVIO.Stubs.IsTrue(EnableCommunicationSetting)
             End Get
             Set(ByVal value As Boolean)
                 EnableCommunicationSetting = AddressUtil.OnText(value)

@@ -156,11 +156,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
             Return Fields(a.GetType()).All(Function(f) f.Name = "_EditFlag" OrElse SameValues(f.GetValue(a), f.GetValue(b)))
         End Function
 
-        ' On/off settings are kept as "True"/"False".
-        Friend Shared Function IsOn(ByVal strValue As String) As Boolean
-            Return String.Equals(strValue, "True", StringComparison.OrdinalIgnoreCase)
-        End Function
-
+        ' On/off settings are kept as "True"/"False" (read with DRADEVIO.Stubs.IsTrue).
         Friend Shared Function OnText(ByVal blnValue As Boolean) As String
             Return If(blnValue, "True", "False")
         End Function

@@ -12,11 +12,3 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting
     End Class
 End Namespace
 
-Namespace DRADEVIO.Stubs
-    ' Stand-in helper (not part of the real host): the data model keeps flags as "True"/"False" text.
-    Friend Module StubFlag
-        Friend Function IsTrue(ByVal value As String) As Boolean
-            Return String.Equals(value, Boolean.TrueString, StringComparison.OrdinalIgnoreCase)
-        End Function
-    End Module
-End Namespace

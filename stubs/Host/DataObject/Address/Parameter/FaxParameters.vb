@@ -25,7 +25,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Check As String = "False"
         Public Property IsFaxCapability As Boolean
             Get
-                Return AddressUtil.IsOn(FaxCapability)
+                Return DRADEVIO.Stubs.IsTrue(FaxCapability)
             End Get
             Set(ByVal value As Boolean)
                 FaxCapability = AddressUtil.OnText(value)
@@ -33,7 +33,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsOverseas As Boolean
             Get
-                Return AddressUtil.IsOn(Overseas)
+                Return DRADEVIO.Stubs.IsTrue(Overseas)
             End Get
             Set(ByVal value As Boolean)
                 Overseas = AddressUtil.OnText(value)
@@ -41,7 +41,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsEcmOFF As Boolean
             Get
-                Return Not AddressUtil.IsOn(Ecm)
+                Return Not DRADEVIO.Stubs.IsTrue(Ecm)
             End Get
             Set(ByVal value As Boolean)
                 Ecm = AddressUtil.OnText(Not value)
@@ -49,7 +49,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsV34ModemOFF As Boolean
             Get
-                Return Not AddressUtil.IsOn(V34Modem)
+                Return Not DRADEVIO.Stubs.IsTrue(V34Modem)
             End Get
             Set(ByVal value As Boolean)
                 V34Modem = AddressUtil.OnText(Not value)
@@ -57,7 +57,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsCheck As Boolean
             Get
-                Return AddressUtil.IsOn(Check)
+                Return DRADEVIO.Stubs.IsTrue(Check)
             End Get
             Set(ByVal value As Boolean)
                 Check = AddressUtil.OnText(value)
@@ -75,7 +75,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Line As String = ""
         Public Property IsAutoInfo As Boolean
             Get
-                Return AddressUtil.IsOn(AutoInfo)
+                Return DRADEVIO.Stubs.IsTrue(AutoInfo)
             End Get
             Set(ByVal value As Boolean)
                 AutoInfo = AddressUtil.OnText(value)
@@ -112,7 +112,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property TxPWD As String = ""
         Public Property IsQuickSend As Boolean
             Get
-                Return AddressUtil.IsOn(QuickSend)
+                Return DRADEVIO.Stubs.IsTrue(QuickSend)
             End Get
             Set(ByVal value As Boolean)
                 QuickSend = AddressUtil.OnText(value)
@@ -120,7 +120,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsPasswordSend As Boolean
             Get
-                Return AddressUtil.IsOn(PasswordSend)
+                Return DRADEVIO.Stubs.IsTrue(PasswordSend)
             End Get
             Set(ByVal value As Boolean)
                 PasswordSend = AddressUtil.OnText(value)
@@ -128,7 +128,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsPollingSend As Boolean
             Get
-                Return AddressUtil.IsOn(PollingSend)
+                Return DRADEVIO.Stubs.IsTrue(PollingSend)
             End Get
             Set(ByVal value As Boolean)
                 PollingSend = AddressUtil.OnText(value)
@@ -136,7 +136,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsFCode As Boolean
             Get
-                Return AddressUtil.IsOn(FCode)
+                Return DRADEVIO.Stubs.IsTrue(FCode)
             End Get
             Set(ByVal value As Boolean)
                 FCode = AddressUtil.OnText(value)
@@ -151,7 +151,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property TimeAccessValue As CTimeAccessValue = New CTimeAccessValue
         Public Property IsEnable As Boolean
             Get
-                Return AddressUtil.IsOn(Enable)
+                Return DRADEVIO.Stubs.IsTrue(Enable)
             End Get
             Set(ByVal value As Boolean)
                 Enable = AddressUtil.OnText(value)

@@ -65,7 +65,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property BaseColor As CBaseColor = New CBaseColor
         Public Property IsAutoInfo As Boolean
             Get
-                Return AddressUtil.IsOn(AutoInfo)
+                Return DRADEVIO.Stubs.IsTrue(AutoInfo)
             End Get
             Set(ByVal value As Boolean)
                 AutoInfo = AddressUtil.OnText(value)
@@ -106,7 +106,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property CreateMode As String = ""
         Public Property IsAutoExpo As Boolean
             Get
-                Return AddressUtil.IsOn(AutoExpo)
+                Return DRADEVIO.Stubs.IsTrue(AutoExpo)
             End Get
             Set(ByVal value As Boolean)
                 AutoExpo = AddressUtil.OnText(value)

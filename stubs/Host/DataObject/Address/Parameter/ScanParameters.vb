@@ -30,7 +30,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property CatalogShot As String = ""
         Public Property IsDuplexMode As Boolean
             Get
-                Return AddressUtil.IsOn(DuplexMode)
+                Return DRADEVIO.Stubs.IsTrue(DuplexMode)
             End Get
             Set(ByVal value As Boolean)
                 DuplexMode = AddressUtil.OnText(value)
@@ -38,7 +38,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsCoverAndDuplex As Boolean
             Get
-                Return AddressUtil.IsOn(CoverAndDuplex)
+                Return DRADEVIO.Stubs.IsTrue(CoverAndDuplex)
             End Get
             Set(ByVal value As Boolean)
                 CoverAndDuplex = AddressUtil.OnText(value)
@@ -46,7 +46,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsDividedReading As Boolean
             Get
-                Return AddressUtil.IsOn(DividedReading)
+                Return DRADEVIO.Stubs.IsTrue(DividedReading)
             End Get
             Set(ByVal value As Boolean)
                 DividedReading = AddressUtil.OnText(value)
@@ -54,7 +54,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsThick As Boolean
             Get
-                Return AddressUtil.IsOn(Thick)
+                Return DRADEVIO.Stubs.IsTrue(Thick)
             End Get
             Set(ByVal value As Boolean)
                 Thick = AddressUtil.OnText(value)
@@ -62,7 +62,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsNegPosReverse As Boolean
             Get
-                Return AddressUtil.IsOn(NegPosReverse)
+                Return DRADEVIO.Stubs.IsTrue(NegPosReverse)
             End Get
             Set(ByVal value As Boolean)
                 NegPosReverse = AddressUtil.OnText(value)
@@ -70,7 +70,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsNoImageAreaErase As Boolean
             Get
-                Return AddressUtil.IsOn(NoImageAreaErase)
+                Return DRADEVIO.Stubs.IsTrue(NoImageAreaErase)
             End Get
             Set(ByVal value As Boolean)
                 NoImageAreaErase = AddressUtil.OnText(value)
@@ -78,7 +78,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsFullRangeImage As Boolean
             Get
-                Return AddressUtil.IsOn(FullRangeImage)
+                Return DRADEVIO.Stubs.IsTrue(FullRangeImage)
             End Get
             Set(ByVal value As Boolean)
                 FullRangeImage = AddressUtil.OnText(value)
@@ -86,7 +86,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         End Property
         Public Property IsDoneStamp As Boolean
             Get
-                Return AddressUtil.IsOn(DoneStamp)
+                Return DRADEVIO.Stubs.IsTrue(DoneStamp)
             End Get
             Set(ByVal value As Boolean)
                 DoneStamp = AddressUtil.OnText(value)
@@ -115,7 +115,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property FeedDirection As String = ""
         Public Property IsAutoInfo As Boolean
             Get
-                Return AddressUtil.IsOn(AutoInfo)
+                Return DRADEVIO.Stubs.IsTrue(AutoInfo)
             End Get
             Set(ByVal value As Boolean)
                 AutoInfo = AddressUtil.OnText(value)
@@ -151,7 +151,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property XYZoom As CXYZoom = New CXYZoom
         Public Property IsAutoInfo As Boolean
             Get
-                Return AddressUtil.IsOn(AutoInfo)
+                Return DRADEVIO.Stubs.IsTrue(AutoInfo)
             End Get
             Set(ByVal value As Boolean)
                 AutoInfo = AddressUtil.OnText(value)
@@ -177,7 +177,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Right As String = ""
         Public Property IsFrameErase As Boolean
             Get
-                Return AddressUtil.IsOn(FrameErase)
+                Return DRADEVIO.Stubs.IsTrue(FrameErase)
             End Get
             Set(ByVal value As Boolean)
                 FrameErase = AddressUtil.OnText(value)
@@ -220,7 +220,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property IsEnable As Boolean
         Public Property IsAutoInfo As Boolean
             Get
-                Return AddressUtil.IsOn(AutoInfo)
+                Return DRADEVIO.Stubs.IsTrue(AutoInfo)
             End Get
             Set(ByVal value As Boolean)
                 AutoInfo = AddressUtil.OnText(value)
@@ -236,7 +236,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Bind As String = ""
         Public Property IsEnable As Boolean
             Get
-                Return AddressUtil.IsOn(Enable)
+                Return DRADEVIO.Stubs.IsTrue(Enable)
             End Get
             Set(ByVal value As Boolean)
                 Enable = AddressUtil.OnText(value)

@@ -56,7 +56,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property EmailMode As CEmailMode = New CEmailMode
         Public Property IsNotification As Boolean
             Get
-                Return AddressUtil.IsOn(Notification)
+                Return DRADEVIO.Stubs.IsTrue(Notification)
             End Get
             Set(ByVal value As Boolean)
                 Notification = AddressUtil.OnText(value)

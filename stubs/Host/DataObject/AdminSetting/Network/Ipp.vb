@@ -11,10 +11,10 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network
         Public Property IppAuthentication As New Parameter.CIppAuthentication
         Public Property IsAcceptingJob As Boolean
             Get
-                Return IsOn(AcceptingJob)
+                Return DRADEVIO.Stubs.IsTrue(AcceptingJob)
             End Get
             Set(value As Boolean)
-                AcceptingJob = Flag(value)
+                AcceptingJob = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class

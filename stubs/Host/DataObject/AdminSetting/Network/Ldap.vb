@@ -25,18 +25,18 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.Parameter
         Public Property MaxResult As String = ""
         Public Property IsSslOn As Boolean
             Get
-                Return IsOn(SslOn)
+                Return DRADEVIO.Stubs.IsTrue(SslOn)
             End Get
             Set(value As Boolean)
-                SslOn = Flag(value)
+                SslOn = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsReferral As Boolean
             Get
-                Return IsOn(Referral)
+                Return DRADEVIO.Stubs.IsTrue(Referral)
             End Get
             Set(value As Boolean)
-                Referral = Flag(value)
+                Referral = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class

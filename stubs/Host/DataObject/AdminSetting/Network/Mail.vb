@@ -17,34 +17,34 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network
         Public Property BinaryDivision As New Parameter.CBinaryDivision
         Public Property IsScanSending As Boolean
             Get
-                Return IsOn(ScanSending)
+                Return DRADEVIO.Stubs.IsTrue(ScanSending)
             End Get
             Set(value As Boolean)
-                ScanSending = Flag(value)
+                ScanSending = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsStatusNotify As Boolean
             Get
-                Return IsOn(StatusNotify)
+                Return DRADEVIO.Stubs.IsTrue(StatusNotify)
             End Get
             Set(value As Boolean)
-                StatusNotify = Flag(value)
+                StatusNotify = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsTotalCounterNotify As Boolean
             Get
-                Return IsOn(TotalCounterNotify)
+                Return DRADEVIO.Stubs.IsTrue(TotalCounterNotify)
             End Get
             Set(value As Boolean)
-                TotalCounterNotify = Flag(value)
+                TotalCounterNotify = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsUserSslTsl As Boolean
             Get
-                Return IsOn(UserSslTsl)
+                Return DRADEVIO.Stubs.IsTrue(UserSslTsl)
             End Get
             Set(value As Boolean)
-                UserSslTsl = Flag(value)
+                UserSslTsl = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class
@@ -61,18 +61,18 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network
         Public Property SslTslPortNo As String = ""
         Public Property IsApop As Boolean
             Get
-                Return IsOn(Apop)
+                Return DRADEVIO.Stubs.IsTrue(Apop)
             End Get
             Set(value As Boolean)
-                Apop = Flag(value)
+                Apop = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsUserSslTsl As Boolean
             Get
-                Return IsOn(UserSslTsl)
+                Return DRADEVIO.Stubs.IsTrue(UserSslTsl)
             End Get
             Set(value As Boolean)
-                UserSslTsl = Flag(value)
+                UserSslTsl = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class

@@ -10,18 +10,18 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network
         Public Property NPrinterList As New Parameter.CNPrinterList
         Public Property IsEnableAuthenticationSystem As Boolean
             Get
-                Return IsOn(EnableAuthenticationSystem)
+                Return DRADEVIO.Stubs.IsTrue(EnableAuthenticationSystem)
             End Get
             Set(value As Boolean)
-                EnableAuthenticationSystem = Flag(value)
+                EnableAuthenticationSystem = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsEnableIpx As Boolean
             Get
-                Return IsOn(EnableIpx)
+                Return DRADEVIO.Stubs.IsTrue(EnableIpx)
             End Get
             Set(value As Boolean)
-                EnableIpx = Flag(value)
+                EnableIpx = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class
@@ -57,18 +57,18 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network
         Public Property AsciiModePortNo As String = ""
         Public Property IsUserSslTsl As Boolean
             Get
-                Return IsOn(UserSslTsl)
+                Return DRADEVIO.Stubs.IsTrue(UserSslTsl)
             End Get
             Set(value As Boolean)
-                UserSslTsl = Flag(value)
+                UserSslTsl = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsAsciiMode As Boolean
             Get
-                Return IsOn(AsciiMode)
+                Return DRADEVIO.Stubs.IsTrue(AsciiMode)
             End Get
             Set(value As Boolean)
-                AsciiMode = Flag(value)
+                AsciiMode = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class

@@ -15,42 +15,42 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network
         Public Property UserList As New Parameter.CUserList
         Public Property IsEnableSnmpV1V2 As Boolean
             Get
-                Return IsOn(EnableSnmpV1V2)
+                Return DRADEVIO.Stubs.IsTrue(EnableSnmpV1V2)
             End Get
             Set(value As Boolean)
-                EnableSnmpV1V2 = Flag(value)
+                EnableSnmpV1V2 = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsEnableSnmpV3 As Boolean
             Get
-                Return IsOn(EnableSnmpV3)
+                Return DRADEVIO.Stubs.IsTrue(EnableSnmpV3)
             End Get
             Set(value As Boolean)
-                EnableSnmpV3 = Flag(value)
+                EnableSnmpV3 = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsEnableSnmpV1 As Boolean
             Get
-                Return IsOn(EnableSnmpV1)
+                Return DRADEVIO.Stubs.IsTrue(EnableSnmpV1)
             End Get
             Set(value As Boolean)
-                EnableSnmpV1 = Flag(value)
+                EnableSnmpV1 = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsWriteCommunityPermission As Boolean
             Get
-                Return IsOn(WriteCommunityPermission)
+                Return DRADEVIO.Stubs.IsTrue(WriteCommunityPermission)
             End Get
             Set(value As Boolean)
-                WriteCommunityPermission = Flag(value)
+                WriteCommunityPermission = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsEnableDiscoveryUser As Boolean
             Get
-                Return IsOn(EnableDiscoveryUser)
+                Return DRADEVIO.Stubs.IsTrue(EnableDiscoveryUser)
             End Get
             Set(value As Boolean)
-                EnableDiscoveryUser = Flag(value)
+                EnableDiscoveryUser = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class

@@ -35,26 +35,26 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.Parameter
         Public Property DNSServerList As New CDnsServerList
         Public Property IsDnsDomainAutoObtain As Boolean
             Get
-                Return IsOn(DnsDomainAutoObtain)
+                Return DRADEVIO.Stubs.IsTrue(DnsDomainAutoObtain)
             End Get
             Set(value As Boolean)
-                DnsDomainAutoObtain = Flag(value)
+                DnsDomainAutoObtain = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsDnsServerAutoObtain As Boolean
             Get
-                Return IsOn(DnsServerAutoObtain)
+                Return DRADEVIO.Stubs.IsTrue(DnsServerAutoObtain)
             End Get
             Set(value As Boolean)
-                DnsServerAutoObtain = Flag(value)
+                DnsServerAutoObtain = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
         Public Property IsDynamicDnsSetting As Boolean
             Get
-                Return IsOn(DynamicDnsSetting)
+                Return DRADEVIO.Stubs.IsTrue(DynamicDnsSetting)
             End Get
             Set(value As Boolean)
-                DynamicDnsSetting = Flag(value)
+                DynamicDnsSetting = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class

@@ -30,10 +30,10 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.Parameter
         Public Property NtlmUserAuthentication As String = ""
         Public Property IsNtlmUserAuthentication As Boolean
             Get
-                Return IsOn(NtlmUserAuthentication)
+                Return DRADEVIO.Stubs.IsTrue(NtlmUserAuthentication)
             End Get
             Set(value As Boolean)
-                NtlmUserAuthentication = Flag(value)
+                NtlmUserAuthentication = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class
@@ -53,10 +53,10 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.AdminSetting.Network.Parameter
         Public Property WinsServerList As New CWinsServerList
         Public Property IsAutoObtainSetting As Boolean
             Get
-                Return IsOn(AutoObtainSetting)
+                Return DRADEVIO.Stubs.IsTrue(AutoObtainSetting)
             End Get
             Set(value As Boolean)
-                AutoObtainSetting = Flag(value)
+                AutoObtainSetting = DRADEVIO.Stubs.OnText(value)
             End Set
         End Property
     End Class
