@@ -10,10 +10,6 @@ Imports EEditFlag = DRADEVIO.bt.psa.v2.DataObject.Device.Common.CEnumDefine.EEdi
 
 Public Class JobViewTests
 
-    Private Shared Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
-    End Function
-
     Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
         Return DirectCast(parent.Controls.Find(name, True).Single(), T)
     End Function
@@ -41,7 +37,7 @@ Public Class JobViewTests
                 Dim tree = Find(Of TreeView)(view, "treFunc")
                 Dim panel = Find(Of Panel)(view, "pnlView")
                 tree.ExpandAll()
-                Dim nodes = AllNodes(tree.Nodes).ToList()
+                Dim nodes = DeviceWindow.AllNodes(tree.Nodes).ToList()
                 Assert.True(nodes.Count > 40, "the tree has only " & nodes.Count & " nodes")
                 Dim failed As New List(Of String)
                 For Each node In nodes

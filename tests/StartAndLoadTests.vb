@@ -13,60 +13,10 @@ Imports DRADEVIO.bt.psa.v2.SdkLib.ComSequence.CSdkSequence
 
 Public Class StartAndLoadTests
 
-    ''' <summary>The device window as the host opens it, with the events it reports.</summary>
-    Private Class Window
-        Public Plugin As CGsLpPh20Plugin
-        Public View As Form
-        Public ReadOnly AccessEnds As New List(Of String)
-        Public ReadOnly Locks As New List(Of Boolean)
-        Public Exited As Boolean
-
-        Public Sub New(env As TestEnv, info As CDeviceManagementInfo)
-            Plugin = New CGsLpPh20Plugin(info, env.DataFolder)
-            Dim action As pluginAction = Plugin.CreatePluginAction()
-            Assert.NotNull(action)
-            AddHandler action.OnAccess, Sub(s, e) If e.IsEnd Then AccessEnds.Add(e.AccessInfo.GetValueAsString("Status"))
-            AddHandler action.OnDeviceInfoEditLock, Sub(s, e) Locks.Add(e.IsRelease)
-            AddHandler action.OnExit, Sub(s, e) Exited = True
-            Dim device As New Bean()
-            device.SetValue("Key", info.HostAddress)
-            device.SetValue("RegistrationName", info.RegisterName)
-            device.SetValue("OpenAPI", New Bean())
-            Dim appContext As New Bean()
-            appContext.SetValue("pluginid", "GsLpPh20Plugin")
-            action.SetTargetDevice(device)
-            Assert.True(action.Init(appContext, New Bean()))
-            View = DirectCast(action, Form)
-            View.Show()
-            Assert.True(action.Execute(Nothing))
-            Assert.True(TestEnv.PumpUntil(Function() AccessEnds.Count = 1, 90), "the first load did not end")
-        End Sub
-
-        Public Function Find(Of T As Control)(name As String) As T
-            Return DirectCast(View.Controls.Find(name, True).Single(), T)
-        End Function
-
-        Public Function FindMenu(name As String) As ToolStripItem
-            Dim all As Func(Of ToolStripItemCollection, IEnumerable(Of ToolStripItem)) = Function(items) items.Cast(Of ToolStripItem)().SelectMany(Function(i) {i}.Concat(If(TypeOf i Is ToolStripMenuItem, all(DirectCast(i, ToolStripMenuItem).DropDownItems), {})))
-            Return all(Find(Of MenuStrip)("mnuMain").Items).Single(Function(i) i.Name = name)
-        End Function
-
-        ''' <summary>The settings the window works on (what its views show and edit).</summary>
-        Public ReadOnly Property Device As CDevice
-            Get
-                Return DirectCast(GetType(FDeviceView).GetField("m_DeviceInfo", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(View), CDevice)
-            End Get
-        End Property
-    End Class
-
-    Private Shared Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
-    End Function
-
     <Fact>
     Public Sub Start_LoadsDeviceIntoWindow_CloseReleasesLockAndExits()
         Using env As New TestEnv()
-            Dim w As New Window(env, env.Info())
+            Dim w As New DeviceWindow(env, env.Info())
             Try
                 Assert.Equal({"0"}, w.AccessEnds)
                 Assert.Equal({False}, w.Locks)
@@ -92,7 +42,7 @@ Public Class StartAndLoadTests
                 seed.DeviceData.Address.AbbrCollection(0).EditFlag = CEnumDefine.EEditFlag.Add
                 Assert.NotNull(New CMfpWriteControl(info, seed, plugin.LogFolderPath, plugin.DataFolderPath, plugin.CryptoKey, False, seedView).WriteDeviceSetting(True))
             End Using
-            Dim w As New Window(env, env.Info())
+            Dim w As New DeviceWindow(env, env.Info())
             Using watcher As New DialogWatcher(DialogResult.Yes)
                 Try
                     Assert.Equal("Sales", w.Device.DeviceData.Address.AbbrCollection(0).Name)
@@ -100,9 +50,7 @@ Public Class StartAndLoadTests
                     Assert.False(write.Enabled, "nothing edited yet")
 
                     ' Edit > clear address settings, on the speed dial view, answered Yes.
-                    Dim tree = w.Find(Of TreeView)("treFunc")
-                    tree.SelectedNode = AllNodes(tree.Nodes).First(Function(n) n.Tag.Equals(CGsLpPh20PluginTypes.FunctionTreeNodeType.AddressSpeedDialType))
-                    Application.DoEvents()
+                    w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AddressSpeedDialType)
                     w.FindMenu("mnuAddressSettingClear").PerformClick()
                     Assert.Equal({Library.CResource.GetResource("Message_DeleteAllAddress")}, watcher.Texts)
                     Assert.Equal("", w.Device.DeviceData.Address.AbbrCollection(0).Name)

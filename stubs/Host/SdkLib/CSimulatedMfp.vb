@@ -9,7 +9,7 @@ Imports DRADEVIO.bt.psa.v2.DataObject.Device
 
 Namespace DRADEVIO.bt.psa.v2.SdkLib
 
-    Public Class CSimulatedMfp
+    Partial Public Class CSimulatedMfp
         Public ReadOnly Property HostAddress As String
         Public ReadOnly Property Folder As String
 
