@@ -23,7 +23,8 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
             MyBase.New(logFolder, dataFolder)
             Me.Device = device
             m_CryptoKey = cryptoKey
-            LogFileName = "sdk.log"
+            ' The path of the log the base sequence writes, which the wizard's "Show log" opens.
+            LogFileName = System.IO.Path.Combine(If(logFolder, ""), "sdk.log")
         End Sub
 
         Public Event NextProgress(ByVal percent As Double) Implements IComExecutable.NextProgress
@@ -42,6 +43,7 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
             Catch ex As Exception
                 ExecuteResult = False
             Finally
+                myLogger.Write(Me.GetType().Name & If(ExecuteResult, " ended", " failed"))
                 DisConnect()
                 RaiseEvent TaskEnd()
             End Try
@@ -158,7 +160,7 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
         Inherits CWizardSequence
         Public Sub New(ByVal logFolder As String, ByVal logFileName As String, ByVal dataFolder As String)
             MyBase.New(Nothing, logFolder, dataFolder, "")
-            Me.LogFileName = logFileName
+            Me.LogFileName = System.IO.Path.Combine(If(logFolder, ""), logFileName)
             myLogger = New Logger.CFileLogger(logFolder, logFileName)
         End Sub
         Protected Overrides Function Run() As Boolean
