@@ -14,18 +14,28 @@ Imports DRADEVIO.bt.psa.v2.SdkLib.ComSequence.CSdkSequence
 Public Class StartAndLoadTests
 
     <Fact>
-    Public Sub Start_LoadsDeviceIntoWindow_CloseReleasesLockAndExits()
+    Public Sub Start_InHostWindow_LoadsDevice_MenusMergeAndFollowNode_CloseReleasesLockAndExits()
         Using env As New TestEnv()
-            Dim w As New DeviceWindow(env, env.Info())
+            Dim w As New DeviceWindow(env, env.Info(), inHostWindow:=True)
             Try
                 Assert.Equal({"0"}, w.AccessEnds)
                 Assert.Equal({False}, w.Locks)
                 Assert.Equal(2000, w.Device.DeviceData.Address.AbbrCollection.Count)
                 Assert.True(w.Find(Of TreeView)("treFunc").Nodes.Count >= 3, "the function tree is empty")
+
+                ' The view's File items and its Edit menu are in the host's main menu, enabled for the selected node.
+                Assert.Equal({"mnuHostFile", "mnuEdit"}, w.Host.MainMenuStrip.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Name))
+                Assert.True(w.FindMenu("mnuFileExportAll").Enabled)
+                Assert.False(w.FindMenu("mnuFileImportFromFileAll").Enabled)
+                Assert.False(w.FindMenu("mnuAuthModeChange").Enabled)
+                w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthRootType)
+                Assert.True(w.FindMenu("mnuAuthModeChange").Enabled)
+                w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AddressSpeedDialType)
+                Assert.True(w.FindMenu("mnuFileImportFromFileAll").Enabled)
             Finally
-                w.View.Close()
+                w.FindMenu("mnuFileClose").PerformClick()
             End Try
-            Assert.True(TestEnv.PumpUntil(Function() w.Exited, 10), "no exit event")
+            Assert.True(TestEnv.PumpUntil(Function() w.Exited AndAlso w.Host.IsDisposed, 10), "no exit event, or the host window stayed")
             Assert.Equal({False, True}, w.Locks)
             Assert.Null(w.Plugin.PluginAction)
         End Using

@@ -11,11 +11,13 @@ Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement
 Friend Class DeviceWindow
     Public Plugin As CGsLpPh20Plugin
     Public View As Form
+    ''' <summary>The launcher's host window the view is opened in; Nothing for the view shown on its own.</summary>
+    Public Host As Launcher.FHostWindow
     Public ReadOnly AccessEnds As New List(Of String)
     Public ReadOnly Locks As New List(Of Boolean)
     Public Exited As Boolean
 
-    Public Sub New(env As TestEnv, info As CDeviceManagementInfo)
+    Public Sub New(env As TestEnv, info As CDeviceManagementInfo, Optional inHostWindow As Boolean = False)
         Plugin = New CGsLpPh20Plugin(info, env.DataFolder)
         Dim action As pluginAction = Plugin.CreatePluginAction()
         Assert.NotNull(action)
@@ -31,8 +33,14 @@ Friend Class DeviceWindow
         action.SetTargetDevice(device)
         Assert.True(action.Init(appContext, New Bean()))
         View = DirectCast(action, Form)
-        View.Show()
-        Assert.True(action.Execute(Nothing))
+        If inHostWindow Then
+            Host = New Launcher.FHostWindow()
+            Host.Show()
+            Assert.True(Host.Open(action))
+        Else
+            View.Show()
+            Assert.True(action.Execute(Nothing))
+        End If
         Assert.True(TestEnv.PumpUntil(Function() AccessEnds.Count = 1, 90), "the first load did not end")
     End Sub
 
@@ -51,9 +59,10 @@ Friend Class DeviceWindow
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The menu item in the view's own menu strip, or in the host window's, where it merged.</summary>
     Public Function FindMenu(name As String) As ToolStripItem
         Dim all As Func(Of ToolStripItemCollection, IEnumerable(Of ToolStripItem)) = Function(items) items.Cast(Of ToolStripItem)().SelectMany(Function(i) {i}.Concat(If(TypeOf i Is ToolStripMenuItem, all(DirectCast(i, ToolStripMenuItem).DropDownItems), {})))
-        Return all(Find(Of MenuStrip)("mnuMain").Items).Single(Function(i) i.Name = name)
+        Return all(If(Host Is Nothing, Find(Of MenuStrip)("mnuMain"), Host.MainMenuStrip).Items).Single(Function(i) i.Name = name)
     End Function
 
     ''' <summary>The settings the window works on (what its views show and edit).</summary>

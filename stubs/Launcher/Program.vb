@@ -1,12 +1,14 @@
 ' Stand-in for the host application's start: plays the host's part of loading the plug-in for one device.
 ' Options: --host ADDRESS (env MFP_HOST, default 127.0.0.1), --password TEXT (env MFP_ADMIN_PASSWORD, default admin),
-' --data FOLDER (env MFP_DATA_FOLDER, default <temp>/gslp-data), --local (work on the encrypted local file).
+' --data FOLDER (env MFP_DATA_FOLDER, default <temp>/gslp-data), --local (work on the encrypted local file),
+' --super-restore FILE (a backup a wizard left: the plug-in offers to restore it before the first load).
 Imports System.IO
 Imports DRADEVIO.bt.psda.Core.DataContainer.BeanDefine
 Imports DRADEVIO.bt.psda.pluginAction.PluginImpl
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin
 Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.CEnumDefine
 Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement
+Imports DRADEVIO.bt.psa.v2.SdkLib
 
 ' The project's root namespace is Launcher, so this module is Launcher.Program.
 Public Module Program
@@ -21,6 +23,7 @@ Public Module Program
         Application.EnableVisualStyles()
 
         Dim info As CDeviceManagementInfo = CreateDeviceManagementInfo(host, password, args.Contains("--local"))
+        RegisterSuperRestore(info, args, dataFolder)
         Dim plugin As New CGsLpPh20Plugin(info, dataFolder)
         ' A device managed by local file is registered with a new, empty local file.
         If info.IsLocalFileManagement AndAlso Not File.Exists(dataFolder & info.LocalFileName) Then
@@ -39,8 +42,20 @@ Public Module Program
 
         action.SetTargetDevice(CreateTargetDevice(info))
         action.Init(CreateAppContext(), New Bean())
-        action.Execute(Nothing)
-        Application.Run(DirectCast(action, Form))
+        Dim hostWindow As New FHostWindow()
+        AddHandler hostWindow.Shown, Sub(sender, e) hostWindow.Open(action)
+        Application.Run(hostWindow)
+    End Sub
+
+    ''' <summary>As the host does for a device with a backup a wizard left (--super-restore FILE): enables super
+    ''' restore with the backup's name in the data folder, where a file given from elsewhere is copied.</summary>
+    Private Sub RegisterSuperRestore(info As CDeviceManagementInfo, args As String(), dataFolder As String)
+        Dim index As Integer = Array.IndexOf(args, "--super-restore")
+        If index < 0 OrElse index + 1 >= args.Length Then Return
+        Dim name As String = Path.GetFileName(args(index + 1))
+        If Not File.Exists(dataFolder & name) AndAlso File.Exists(args(index + 1)) Then File.Copy(args(index + 1), dataFolder & name)
+        info.SuperRestoreInfo.FileName = name
+        info.SuperRestoreInfo.Enable = True
     End Sub
 
     ''' <summary>As the host's installer does: copies the plug-in's data files (definitions, schemas) shipped in
@@ -63,11 +78,19 @@ Public Module Program
         Return If(String.IsNullOrEmpty(value), defaultValue, value)
     End Function
 
-    ''' <summary>The registered device, with every function enabled, to be loaded from the device.</summary>
+    ''' <summary>The registered device, with every function enabled, to be loaded from the device, and the
+    ''' identity the device reported when it was registered (none for an unreachable one).</summary>
     Private Function CreateDeviceManagementInfo(host As String, password As String, isLocal As Boolean) As CDeviceManagementInfo
         Dim info As New CDeviceManagementInfo With {
             .GroupName = "Launcher", .RegisterName = host, .HostAddress = host,
             .IsLocalFileManagement = isLocal, .LocalFileName = "localfile-" & host & ".dat"}
+        Dim mfp As CSimulatedMfp = CSimulatedMfp.Connect(host)
+        If mfp IsNot Nothing Then
+            info.ModelName = mfp.ModelName
+            info.MacAddress = mfp.MacAddress
+            info.FWVersion = mfp.FirmwareVersion
+            info.SysObjectId = mfp.SysObjectId
+        End If
         info.AdminInfo.Password = password
         info.AdminInfo.SavePassword = True
         ' One entry per function, in the order of the function values (callers index the list by them).
