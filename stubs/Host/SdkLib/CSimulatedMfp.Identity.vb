@@ -38,8 +38,8 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
         Private Function Identity(ByVal name As String, ByVal defaultValue As String) As String
             Dim file As String = Path.Combine(Folder, "identity.txt")
             If Not System.IO.File.Exists(file) Then Return defaultValue
-            Dim line As String = System.IO.File.ReadAllLines(file).FirstOrDefault(Function(l) l.Trim().StartsWith(name & "="))
-            Return If(line Is Nothing, defaultValue, line.Substring(line.IndexOf("="c) + 1).Trim())
+            Dim pair As String() = System.IO.File.ReadAllLines(file).Select(Function(l) l.Split({"="c}, 2)).FirstOrDefault(Function(p) p.Length = 2 AndAlso p(0).Trim() = name)
+            Return If(pair Is Nothing, defaultValue, pair(1).Trim())
         End Function
     End Class
 End Namespace
