@@ -9,26 +9,72 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Utility
 Public Class ValidationTests
 
     <Fact>
-    Public Sub AbbrCheck_RefusesTooLongNameMissingAddressAndBadFaxNumber()
+    Public Sub AbbrCheck_AcceptsOfferedSearchKeys_RefusesTooLongNameMissingAddressAndBadFaxNumber()
         Using env As New TestEnv()
             env.Plugin(env.Info())
             Validater.InitAddress_Abbr()
-            Dim abbr As New Address.CAbbr With {.AbbrNo = "1", .Name = New String("a"c, 72)}
-            abbr.SendConfiguration.AddressInfo.SendMode = "Fax"
-            abbr.SendConfiguration.AddressInfo.FaxMode.PhoneNumber = "0123-456"
+            Dim abbr As New Address.CAbbr With {.AbbrNo = "1", .Name = "Sales"}
+            abbr.SendConfiguration.AddressInfo.SendMode = "Email"
+            abbr.SendConfiguration.AddressInfo.EmailMode.ToInfo = "sales@example.com"
             Dim message As String = Nothing
-            Assert.True(CAbbr.Validator(abbr, message, ""), message)
+            ' Every search key the edit dialog offers (a Japanese device offers them all) saves.
+            Dim device As New DRADEVIO.bt.psa.v2.DataObject.CDevice
+            device.DeviceData.DeviceAdminSetting.DeviceDetailInfo.DeviceGeneralInfo.MarketArea = "JPN"
+            For Each key As DRADEVIO.bt.psa.v2.Library.Combo.CComboBoxListItem In CDeviceInfo.GetSearchKeyItemList(device, False)
+                abbr.SearchKey = key.ValueMember
+                Assert.True(CAbbr.Validator(abbr, message, ""), key.ValueMember & ": " & message)
+            Next
+            abbr.SearchKey = "Xyz"
+            Assert.False(CAbbr.Validator(abbr, message, ""))
 
+            ' 72 is the device's limit; a character of three UTF-8 bytes counts two.
+            abbr.SearchKey = "Abc"
+            abbr.Name = New String("a"c, 72)
+            Assert.True(CAbbr.Validator(abbr, message, ""), message)
             abbr.Name = New String("a"c, 73)
             Assert.False(CAbbr.Validator(abbr, message, ""))
-            Assert.NotEqual("", message)
+            Assert.Equal("ValidateError_OverLength", message)
+            abbr.Name = New String("€"c, 37)
+            Assert.False(CAbbr.Validator(abbr, message, ""))
 
             abbr.Name = "Sales"
-            abbr.SendConfiguration.AddressInfo.FaxMode.PhoneNumber = ""
+            abbr.SendConfiguration.AddressInfo.EmailMode.ToInfo = ""
             Assert.False(CAbbr.Validator(abbr, message, ""))
+            Assert.Equal("ValidateError_Neccesary", message)
 
+            abbr.SendConfiguration.AddressInfo.SendMode = "Fax"
+            abbr.SendConfiguration.AddressInfo.FaxMode.PhoneNumber = "0123-456"
+            Assert.True(CAbbr.Validator(abbr, message, ""), message)
             abbr.SendConfiguration.AddressInfo.FaxMode.PhoneNumber = "12AB"
             Assert.False(CAbbr.Validator(abbr, message, ""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TitleCheck_AcceptsTitleAmongEmptySlots_RefusesTooLongTitle()
+        Using env As New TestEnv()
+            env.Plugin(env.Info())
+            Validater.InitDevicePermanentSetting_Scan()
+            ' The scan block as the device keeps it: ten title and text slots, eight prefix/suffix slots.
+            Dim scan As New AdminSetting.Permanent.CScan
+            For i As Integer = 1 To 10
+                scan.SubjectSettingList.Add(New AdminSetting.Permanent.Parameter.CSubjectSetting With {.SubjectNo = i.ToString()})
+                scan.ContentSettingList.Add(New AdminSetting.Permanent.Parameter.CContentSetting With {.ContentNo = i.ToString()})
+            Next
+            For i As Integer = 1 To 8
+                scan.PrefixSettingList.Add(New AdminSetting.Permanent.Parameter.CPrefixSetting With {.Index = i.ToString()})
+                scan.SuffixSettingList.Add(New AdminSetting.Permanent.Parameter.CSuffixSetting With {.Index = i.ToString()})
+            Next
+            Dim message As String = Nothing
+            scan.SubjectSettingList(1).SubjectTitle = "Monthly report"
+            scan.ContentSettingList(0).Content = "Please find the scan attached."
+            scan.PrefixSettingList(0).Prefix = "ftp://"
+            scan.SuffixSettingList(0).Suffix = "/scans"
+            Assert.True(CSubjectContent.Validator(scan, message), message)
+
+            scan.SubjectSettingList(1).SubjectTitle = New String("t"c, 65)
+            Assert.False(CSubjectContent.Validator(scan, message))
+            Assert.Equal("ValidateError_OverLength", message)
         End Using
     End Sub
 
@@ -46,6 +92,9 @@ Public Class ValidationTests
                 admin.PermanentSetting.Power.SleepMode.Value = "240"
                 CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
                 Assert.Empty(parameters.AdminErrorList)
+                ' The error list shows no list-size items, so the device's three SNMP users and its calendar of days are checked here.
+                Assert.True(Validater.Executes(admin.NetworkSetting.Snmp))
+                Assert.True(Validater.Executes(admin.PermanentSetting.WorkingDaySetting))
 
                 admin.NetworkSetting.FtpClient.PortNo = "65536"
                 CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
