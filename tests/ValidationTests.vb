@@ -95,6 +95,12 @@ Public Class ValidationTests
                 ' The error list shows no list-size items, so the device's three SNMP users and its calendar of days are checked here.
                 Assert.True(Validater.Executes(admin.NetworkSetting.Snmp))
                 Assert.True(Validater.Executes(admin.PermanentSetting.WorkingDaySetting))
+                ' Server authentication with one domain entered checks the device's twenty domain slots, numbered from 1.
+                Dim auth = device.DeviceData.Authentication.AuthSetting
+                auth.AuthMode.AuthType = "Server"
+                auth.AuthMode.ServerSetting.ServerType = "ActiveDirectory"
+                auth.AuthMode.ServerSetting.ActiveDirectoryDomainInfoList(0).ActiveDirectoryDomain = "example.com"
+                Assert.True(Validater.Execute(auth), Validater.ErrorItem_AUTH_SETTING.ToString() & " " & Validater.ErrorStatus.ToString())
 
                 admin.NetworkSetting.FtpClient.PortNo = "65536"
                 CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
