@@ -26,6 +26,7 @@ Public Class ValidationTests
             Next
             abbr.SearchKey = "Xyz"
             Assert.False(CAbbr.Validator(abbr, message, ""))
+            Assert.Equal("ValidateError_OutofEnum", message)
 
             ' 72 is the device's limit; a character of three UTF-8 bytes counts two.
             abbr.SearchKey = "Abc"
