@@ -1,4 +1,5 @@
 Namespace GUI.Setting.Authentication.UserControl
+    <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
     Partial Class UCtlListSelect
         Inherits System.Windows.Forms.UserControl
 
