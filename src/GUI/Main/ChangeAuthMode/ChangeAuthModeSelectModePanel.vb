@@ -86,6 +86,14 @@ Public Class ChangeAuthModeSelectModePanel
         myMessageBoxTitle = objParameterInfo.MessageBoxTitle
     End Sub
 
+    ''' <summary>
+    ''' Shows the device's current mode, then the template list.
+    ''' </summary>
+    Private Sub myInit()
+        Me.txtAuthModeValue.Text = CWizardResource.GetAuthModeDisplayExpression(m_WizardSetting.Device.DeviceDataB02.Authentication.AuthSetting)
+        UpdateList()
+    End Sub
+
     Private Sub UpdateList()
         Dim objItem As ListViewItem
         Dim strString As String
@@ -129,7 +137,7 @@ Public Class ChangeAuthModeSelectModePanel
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ChangeAuthModeSelectModePanel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        UpdateList()
+        myInit()
 
         '------------------------------------------------------------
         '前の処理でnext押下後、戻るや、前に戻った場合に、選択されたものを
