@@ -70,9 +70,7 @@ Public Class FInputCryptoKey
                 ''「入力して下さい」ダイアログを表示
                 Dim mMessageBox As New CMessageBox("")
                 mMessageBox.ShowErrorMsg("GUI.Main.FileIO.FInputCryptoKey.PasswordError", "")
-                ' The OK button's own DialogResult has already marked the dialog to close, so
-                ' resetting it to None keeps the dialog open for re-entry.
-                Me.DialogResult = DialogResult.None
+                ' btnOK has no DialogResult of its own, so the dialog stays open for re-entry.
                 Return
 
             End If
