@@ -3,9 +3,11 @@ Imports DRADEVIO.bt.psa.v2.DataObject
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.UserAuth
+Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Setting.Authentication
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Utility
 Imports DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement
+Imports DRADEVIO.bt.psa.v2.SdkLib
 Imports EEditFlag = DRADEVIO.bt.psa.v2.DataObject.Device.Common.CEnumDefine.EEditFlag
 
 Public Class EditTests
@@ -196,6 +198,96 @@ Public Class EditTests
                 Assert.Equal({DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Library.CResource.GetResource("Message_FindKeyWordNotFound")}, watcher.Texts)
                 Assert.Equal(2, list.SelectedIndices(0))
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrackAndUserAdd_InTheWindow_RefuseLongNameAndWeakPassword_AreWrittenToDevice()
+        Using env As New TestEnv()
+            ' A device with users and accounts, where passwords must follow the rule.
+            Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
+            Dim seed = mfp.Read()
+            seed.Authentication.AuthSetting.AuthMode.AuthType = "Device"
+            seed.Authentication.AuthSetting.TrackMode.TrackType = "OnWithUserAuthentication"
+            seed.DeviceAdminSetting.PermanentSetting.Security.IsPasswordAgreement = True
+            mfp.Write(seed)
+            Dim w As New DeviceWindow(env, env.Info())
+            ' What the user types into each edit dialog in turn before pressing OK: first a refused entry, then a good one.
+            Dim entries As New Queue(Of String())({({"txtTrackName", New String("S"c, 20)}), ({"txtTrackName", "Sales", "txtPassword", "sales123"}),
+                                                   ({"txtName", "alice", "txtPassword", "abc"}), ({"txtName", "alice", "txtPassword", "alice123"})})
+            Dim messages As New List(Of String)
+            Dim waiting As Form = Nothing
+            Using answer As New Timer With {.Interval = 50}
+                AddHandler answer.Tick, Sub()
+                                            For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal AndAlso o.Visible AndAlso o IsNot waiting).ToList()
+                                                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                If text IsNot Nothing Then
+                                                    messages.Add(CStr(text.GetValue(f)))
+                                                    f.DialogResult = DialogResult.OK
+                                                    waiting = Nothing
+                                                    Exit For
+                                                End If
+                                                waiting = f
+                                                If f.GetType().Name = "FEdit" Then
+                                                    Dim entry = entries.Dequeue()
+                                                    For i As Integer = 0 To entry.Length - 1 Step 2
+                                                        f.Controls.Find(entry(i), True).Single().Controls.Find("txtData", True).OfType(Of TextBox)().Single().Text = entry(i + 1)
+                                                    Next
+                                                ElseIf f.GetType().Name = "FList" Then
+                                                    DirectCast(f.Controls.Find("lstAuthTemplate", True).Single(), ListView).Items(0).Selected = True
+                                                Else
+                                                    f.DialogResult = DialogResult.OK
+                                                    Continue For
+                                                End If
+                                                f.BeginInvoke(New Action(AddressOf DirectCast(f.Controls.Find("btnOK", True).Single(), Button).PerformClick))
+                                            Next
+                                        End Sub
+                answer.Start()
+                Try
+                    For Each node In {CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthAccountType, CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthUserType}
+                        w.SelectNode(node)
+                        w.Find(Of Button)("btnAdd_AcsD").PerformClick()
+                    Next
+                    Assert.Empty(entries)
+                    Assert.Equal({"ValidateError_OverLength", "Error_PasswordAgreement"}.Select(Function(k) Library.CResource.GetResource(k)), messages)
+                    Assert.Equal({"Sales"}, w.Device.DeviceData.Authentication.TrackCollection.Cast(Of CTrackInfo)().Select(Function(t) t.TrackSetting.TrackName))
+                    Assert.Equal({"alice"}, w.Device.DeviceData.Authentication.UserCollection.Cast(Of CUserInfo)().Select(Function(u) u.AuthUserSetting.UserName))
+
+                    w.Find(Of Button)("btnWrite_AcsD").PerformClick()
+                    Assert.True(TestEnv.PumpUntil(Function() w.AccessEnds.Count = 2, 90), "the write did not end")
+                    Assert.Equal("0", w.AccessEnds(1))
+                Finally
+                    w.View.Close()
+                End Try
+            End Using
+            With mfp.Read().Authentication
+                Assert.Equal({"Sales/sales123"}, .TrackCollection.Cast(Of CTrackInfo)().Select(Function(t) t.TrackSetting.TrackName & "/" & t.TrackSetting.TrackPassword))
+                Assert.Equal({"alice/alice123"}, .UserCollection.Cast(Of CUserInfo)().Select(Function(u) u.AuthUserSetting.UserName & "/" & u.AuthUserSetting.Password))
+            End With
+        End Using
+    End Sub
+    <Fact>
+    Public Sub KeyDialog_MismatchedConfirmation_StaysOpenForReentry()
+        Using dialog As New GUI.Main.FileIO.FInputCryptoKey("") With {.EnableConfirm = True}, typing As New Timer With {.Interval = 50}
+            Dim confirmations As New Queue(Of String)({"secret2", "secret1"})
+            Dim messages As New List(Of String)
+            Dim waiting As Boolean = False
+            AddHandler typing.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot dialog AndAlso o.Modal AndAlso o.Visible).ToList()
+                                            messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                            f.DialogResult = DialogResult.OK
+                                            waiting = False
+                                        Next
+                                        If waiting OrElse Not dialog.Visible Then Return
+                                        dialog.Controls.Find("txtPassword", True).Single().Text = "secret1"
+                                        dialog.Controls.Find("txtPasswordConfirm", True).Single().Text = confirmations.Dequeue()
+                                        waiting = True
+                                        dialog.BeginInvoke(New Action(AddressOf DirectCast(dialog.Controls.Find("btnOK", True).Single(), Button).PerformClick))
+                                    End Sub
+            typing.Start()
+            Assert.Equal(DialogResult.OK, dialog.ShowDialog())
+            Assert.Equal({Library.CResource.GetResource("GUI.Main.FileIO.FInputCryptoKey.PasswordError")}, messages)
+            Assert.Equal("secret1", dialog.Key)
         End Using
     End Sub
 End Class

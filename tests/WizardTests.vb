@@ -15,11 +15,13 @@ Public Class WizardTests
                 Assert.Equal("None", device.DeviceData.Authentication.AuthSetting.AuthMode.AuthType)
                 Dim pages As New List(Of String)
                 Dim triedSame As Boolean = False
+                Dim currentMode As String = Nothing
                 watcher.Wizard = Sub(f)
                                      Dim page = f.Controls.Find("pnlClient_No", True).Single().Controls(0)
                                      If pages.LastOrDefault() <> page.GetType().Name Then pages.Add(page.GetType().Name)
                                      Dim nextButton = DirectCast(f.Controls.Find("btnNext_Acs", True).Single(), Button)
                                      If TypeOf page Is ChangeAuthMode.ChangeAuthModeSelectModePanel Then
+                                         currentMode = page.Controls.Find("txtAuthModeValue", True).Single().Text
                                          Dim list = DirectCast(page.Controls.Find("lstAuthTemplate", True).Single(), ListView)
                                          ' First the mode the device already has (refused), then device user authentication.
                                          Dim wanted = If(triedSame, "Device/None", "None/None")
@@ -35,6 +37,7 @@ Public Class WizardTests
                                  End Sub
                 Dim wizard As New ChangeAuthMode.CWizardControl(info, device, plugin.Template, view, plugin.LogFolderPath, plugin.DataFolderPath, plugin.CryptoKey, plugin.MessageBoxTitle, plugin.HelpFolderPath)
                 Assert.True(wizard.Execute(), String.Join(",", pages))
+                Assert.Equal("None", currentMode)
                 Assert.Equal({DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Library.CResource.GetResource("Message.Error.SelectSameAuthMode")}, watcher.Texts)
                 Assert.Equal("Device", wizard.ResultDevice.DeviceData.Authentication.AuthSetting.AuthMode.AuthType)
 
