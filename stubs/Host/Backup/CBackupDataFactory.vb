@@ -83,13 +83,30 @@ Namespace DRADEVIO.bt.psa.v2.Backup
                     Using aes As Aes = CreateAes(cryptoKey, salt)
                         aes.IV = iv
                         Using crypto As New CryptoStream(file, aes.CreateDecryptor(), CryptoStreamMode.Read)
-                            Return TryCast(New BinaryFormatter().Deserialize(crypto), CCommonBackupContainer)
+                            Return HandOut(TryCast(New BinaryFormatter().Deserialize(crypto), CCommonBackupContainer))
                         End Using
                     End Using
                 End Using
             Catch ex As Exception
                 Return Nothing
             End Try
+        End Function
+
+        ''' <summary>
+        ''' The address books as a loaded file gives them: free slots None; named entries registered (Setting), or, in
+        ''' a file holding only a device's image (an export, no working data), entries to write to the device (Update).
+        ''' </summary>
+        Private Shared Function HandOut(ByVal container As CCommonBackupContainer) As CCommonBackupContainer
+            If container Is Nothing Then Return Nothing
+            For Each mfp As CMfpData In container.MfpDataList
+                Dim device As DataObject.CDevice = If(mfp.IntegratedMfpData Is Nothing, Nothing, mfp.IntegratedMfpData.Device)
+                If device Is Nothing Then Continue For
+                Dim named As DataObject.Device.Common.CEnumDefine.EEditFlag = If(device.DeviceData Is Nothing, DataObject.Device.Common.CEnumDefine.EEditFlag.Update, DataObject.Device.Common.CEnumDefine.EEditFlag.Setting)
+                For Each data As DataObject.Device.CDeviceData In {device.DeviceData, device.DeviceDataB01, device.DeviceDataB02}
+                    If data IsNot Nothing Then data.Address.HandOut(named)
+                Next
+            Next
+            Return container
         End Function
 
         Private Shared Function CreateAes(ByVal cryptoKey As String, ByVal salt As Byte()) As Aes

@@ -203,14 +203,15 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
         End Function
 
         ''' <summary>
-        ''' What the device keeps of written entries: added/edited ones become Setting, deleted address
-        ''' entries become free (blank) slots with their number, deleted users and accounts are removed (the rest renumbered).
+        ''' What the device keeps of written entries: every kept one is Setting; deleted address entries (Delete or
+        ''' RemoveOrdersBy1stImport) and unnamed ones become free (None) slots with their number, deleted users and accounts are removed (the rest renumbered).
         ''' </summary>
         Protected Shared Sub SettleEdits(ByVal data As CDeviceData)
             With data.Address
                 Settle(.AbbrCollection, Function(o) New Address.CAbbr With {.AbbrNo = o.AbbrNo})
                 Settle(.GroupAbbrCollection, Function(o) New Address.CGroupAbbr With {.GroupAbbrNo = o.GroupAbbrNo})
                 Settle(.ProgramKeyCollection, Function(o) New Address.CProgramKey With {.KeyNo = o.KeyNo})
+                .HandOut(CEnumDefine.EEditFlag.Setting)
             End With
             With data.Authentication
                 Settle(.UserCollection, Nothing)
@@ -228,22 +229,24 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
                 For Each list As IList In New IList() {.ContentSettingList, .SubjectSettingList, .PrefixSettingList, .SuffixSettingList}
                     Settle(list, Function(o)
                                      o.ClearData()
-                                     o.EditFlag = CEnumDefine.EEditFlag.Read
+                                     o.EditFlag = CEnumDefine.EEditFlag.None
                                      Return o
-                                 End Function)
+                                 End Function, False)
                 Next
             End With
         End Sub
 
-        ''' <summary>blank gives what a deleted entry becomes; Nothing removes it.</summary>
-        Private Shared Sub Settle(ByVal list As IList, ByVal blank As Func(Of Object, Object))
+        ''' <summary>blank gives what a deleted entry becomes; Nothing removes it. Kept entries become Setting (only added and changed ones unless all).</summary>
+        Private Shared Sub Settle(ByVal list As IList, ByVal blank As Func(Of Object, Object), Optional ByVal all As Boolean = True)
             For i As Integer = list.Count - 1 To 0 Step -1
                 Dim item As Object = list(i)
                 Select Case CType(item.EditFlag, CEnumDefine.EEditFlag)
+                    Case CEnumDefine.EEditFlag.Delete, CEnumDefine.EEditFlag.RemoveOrdersBy1stImport
+                        If blank Is Nothing Then list.RemoveAt(i) Else list(i) = blank(item)
                     Case CEnumDefine.EEditFlag.Add, CEnumDefine.EEditFlag.Edit
                         item.EditFlag = CEnumDefine.EEditFlag.Setting
-                    Case CEnumDefine.EEditFlag.Delete
-                        If blank Is Nothing Then list.RemoveAt(i) Else list(i) = blank(item)
+                    Case Else
+                        If all Then item.EditFlag = CEnumDefine.EEditFlag.Setting
                 End Select
             Next
         End Sub

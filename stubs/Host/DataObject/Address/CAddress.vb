@@ -18,6 +18,13 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
         Public Function Copy() As CAddress
             Return DRADEVIO.Stubs.DeepCopy(Me)
         End Function
+
+        ' As the address book is handed out when read: free slots None, named unedited entries the given state.
+        Friend Sub HandOut(ByVal named As CEnumDefine.EEditFlag)
+            AbbrCollection.HandOut(named)
+            GroupAbbrCollection.HandOut(named)
+            ProgramKeyCollection.HandOut(named)
+        End Sub
     End Class
 
     ' How many slots the device has for one kind of address.
@@ -119,6 +126,18 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
         Public Function IsError() As Boolean
             Return Exists(Function(x) x.IsError)
         End Function
+
+        ' As a list is handed out when read: a slot without a name is free (None); a named one that
+        ' carries no edit takes the given state.
+        Friend Sub HandOut(ByVal named As CEnumDefine.EEditFlag)
+            For Each item As T In Me
+                If item.Name = "" Then
+                    item.EditFlag = CEnumDefine.EEditFlag.None
+                ElseIf item.EditFlag = CEnumDefine.EEditFlag.None OrElse item.EditFlag = CEnumDefine.EEditFlag.Setting Then
+                    item.EditFlag = named
+                End If
+            Next
+        End Sub
     End Class
 
     Friend NotInheritable Class AddressUtil

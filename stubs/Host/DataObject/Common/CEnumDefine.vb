@@ -3,79 +3,88 @@
 Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
     Partial Public Class CEnumDefine
 
-        ' Edit state of a data item (None = 0 = a new, unedited item).
+        ' Edit state of a data item. The plug-in's files name one state in several ways; each line
+        ' below names the members of one state, and they share one value.
         Public Enum EEditFlag
+            ' An empty slot, nothing registered: None, Nothing, NoEntry, NO_ENTRY, Unregistered.
             None = 0
-            [Nothing] = 0
+            [Nothing] = None
+            NoEntry = None
+            NO_ENTRY = None
+            Unregistered = None
+            ' Registered and unchanged (as read from the device or file): Setting, Save, Cover, Read, Registered,
+            ' Exist, Original, NORMAL, Default, Non, NoModify, NoChange, NoEdit, NotEdit, UnChanged, notFoundError.
+            Setting
+            Save = Setting
+            Cover = Setting
+            [Read] = Setting
+            Registered = Setting
+            [Exist] = Setting
+            [Original] = Setting
+            NORMAL = Setting
+            [Default] = Setting
+            Non = Setting
+            NoModify = Setting
+            NoChange = Setting
+            NoEdit = Setting
+            NotEdit = Setting
+            UnChanged = Setting
+            notFoundError = Setting
+            ' Added here: Add, Append, Edited, NewModify.
+            Add
+            Append = Add
+            Edited = Add
+            NewModify = Add
+            ' Changed here: Update, Edit, Modify, Modified, Updated, IsChanged, Changed, Change.
+            EDIT
+            [Update] = EDIT
+            Modify = [Update]
+            Modified = [Update]
+            Updated = [Update]
+            IsChanged = [Update]
+            Changed = [Update]
+            [Change] = [Update]
+            ' Marked for deletion: Delete, Deleted, D.
+            [Delete]
+            Deleted = [Delete]
+            D = [Delete]
+            ' In error: Error, IsError, EditError, existErrorCurrentPane.
+            [ERROR]
+            IsError = [ERROR]
+            EditError = [ERROR]
+            existErrorCurrentPane = [ERROR]
+            ' Same as another entry: Duplicate, DuplicateError.
+            DUPLICATE
+            DuplicateError = DUPLICATE
             A
             AD
-            Add
             AddDelete
             ALL
             ALLERROR
             AM
-            Append
-            [Change]
-            Changed
-            Cover
-            D
-            [Default]
-            [Delete]
             DeleteAdd
-            Deleted
             DeleteEdit
-            DUPLICATE
-            DuplicateError
             E
-            EDIT
-            Edited
-            EditError
             [Empty]
             [Entry]
-            [ERROR]
             Error_Original
             ErrorAddNewSetting
             ErrorImport
             ErrorSetting
-            [Exist]
-            existErrorCurrentPane
             [Failure]
             [Insert]
             Invalid
-            IsChanged
-            IsError
             M
-            Modified
-            Modify
-            NewModify
-            NO_ENTRY
-            NoChange
-            NoEdit
-            NoEntry
-            NoModify
-            Non
-            NORMAL
-            NotEdit
-            notFoundError
             NotOverWrite
             NotSupport
-            [Original]
             R
-            [Read]
-            Registered
             Removed
             RemoveOrdersBy1stImport
             Reserve
-            [Save]
-            Setting
-            UnChanged
             UndoDelete
             UndoEntry
             UndoModify
             [Unknown]
-            Unregistered
-            [Update]
-            Updated
             [Warning]
             [Write]
         End Enum
@@ -106,15 +115,16 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             Ifax
             INTERNET_FAX = Ifax
             Ftp
-            FtpServer
             Smb
             Box
             NetWareBox
-            Server
             UniversalSend
             PROGRAM_SCAN
             PROGRAM_FAX
             PredefinedGroup = GroupAbbr
+            ' A file server destination: Ftp, FtpServer (FTP); Smb, Server (SMB).
+            FtpServer = Ftp
+            Server = Smb
         End Enum
 
         ' Unit of lengths shown and entered (metric, decimal inch, fractional inch).

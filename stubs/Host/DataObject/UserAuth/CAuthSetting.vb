@@ -24,7 +24,8 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.UserAuth
             LocalDAP
             NetworkDAP
             CardAuth
-            Both
+            ' User authentication with account tracks: UserAuthAndTrack, Both.
+            Both = UserAuthAndTrack
         End Enum
 
         Public Property EditFlag As Common.CEnumDefine.EEditFlag
