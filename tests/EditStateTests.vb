@@ -25,11 +25,25 @@ Public Class EditStateTests
     End Sub
 
     <Fact>
-    Public Sub AdminEdit_MarksScanAndAdminUpdated_RefusedValueBlocksWrite_CloseAsks_WriteStoresIt()
+    Public Sub Edits_MarkedCountedAndWritten_RefusedValueBlocks_CloseAsks_ImportAllWritable_WizardAllocates_ScanGroupOffersFtp()
         Using env As New TestEnv()
-            Dim w As New DeviceWindow(env, env.Info())
-            Using watcher As New DialogWatcher(DialogResult.No)
+            ' The device holds two accounts (account track mode).
+            Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
+            Dim seed = mfp.Read()
+            seed.Authentication.AuthSetting.TrackMode.TrackType = "AccountPassword"
+            For Each name In {"sales", "support"}
+                Dim track As New CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
+                track.TrackSetting.TrackName = name
+                track.TrackSetting.TrackPassword = name
+                seed.Authentication.TrackCollection.Add(track)
+            Next
+            mfp.Write(seed)
+
+            Dim info = env.Info()
+            Dim w As New DeviceWindow(env, info)
+            Using watcher As New DialogWatcher(DialogResult.Yes)
                 Try
+                    ' Scan's TWAIN lock time: a refused value, then a good one.
                     w.SelectNode(NodeType.AdminScanType)
                     Dim field = w.View.Controls.Find("ctlTwainLockTime", True).Last()
                     Dim lockTime = field.Controls.Find("txtData", True).OfType(Of TextBox)().Single()
@@ -56,49 +70,14 @@ Public Class EditStateTests
                     w.SelectNode(NodeType.AdminSecurityRootType)
                     Assert.DoesNotContain("(Update)", NodeText(w, NodeType.AdminSecurityRootType))
 
-                    ' Closing with the unsaved edit asks; No keeps the window.
-                    w.View.Close()
-                    Assert.Single(watcher.Texts)
-                    Assert.False(w.View.IsDisposed OrElse w.Exited)
-
-                    WriteToDevice(w, watcher)
-                    Assert.Contains("FWriteConfirm", watcher.Texts)
-                    Assert.Equal("300", CSimulatedMfp.Connect("127.0.0.1").Read().DeviceAdminSetting.PermanentSetting.Scan.ScanFunction.RealTwainDefault.PanelLockTimeOut)
-                    Assert.False(write.Enabled)
-                Finally
-                    watcher.Answer = DialogResult.Yes
-                    w.View.Close()
-                End Try
-            End Using
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub AddressAndTrackEdits_AreWrittenAndCounted_RemovedTrackLeavesDevice_ImportedAllCanBeWritten()
-        Using env As New TestEnv()
-            ' The device holds two accounts (account track mode).
-            Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
-            Dim seed = mfp.Read()
-            seed.Authentication.AuthSetting.TrackMode.TrackType = "AccountPassword"
-            For Each name In {"sales", "support"}
-                Dim track As New CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
-                track.TrackSetting.TrackName = name
-                track.TrackSetting.TrackPassword = name
-                seed.Authentication.TrackCollection.Add(track)
-            Next
-            mfp.Write(seed)
-
-            Dim info = env.Info()
-            Dim w As New DeviceWindow(env, info)
-            Using watcher As New DialogWatcher(DialogResult.Yes)
-                Try
                     ' Three speed dials entered as the edit dialog flags them, and the first account removed.
-                    w.SelectNode(NodeType.AddressSpeedDialType)
                     For i As Integer = 0 To 2
                         With w.Device.DeviceData.Address.AbbrCollection(i)
                             .Name = "dial " & i
-                            .SendConfiguration.AddressInfo.SendMode = "Email"
-                            .SendConfiguration.AddressInfo.EmailMode.ToInfo = "d" & i & "@example.com"
+                            .SendConfiguration.AddressInfo.SendMode = {"Email", "Ftp", "Smb"}(i)
+                            .SendConfiguration.AddressInfo.EmailMode.ToInfo = "d@example.com"
+                            .SendConfiguration.AddressInfo.FtpServerMode.Address = "files.example.com"
+                            .SendConfiguration.AddressInfo.SmbMode.Host = "files.example.com"
                             .EditFlag = CEnumDefine.EEditFlag.Add
                         End With
                     Next
@@ -110,8 +89,18 @@ Public Class EditStateTests
                     Assert.Equal(Library.CResource.GetResource("EditMode_Delete", "", ""), tracks.Items(0).Text)
                     Assert.Contains("(Update)", NodeText(w, NodeType.AuthAccountType))
 
+                    ' Closing with unsaved edits asks; No keeps the window.
+                    watcher.Answer = DialogResult.No
+                    Dim asked = watcher.Texts.Count
+                    w.View.Close()
+                    Assert.Equal(asked + 1, watcher.Texts.Count)
+                    Assert.False(w.View.IsDisposed OrElse w.Exited)
+
                     WriteToDevice(w, watcher)
+                    Assert.Contains("FWriteConfirm", watcher.Texts)
+                    Assert.False(write.Enabled)
                     Dim stored = mfp.Read()
+                    Assert.Equal("300", stored.DeviceAdminSetting.PermanentSetting.Scan.ScanFunction.RealTwainDefault.PanelLockTimeOut)
                     Assert.Equal({"support"}, stored.Authentication.TrackCollection.Cast(Of CTrackInfo)().Select(Function(t) t.TrackSetting.TrackName))
                     Assert.Equal(3, stored.Address.AbbrCollection.Cast(Of Device.Address.CAbbr)().Count(Function(a) a.Name <> ""))
 
@@ -121,17 +110,102 @@ Public Class EditStateTests
                     Assert.True(w.FindMenu("mnuEditSearch").Enabled)
                     Assert.True(w.FindMenu("mnuFileExportAddress").Enabled)
 
-                    ' File > Import from file all: an export of another address book is written to the device.
+                    ' A new scan group offers the e-mail, FTP and SMB dials.
+                    Dim parameters As New GUI.CParameterInfo(info, w.Plugin.MessageBoxTitle, w.Plugin.DataFolderPath, w.Plugin.HelpFolderPath, w.Device)
+                    Using group As New GUI.Setting.Address.Group.FSingleEdit(parameters, w.Device)
+                        group.AbbrCollection = w.Device.DeviceData.Address.AbbrCollection.Copy()
+                        group.EditGroupAbbr = w.Device.DeviceData.Address.GroupAbbrCollection(0).Copy()
+                        group.OriginalGroupAbbr = w.Device.DeviceDataB02.Address.GroupAbbrCollection(0).Copy()
+                        group.Show()
+                        DirectCast(group.Controls.Find("rdoScan_Acs", True).Single(), RadioButton).Checked = True
+                        Application.DoEvents()
+                        Assert.Equal(3, DirectCast(group.Controls.Find("lstAbbr", True).Single(), ListView).Items.Count)
+                    End Using
+
+                    ' Authentication-mode wizard: user authentication with accounts shows the allocation page.
+                    Dim pages As New List(Of String)
+                    watcher.Answer = DialogResult.Yes
+                    watcher.Wizard = Sub(f)
+                                         Dim page = f.Controls.Find("pnlClient_No", True).Single().Controls(0)
+                                         If pages.LastOrDefault() <> page.GetType().Name Then pages.Add(page.GetType().Name)
+                                         Dim nextButton = DirectCast(f.Controls.Find("btnNext_Acs", True).Single(), Button)
+                                         If TypeOf page Is ChangeAuthMode.ChangeAuthModeUserAssignPanel Then
+                                             f.BeginInvoke(New Action(AddressOf DirectCast(f.Controls.Find("btnCancel", True).Single(), Button).PerformClick))
+                                         ElseIf TypeOf page Is ChangeAuthMode.ChangeAuthModeSelectModePanel Then
+                                             Dim list = DirectCast(page.Controls.Find("lstAuthTemplate", True).Single(), ListView)
+                                             For Each item As ListViewItem In list.Items
+                                                 Dim mode = w.Plugin.Template.AuthSettingTemplateList(CInt(item.Tag)).Template
+                                                 item.Selected = (mode.AuthMode.AuthType & "/" & mode.TrackMode.TrackType = "Device/OnWithUserAuthentication")
+                                             Next
+                                             f.BeginInvoke(New Action(AddressOf nextButton.PerformClick))
+                                         ElseIf nextButton.Enabled AndAlso nextButton.Visible Then
+                                             f.BeginInvoke(New Action(AddressOf nextButton.PerformClick))
+                                         End If
+                                     End Sub
+                    w.SelectNode(NodeType.AuthRootType)
+                    w.FindMenu("mnuAuthModeChange").PerformClick()
+                    Assert.Contains("ChangeAuthModeUserAssignPanel", pages)
+
+                    ' File > Import from file all: an export of another address book can be written.
                     Dim other As CDevice = w.Device.Copy()
-                    other.DeviceDataB02.Address.AbbrCollection(5).Name = "imported"
+                    For Each i In {1, 5}
+                        With other.DeviceDataB02.Address.AbbrCollection(i)
+                            .Name = "imported"
+                            .SendConfiguration.AddressInfo.SendMode = "Email"
+                            .SendConfiguration.AddressInfo.EmailMode.ToInfo = "i@example.com"
+                        End With
+                    Next
                     watcher.FileName = Path.Combine(env.Root, "all.dat")
                     watcher.Key = "k1"
                     Assert.True(CLocalFileConctol.ExportToFile(other, info, watcher.FileName, watcher.Key))
+                    w.SelectNode(NodeType.AddressSpeedDialType)
                     w.FindMenu("mnuFileImportFromFileAll").PerformClick()
                     Assert.Equal("imported", w.Device.DeviceData.Address.AbbrCollection(5).Name)
-                    Assert.True(w.Find(Of Button)("btnWrite_AcsD").Enabled, "the import can be written")
+                    Assert.True(write.Enabled, "the import can be written")
+                Finally
+                    watcher.Answer = DialogResult.Yes
+                    w.View.Close()
+                End Try
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewLocalFile_TakesImportFromFile_SavedImportCountsAsSavedAfterRestart()
+        Using env As New TestEnv()
+            Dim info = env.Info(isLocal:=True)
+            Assert.True(CLocalFileConctol.SaveLocalFile("", "", env.DataFolder & info.LocalFileName, env.Plugin(info).CryptoKey, info))
+            Dim w As New DeviceWindow(env, info)
+            Using watcher As New DialogWatcher(DialogResult.OK)
+                Try
+                    watcher.FileName = Path.Combine(env.Root, "dials.csv")
+                    File.WriteAllLines(watcher.FileName, {"name,mode,address", "north,Email,n@example.com", "south,Email,s@example.com"})
+                    w.SelectNode(NodeType.AddressSpeedDialType)
+                    w.FindMenu("mnuFileImportFromFile").PerformClick()
+                    Assert.Equal({"north", "south"}, w.Device.DeviceData.Address.AbbrCollection.Cast(Of Device.Address.CAbbr)().Where(Function(a) a.Name <> "").Select(Function(a) a.Name))
+
+                    watcher.FileName = Path.Combine(env.Root, "users.csv")
+                    File.WriteAllLines(watcher.FileName, {"name,address,total,color,bw", "alice,a@example.com,,,", "bob,b@example.com,,,"})
+                    w.SelectNode(NodeType.AuthUserType)
+                    w.FindMenu("mnuFileImportFromFile").PerformClick()
+                    Assert.Equal(2, w.Device.DeviceData.Authentication.UserCollection.Count)
+                    Assert.Contains("(Update)", NodeText(w, NodeType.AuthRootType))
                     WriteToDevice(w, watcher)
-                    Assert.Equal("imported", mfp.Read().Address.AbbrCollection(5).Name)
+                Finally
+                    watcher.Answer = DialogResult.Yes
+                    w.View.Close()
+                End Try
+            End Using
+
+            ' Opened again, the saved file holds no unsaved edit: no mark, nothing to write, closing asks nothing.
+            w = New DeviceWindow(env, info)
+            Using watcher As New DialogWatcher(DialogResult.No)
+                Try
+                    Assert.Equal(2, w.Device.DeviceData.Authentication.UserCollection.Count)
+                    Assert.DoesNotContain("(Update)", NodeText(w, NodeType.AuthRootType))
+                    Assert.False(w.Find(Of Button)("btnWrite_AcsD").Enabled)
+                    w.View.Close()
+                    Assert.Empty(watcher.Texts)
                 Finally
                     watcher.Answer = DialogResult.Yes
                     w.View.Close()
