@@ -16,6 +16,16 @@ Public Class EditStateTests
         Return DeviceWindow.AllNodes(w.Find(Of TreeView)("treFunc").Nodes).First(Function(n) n.Tag.Equals(type)).Text
     End Function
 
+    ''' <summary>Runs the checks on the open window, then closes it (answering Yes to its question).</summary>
+    Private Shared Sub Checking(w As DeviceWindow, watcher As DialogWatcher, checks As Action)
+        Try
+            checks()
+        Finally
+            watcher.Answer = DialogResult.Yes
+            w.View.Close()
+        End Try
+    End Sub
+
     Private Shared Sub WriteToDevice(w As DeviceWindow, watcher As DialogWatcher)
         Dim ends = w.AccessEnds.Count
         watcher.Answer = DialogResult.OK
@@ -42,7 +52,7 @@ Public Class EditStateTests
             Dim info = env.Info()
             Dim w As New DeviceWindow(env, info)
             Using watcher As New DialogWatcher(DialogResult.Yes)
-                Try
+                Checking(w, watcher, Sub()
                     ' Scan's TWAIN lock time: a refused value, then a good one.
                     w.SelectNode(NodeType.AdminScanType)
                     Dim field = w.View.Controls.Find("ctlTwainLockTime", True).Last()
@@ -162,10 +172,7 @@ Public Class EditStateTests
                     w.FindMenu("mnuFileImportFromFileAll").PerformClick()
                     Assert.Equal("imported", w.Device.DeviceData.Address.AbbrCollection(5).Name)
                     Assert.True(write.Enabled, "the import can be written")
-                Finally
-                    watcher.Answer = DialogResult.Yes
-                    w.View.Close()
-                End Try
+                End Sub)
             End Using
         End Using
     End Sub
@@ -177,7 +184,7 @@ Public Class EditStateTests
             Assert.True(CLocalFileConctol.SaveLocalFile("", "", env.DataFolder & info.LocalFileName, env.Plugin(info).CryptoKey, info))
             Dim w As New DeviceWindow(env, info)
             Using watcher As New DialogWatcher(DialogResult.OK)
-                Try
+                Checking(w, watcher, Sub()
                     watcher.FileName = Path.Combine(env.Root, "dials.csv")
                     File.WriteAllLines(watcher.FileName, {"name,mode,address", "north,Email,n@example.com", "south,Email,s@example.com"})
                     w.SelectNode(NodeType.AddressSpeedDialType)
@@ -191,25 +198,19 @@ Public Class EditStateTests
                     Assert.Equal(2, w.Device.DeviceData.Authentication.UserCollection.Count)
                     Assert.Contains("(Update)", NodeText(w, NodeType.AuthRootType))
                     WriteToDevice(w, watcher)
-                Finally
-                    watcher.Answer = DialogResult.Yes
-                    w.View.Close()
-                End Try
+                End Sub)
             End Using
 
             ' Opened again, the saved file holds no unsaved edit: no mark, nothing to write, closing asks nothing.
             w = New DeviceWindow(env, info)
             Using watcher As New DialogWatcher(DialogResult.No)
-                Try
+                Checking(w, watcher, Sub()
                     Assert.Equal(2, w.Device.DeviceData.Authentication.UserCollection.Count)
                     Assert.DoesNotContain("(Update)", NodeText(w, NodeType.AuthRootType))
                     Assert.False(w.Find(Of Button)("btnWrite_AcsD").Enabled)
                     w.View.Close()
                     Assert.Empty(watcher.Texts)
-                Finally
-                    watcher.Answer = DialogResult.Yes
-                    w.View.Close()
-                End Try
+                End Sub)
             End Using
         End Using
     End Sub
