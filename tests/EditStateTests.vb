@@ -80,6 +80,14 @@ Public Class EditStateTests
                     w.SelectNode(NodeType.AdminSecurityRootType)
                     Assert.DoesNotContain("(Update)", NodeText(w, NodeType.AdminSecurityRootType))
 
+                    ' Closing with the unsaved admin edit asks; No keeps the window.
+                    watcher.Answer = DialogResult.No
+                    Dim asked = watcher.Texts.Count
+                    w.View.Close()
+                    Assert.Equal(asked + 1, watcher.Texts.Count)
+                    Assert.False(w.View.IsDisposed OrElse w.Exited)
+
+                    watcher.Answer = DialogResult.Yes
                     ' Three speed dials entered as the edit dialog flags them, and the first account removed.
                     For i As Integer = 0 To 2
                         With w.Device.DeviceData.Address.AbbrCollection(i)
@@ -98,13 +106,6 @@ Public Class EditStateTests
                     w.Find(Of Button)("btnDelete_Acs").PerformClick()
                     Assert.Equal(Library.CResource.GetResource("EditMode_Delete", "", ""), tracks.Items(0).Text)
                     Assert.Contains("(Update)", NodeText(w, NodeType.AuthAccountType))
-
-                    ' Closing with unsaved edits asks; No keeps the window.
-                    watcher.Answer = DialogResult.No
-                    Dim asked = watcher.Texts.Count
-                    w.View.Close()
-                    Assert.Equal(asked + 1, watcher.Texts.Count)
-                    Assert.False(w.View.IsDisposed OrElse w.Exited)
 
                     WriteToDevice(w, watcher)
                     Assert.Contains("FWriteConfirm", watcher.Texts)
