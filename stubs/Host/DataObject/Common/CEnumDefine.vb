@@ -6,14 +6,16 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
         ' Edit state of a data item. The plug-in's files name one state in several ways; each line
         ' below names the members of one state, and they share one value.
         Public Enum EEditFlag
-            ' An empty slot, nothing registered: None, Nothing, NoEntry, NO_ENTRY, Unregistered.
+            ' An empty slot, nothing registered: None, Nothing, NoEntry, NO_ENTRY, Unregistered, R, UndoEntry.
             None = 0
             [Nothing] = None
             NoEntry = None
             NO_ENTRY = None
             Unregistered = None
+            R = None
+            UndoEntry = None
             ' Registered and unchanged (as read from the device or file): Setting, Save, Cover, Read, Registered,
-            ' Exist, Original, NORMAL, Default, Non, NoModify, NoChange, NoEdit, NotEdit, UnChanged, notFoundError.
+            ' Exist, Original, NORMAL, Default, Non, NoModify, NoChange, NoEdit, NotEdit, UnChanged, notFoundError, E.
             Setting
             Save = Setting
             Cover = Setting
@@ -30,12 +32,15 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             NotEdit = Setting
             UnChanged = Setting
             notFoundError = Setting
-            ' Added here: Add, Append, Edited, NewModify.
+            E = Setting
+            ' Added here: Add, Append, Edited, NewModify, A, Entry.
             Add
             Append = Add
             Edited = Add
             NewModify = Add
-            ' Changed here: Update, Edit, Modify, Modified, Updated, IsChanged, Changed, Change.
+            A = Add
+            [Entry] = Add
+            ' Changed here: Update, Edit, Modify, Modified, Updated, IsChanged, Changed, Change, M.
             EDIT
             [Update] = EDIT
             Modify = [Update]
@@ -44,6 +49,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             IsChanged = [Update]
             Changed = [Update]
             [Change] = [Update]
+            M = [Update]
             ' Marked for deletion: Delete, Deleted, D.
             [Delete]
             Deleted = [Delete]
@@ -56,7 +62,6 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             ' Same as another entry: Duplicate, DuplicateError.
             DUPLICATE
             DuplicateError = DUPLICATE
-            A
             AD
             AddDelete
             ALL
@@ -64,9 +69,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             AM
             DeleteAdd
             DeleteEdit
-            E
             [Empty]
-            [Entry]
             Error_Original
             ErrorAddNewSetting
             ErrorImport
@@ -74,15 +77,12 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             [Failure]
             [Insert]
             Invalid
-            M
             NotOverWrite
             NotSupport
-            R
             Removed
             RemoveOrdersBy1stImport
             Reserve
             UndoDelete
-            UndoEntry
             UndoModify
             [Unknown]
             [Warning]
