@@ -121,7 +121,7 @@ Public Class EditTests
             setting.UpdateCounterClearSettingUser(u)
         Next
         Assert.Equal({True, True, False}, users.Select(Function(u) u.IsExecuteCounterClear))
-        Assert.Equal({EEditFlag.Update, EEditFlag.Add, EEditFlag.Delete}, users.Select(Function(u) u.EditFlag))
+        Assert.Equal(New EEditFlag() {EEditFlag.Update, EEditFlag.Add, EEditFlag.Delete}, users.Select(Function(u) u.EditFlag).ToArray())
     End Sub
 
     <Fact>
