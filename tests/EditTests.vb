@@ -220,9 +220,9 @@ Public Class EditTests
             Using answer As New Timer With {.Interval = 50}
                 AddHandler answer.Tick, Sub()
                                             For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal AndAlso o.Visible AndAlso o IsNot waiting).ToList()
-                                                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                Dim text = DialogWatcher.MessageText(f)
                                                 If text IsNot Nothing Then
-                                                    messages.Add(CStr(text.GetValue(f)))
+                                                    messages.Add(text)
                                                     f.DialogResult = DialogResult.OK
                                                     waiting = Nothing
                                                     Exit For
@@ -274,7 +274,7 @@ Public Class EditTests
             Dim waiting As Boolean = False
             AddHandler typing.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(o) o IsNot dialog AndAlso o.Modal AndAlso o.Visible).ToList()
-                                            messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                            messages.Add(DialogWatcher.MessageText(f))
                                             f.DialogResult = DialogResult.OK
                                             waiting = False
                                         Next

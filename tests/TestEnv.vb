@@ -98,6 +98,12 @@ Friend Class DialogWatcher
         Return target.GetType().BaseType.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(target)
     End Function
 
+    ''' <summary>The text of a message box (kept in a field of its own form); Nothing for any other form.</summary>
+    Public Shared Function MessageText(f As Form) As String
+        Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(text Is Nothing, Nothing, CStr(text.GetValue(f)))
+    End Function
+
     Private Sub Tick(sender As Object, e As EventArgs) Handles m_Timer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Wizard IsNot Nothing AndAlso f.GetType().Name = "FWizardMain" Then
@@ -118,9 +124,8 @@ Friend Class DialogWatcher
                 Next
                 DirectCast(f.Controls.Find("btnOK", True).Single(), Button).PerformClick()
             Else
-                ' A message box keeps its text in a field of its own form.
-                Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If text IsNot Nothing Then Texts(Texts.Count - 1) = CStr(text.GetValue(f))
+                Dim text = MessageText(f)
+                If text IsNot Nothing Then Texts(Texts.Count - 1) = text
                 f.DialogResult = Answer
             End If
         Next
