@@ -266,6 +266,37 @@ Public Class EditTests
             End With
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EmailSmtp_SendingOnAndNewServer_IsWritten_AndOpensAgainWithItsValues()
+        Using env As New TestEnv(), watcher As New DialogWatcher()
+            For Each pass In {1, 2}
+                ' The second window is the restart: the view opens again from what the device stored.
+                Dim w As New DeviceWindow(env, env.Info())
+                Try
+                    w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminEMailSmtpType)
+                    Dim part = Function(field As String, name As String) w.View.Controls.Find(field, True).Last().Controls.Find(name, True)
+                    Dim sending = part("ctlMailSendEnable", "chkData_Acs").OfType(Of CheckBox)().Single()
+                    Dim server = part("ctlMailSendServerAddress", "txtData").OfType(Of TextBox)().Single()
+                    If pass = 2 Then
+                        Assert.True(sending.Checked)
+                        Assert.Equal("smtp.example.com", server.Text)
+                        Assert.Equal("Off", part("ctlMailSendAuthSetting", "cmbAuthenticationType").OfType(Of ComboBox)().Single().SelectedValue)
+                        Exit For
+                    End If
+                    sending.Checked = True
+                    server.Text = "smtp.example.com"
+                    w.Find(Of Button)("btnWrite_AcsD").PerformClick()
+                    Assert.True(TestEnv.PumpUntil(Function() w.AccessEnds.Count = 2, 90), "the write did not end")
+                    Assert.Equal("0", w.AccessEnds(1))
+                    Assert.Equal("Off", CSimulatedMfp.Connect("127.0.0.1").Read().DeviceAdminSetting.NetworkSetting.MailSend.Authentication.Type)
+                Finally
+                    w.View.Close()
+                End Try
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub KeyDialog_MismatchedConfirmation_StaysOpenForReentry()
         Using dialog As New GUI.Main.FileIO.FInputCryptoKey("") With {.EnableConfirm = True}, typing As New Timer With {.Interval = 50}

@@ -61,8 +61,9 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
             If System.IO.File.Exists(file) Then System.IO.File.Replace(file & ".new", file, Nothing) Else System.IO.File.Move(file & ".new", file)
         End Sub
 
-        ''' <summary>A new device: default data with the device's fixed slots, lists, capacities and port numbers.</summary>
-        Private Shared Function FactoryDefaults() As CDeviceData
+        ''' <summary>A new device: default data with the device's fixed slots, lists, capacities, port numbers,
+        ''' the first item of each choice (or its off/none/auto/standard one) and the firmware version of its identity.</summary>
+        Private Function FactoryDefaults() As CDeviceData
             Dim data As New CDeviceData
             With data.DeviceAdminSetting.DeviceDetailInfo
                 .LoadingOption.Hdd.Installed = Boolean.TrueString
@@ -70,6 +71,7 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
                 .SupportFunction.Print = Boolean.TrueString
                 .SupportFunction.Scan = Boolean.TrueString
                 .SupportFunction.Fax = Boolean.TrueString
+                .DeviceGeneralInfo.VersionList.Add(New AdminSetting.DetailInfo.CVersion With {.Name = "Firmware", .Code = FirmwareVersion})
             End With
             With data.Address
                 .AbbrConfiguration.MaxValue = "2000"
@@ -115,6 +117,9 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
                 .Fax.MultiLinesSetting.CircuitParameter.NumberOfReceive = "2"
                 .Power.LowPower.Value = "15"
                 .Power.SleepMode.Value = "30"
+                .Scan.CompressMono = "Mmr" : .Scan.CompressJpeg = "Standard" : .Power.SavePowerKey = "LowPower"
+                .Fax.Information.Tti = "Off" : .Fax.Information.Rti = "Off" : .Fax.CircuitParameter.DialType = "Pb" : .Fax.CircuitParameter.ReceiveType = "Auto"
+                .Fax.MultiLinesSetting.LineSetting.Line2Setting = "TxRx" : .Fax.MultiLinesSetting.CircuitParameter.DialType = "Pb"
                 For Each day As String In {"Sun", "Mon", "Tue", "Wed", "Thu", "Fri", "Sat"}
                     .WeeklyTimer.WeeklyTimerSettingList.Add(New AdminSetting.Permanent.Parameter.CWeeklyTimerSetting With {.Week = day})
                 Next
@@ -152,7 +157,7 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
                 For i As Integer = 0 To 4
                     .IPFiltering.Admission.AddressRangeList.Add(New AdminSetting.Network.Parameter.CFilteringAddressRange With {.Index = n(i), .StartAddress = "0.0.0.0", .EndAddress = "0.0.0.0"})
                     .IPFiltering.Rejection.AddressRangeList.Add(New AdminSetting.Network.Parameter.CFilteringAddressRange With {.Index = n(i), .StartAddress = "0.0.0.0", .EndAddress = "0.0.0.0"})
-                    Dim server As New AdminSetting.Network.Parameter.CLdapServer With {.Index = n(i), .ServerAddress = "0.0.0.0", .PortNo = "389", .SslPortNo = "636", .MaxResult = "100", .TimeOut = "60"}
+                    Dim server As New AdminSetting.Network.Parameter.CLdapServer With {.Index = n(i), .ServerAddress = "0.0.0.0", .PortNo = "389", .SslPortNo = "636", .MaxResult = "100", .TimeOut = "60", .AuthenticationMethod = "Anonymous", .ServerAuthenticationMethod = "SetValue"}
                     server.AuthenticationUserList.Add(New AdminSetting.Network.Parameter.CAuthenticationUser With {.Index = "1"})
                     .Ldap.ServerList.Add(server)
                 Next
@@ -161,9 +166,11 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
                 Next
                 For i As Integer = 0 To 1
                     .WindowsNetwork.Wins.WinsServerList.Add(New AdminSetting.Network.Parameter.CWinsServer With {.Index = n(i), .IpAddress = "0.0.0.0"})
-                    .Snmp.CommunityList.Add(New AdminSetting.Network.Parameter.CCommunity With {.Index = n(i), .AccessRight = {"ReadWrite", "ReadOnly"}(i)})
+                    .Snmp.CommunityList.Add(New AdminSetting.Network.Parameter.CCommunity With {.Index = n(i), .AccessRight = {"ReadOnly", "ReadWrite"}(i)})
                 Next
-                .NetWare.PServerList.Add(New AdminSetting.Network.Parameter.CPServer With {.Index = "1"})
+                .NetWare.PServerList.Add(New AdminSetting.Network.Parameter.CPServer With {.Index = "1", .Mode = "Nds"})
+                .NetWare.FrameType = "Auto" : .NetWare.PrintMode = "PServer" : .Ldap.DefaultServer = "1" : .Ipp.IppAuthentication.AuthenticationType = "RequestUserName"
+                .WindowsNetwork.ScanFunction.NtlmSetting = "V1" : .Snmp.ReadUserSecurityLevel = "None" : .Snmp.WriteUserSecurityLevel = "None"
                 .NetWare.NPrinterList.Add(New AdminSetting.Network.Parameter.CNPrinter With {.Index = "1"})
                 .WindowsNetwork.Host = "KMHOST"
                 .WindowsNetwork.WorkGroup = "WORKGROUP"
@@ -173,7 +180,7 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib
                 .FtpClient.PortNo = "21" : .FtpClient.Proxy.PortNo = "21" : .FtpClient.TimeOut = "60"
                 .Snmp.UdpPortNo = "161"
                 .MailSend.ServerAddress = "0.0.0.0" : .MailSend.PortNo = "25" : .MailSend.SslTslPortNo = "465" : .MailSend.TimeOut = "60"
-                .MailSend.ServerLimit.LimitSize = "0" : .MailSend.Authentication.PopBeforeSmtpSetting = "5"
+                .MailSend.ServerLimit.LimitSize = "0" : .MailSend.Authentication.PopBeforeSmtpSetting = "5" : .MailSend.Authentication.Type = "Off"
                 .MailReceive.ServerAddress = "0.0.0.0" : .MailReceive.PortNo = "110" : .MailReceive.SslTslPortNo = "995" : .MailReceive.TimeOut = "30"
                 .TcpSocket.PortNo = "59158" : .TcpSocket.SslPortNo = "59159" : .TcpSocket.AsciiModePortNo = "59160"
                 .Ntp.PortNo = "123"
