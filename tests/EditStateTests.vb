@@ -34,6 +34,27 @@ Public Class EditStateTests
         Assert.Equal("0", w.AccessEnds.Last())
     End Sub
 
+    ''' <summary>Clicks Edit; in the dialog it opens types the text into the input box and presses OK (a dialog still open
+    ''' after that, refused, is cancelled).</summary>
+    Private Shared Sub EditInDialog(w As DeviceWindow, watcher As DialogWatcher, box As String, text As String)
+        watcher.Answer = DialogResult.None
+        Dim typed = False
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) o.Modal AndAlso o.Visible AndAlso o.Controls.Find(box, True).Length > 0)
+                                       If f Is Nothing Then Return
+                                       If typed Then f.DialogResult = DialogResult.Cancel : Return
+                                       typed = True
+                                       watcher.Answer = DialogResult.OK
+                                       f.Controls.Find(box, True).Single().Controls.Find("txtData", True).Single().Text = text
+                                       DirectCast(f.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+                                   End Sub
+            timer.Start()
+            w.Find(Of Button)("btnEdit_AcsD").PerformClick()
+        End Using
+        watcher.Answer = DialogResult.Yes
+    End Sub
+
     <Fact>
     Public Sub Edits_MarkedCountedAndWritten_RefusedValueBlocks_CloseAsks_ImportAllWritable_WizardAllocates_ScanGroupOffersFtp()
         Using env As New TestEnv()
@@ -46,6 +67,20 @@ Public Class EditStateTests
                 track.TrackSetting.TrackName = name
                 track.TrackSetting.TrackPassword = name
                 seed.Authentication.TrackCollection.Add(track)
+            Next
+            ' Two groups of the first speed dial and two texts.
+            For i As Integer = 0 To 1
+                With seed.Address.GroupAbbrCollection(i)
+                    .Name = "group " & i
+                    .SendGroup = "Scan"
+                    .AbbrNoList.Add("1")
+                    .EditFlag = CEnumDefine.EEditFlag.Setting
+                End With
+                With seed.DeviceAdminSetting.PermanentSetting.Scan.ContentSettingList(i + 1)
+                    .Content = "text " & i
+                    .IsEntry = True
+                    .EditFlag = CEnumDefine.EEditFlag.Setting
+                End With
             Next
             mfp.Write(seed)
 
@@ -121,6 +156,32 @@ Public Class EditStateTests
                     Assert.True(w.FindMenu("mnuEditSearch").Enabled)
                     Assert.True(w.FindMenu("mnuFileExportAddress").Enabled)
 
+                    ' A group and a text from the device renamed, another of each removed: alone they can be written.
+                    w.SelectNode(NodeType.AddressGroupType)
+                    Dim groups = w.Find(Of ListView)("lstGroup")
+                    groups.SelectedItems.Clear()
+                    groups.Items(0).Selected = True
+                    EditInDialog(w, watcher, "txtName", "renamed group")
+                    Assert.Equal(Library.CResource.GetResource("EditMode_Update", "", ""), groups.Items(0).Text)
+                    Assert.Contains("(Update)", NodeText(w, NodeType.AddressGroupType))
+                    groups.Items(0).Selected = False
+                    groups.Items(1).Selected = True
+                    w.Find(Of Button)("btnDelete_Acs").PerformClick()
+                    w.SelectNode(NodeType.AddressTextType)
+                    Dim texts = w.Find(Of ListView)("lstTitle")
+                    texts.SelectedItems.Clear()
+                    texts.Items(1).Selected = True
+                    EditInDialog(w, watcher, "txtMailInfo", "renamed text")
+                    Assert.Equal(Library.CResource.GetResource("EditMode_Update", "", ""), texts.Items(1).Text)
+                    texts.Items(1).Selected = False
+                    texts.Items(2).Selected = True
+                    w.Find(Of Button)("btnDelete_Acs").PerformClick()
+                    Assert.True(write.Enabled)
+                    WriteToDevice(w, watcher)
+                    stored = mfp.Read()
+                    Assert.Equal({"renamed group"}, stored.Address.GroupAbbrCollection.Cast(Of Device.Address.CGroupAbbr)().Where(Function(g) g.Name <> "").Select(Function(g) g.Name))
+                    Assert.Equal({"renamed text"}, stored.DeviceAdminSetting.PermanentSetting.Scan.ContentSettingList.Where(Function(t) t.Content <> "").Select(Function(t) t.Content))
+
                     ' A new scan group offers the e-mail, FTP and SMB dials.
                     Dim parameters As New GUI.CParameterInfo(info, w.Plugin.MessageBoxTitle, w.Plugin.DataFolderPath, w.Plugin.HelpFolderPath, w.Device)
                     Using group As New GUI.Setting.Address.Group.FSingleEdit(parameters, w.Device)
@@ -173,6 +234,13 @@ Public Class EditStateTests
                     w.FindMenu("mnuFileImportFromFileAll").PerformClick()
                     Assert.Equal("imported", w.Device.DeviceData.Address.AbbrCollection(5).Name)
                     Assert.True(write.Enabled, "the import can be written")
+
+                    ' Two new program keys, as the edit dialog flags them, are counted.
+                    For i As Integer = 0 To 1
+                        w.Device.DeviceData.Address.ProgramKeyCollection(i).EditFlag = CEnumDefine.EEditFlag.Add
+                    Next
+                    w.SelectNode(NodeType.AddressProgramType)
+                    Assert.StartsWith("2 / 400", w.Find(Of Label)("lblProgramItemCount").Text)
                 End Sub)
             End Using
         End Using

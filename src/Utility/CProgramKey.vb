@@ -124,10 +124,11 @@ Namespace Utility
 
             For Each objProgramKey As Address.CProgramKey In objProgramKeyCollection
                 With objProgramKey
-                    ' Only Updated, Setting and ErrorAddNewSetting count as used slots; a key
+                    ' Only Add, Updated, Setting and ErrorAddNewSetting count as used slots; a key
                     ' flagged ErrorSetting does not.
                     Select Case .EditFlag
-                        Case Common.CEnumDefine.EEditFlag.Updated, _
+                        Case Common.CEnumDefine.EEditFlag.Add, _
+                            Common.CEnumDefine.EEditFlag.Updated, _
                             Common.CEnumDefine.EEditFlag.Setting, _
                             Common.CEnumDefine.EEditFlag.ErrorAddNewSetting
                             intEntryCount = intEntryCount + 1

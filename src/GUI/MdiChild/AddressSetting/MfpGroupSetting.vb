@@ -406,9 +406,9 @@ Namespace GUI.MdiChild.AddressSetting
                     Else
                         ' update
                         Select Case eOrgEditFlag
-                            Case CEnumDefine.EEditFlag.Add
-                                ' 新規追加／エラーにし、新規登録をキャンセルする
-                                .EditGroupAbbr.EditFlag = CEnumDefine.EEditFlag.Reserve
+                            Case CEnumDefine.EEditFlag.Setting
+                                ' A registered group becomes a changed one.
+                                .EditGroupAbbr.EditFlag = CEnumDefine.EEditFlag.Update
                             Case CEnumDefine.EEditFlag.NoEntry
                                 ' 未登録データへの登録
                                 .EditGroupAbbr.EditFlag = CEnumDefine.EEditFlag.Edited
@@ -711,7 +711,7 @@ Namespace GUI.MdiChild.AddressSetting
                     With objGroupAbbr
                         ' 完了時点では、編集ステータス、削除
                         Select Case .EditFlag
-                            Case CEnumDefine.EEditFlag.Reserve, CEnumDefine.EEditFlag.Add
+                            Case CEnumDefine.EEditFlag.Setting, CEnumDefine.EEditFlag.Update
                                 .EditFlag = CEnumDefine.EEditFlag.Delete
                             Case CEnumDefine.EEditFlag.Edited
                                 .EditFlag = CEnumDefine.EEditFlag.NoEntry

@@ -381,10 +381,10 @@ Namespace GUI.MdiChild.AddressSetting
 
         Dim objSelectedTitle As DataObject.Device.AdminSetting.Permanent.Parameter.CContentSetting = SelectedObject(i)
 
-        ' Nothing and Modify become Delete. Entry, UndoDelete and UndoModify become UndoEntry.
-        ' Other flags are left as they are.
+        ' Registered (Setting) and changed (Update) texts become Delete. Entry, UndoDelete and
+        ' UndoModify become UndoEntry. Other flags are left as they are.
         Select Case objSelectedTitle.EditFlag
-          Case EEditFlag.Nothing, EEditFlag.Modify
+          Case EEditFlag.Setting, EEditFlag.Update
             objSelectedTitle.EditFlag = EEditFlag.Delete
           Case EEditFlag.Entry
             objSelectedTitle.EditFlag = EEditFlag.UndoEntry
@@ -469,14 +469,14 @@ Namespace GUI.MdiChild.AddressSetting
               flag = Me.GetOriginalInfo(intEditIndex).EditFlag
 
               ' Unchanged text puts back the edit flag the original copy had. Changed text turns
-              ' an original Modify into Nothing and UndoEntry into Entry. Any other flag keeps its
+              ' an original Setting into Update and UndoEntry into Entry. Any other flag keeps its
               ' current value.
               If fContentEdit.EditScan.ContentSettingList(intEditIndex).Content.Equals(Me.GetOriginalInfo(intEditIndex).Content) Then
                 .EditFlag = flag
               Else
                 Select Case flag
-                  Case EEditFlag.Modify
-                    .EditFlag = EEditFlag.Nothing
+                  Case EEditFlag.Setting
+                    .EditFlag = EEditFlag.Update
                   Case EEditFlag.UndoEntry
                     .EditFlag = EEditFlag.Entry
                 End Select
