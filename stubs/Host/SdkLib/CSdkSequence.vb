@@ -204,7 +204,8 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
 
         ''' <summary>
         ''' What the device keeps of written entries: every kept one is Setting; deleted address entries (Delete or
-        ''' RemoveOrdersBy1stImport) and unnamed ones become free (None) slots with their number, deleted users and accounts are removed (the rest renumbered).
+        ''' RemoveOrdersBy1stImport) and unnamed ones become free (None) slots with their number, title/text/prefix/suffix slots
+        ''' in the empty state (None) are emptied (no text, not registered), deleted users and accounts are removed (the rest renumbered).
         ''' </summary>
         Protected Shared Sub SettleEdits(ByVal data As CDeviceData)
             With data.Address
@@ -232,6 +233,11 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
                                      o.EditFlag = CEnumDefine.EEditFlag.None
                                      Return o
                                  End Function, False)
+                    For Each o As Object In list
+                        If o.EditFlag <> CEnumDefine.EEditFlag.None Then Continue For
+                        o.ClearData()
+                        If TypeOf o Is AdminSetting.Permanent.Parameter.CMailTextSetting Then o.IsEntry = False
+                    Next
                 Next
             End With
         End Sub

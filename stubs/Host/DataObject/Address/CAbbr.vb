@@ -63,7 +63,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
         Public Property EnableCommunicationSetting As String = ""
         Public Property JobCommonConfiguration As CJobCommonConfiguration = New CJobCommonConfiguration
         Public Property ScanConfiguration As CScanConfiguration = New CScanConfiguration
-        Public Property SendConfiguration As CSendConfiguration = New CSendConfiguration
+        Public Property SendConfiguration As CSendConfiguration = New CSendConfiguration With {.SendGroup = "Scan"}
         Public Property FaxConfiguration As CFaxConfiguration = New CFaxConfiguration
 
         Public ReadOnly Property DispKeyNo As String

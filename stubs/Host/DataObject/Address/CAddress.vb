@@ -91,7 +91,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
             Get
                 Select Case EditFlag
                     Case CEnumDefine.EEditFlag.None, CEnumDefine.EEditFlag.Read, CEnumDefine.EEditFlag.ALL,
-                         CEnumDefine.EEditFlag.NORMAL, CEnumDefine.EEditFlag.Write, CEnumDefine.EEditFlag.Setting,
+                         CEnumDefine.EEditFlag.Write, CEnumDefine.EEditFlag.Setting,
                          CEnumDefine.EEditFlag.Save, CEnumDefine.EEditFlag.NoEntry, CEnumDefine.EEditFlag.AddDelete,
                          CEnumDefine.EEditFlag.Invalid, CEnumDefine.EEditFlag.Unknown
                         Return False

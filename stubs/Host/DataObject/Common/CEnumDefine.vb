@@ -15,7 +15,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             R = None
             UndoEntry = None
             ' Registered and unchanged (as read from the device or file): Setting, Save, Cover, Read, Registered,
-            ' Exist, Original, NORMAL, Default, Non, NoModify, NoChange, NoEdit, NotEdit, UnChanged, notFoundError, E.
+            ' Exist, Original, Default, Non, NoModify, NoChange, NoEdit, NotEdit, UnChanged, notFoundError, E.
             Setting
             Save = Setting
             Cover = Setting
@@ -23,7 +23,6 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             Registered = Setting
             [Exist] = Setting
             [Original] = Setting
-            NORMAL = Setting
             [Default] = Setting
             Non = Setting
             NoModify = Setting
@@ -33,11 +32,12 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Common
             UnChanged = Setting
             notFoundError = Setting
             E = Setting
-            ' Added here: Add, Append, Edited, NewModify, A, Entry.
+            ' Added here: Add, Append, Edited, NewModify, NORMAL, A, Entry.
             Add
             Append = Add
             Edited = Add
             NewModify = Add
+            NORMAL = Add
             A = Add
             [Entry] = Add
             ' Changed here: Update, Edit, Modify, Modified, Updated, IsChanged, Changed, Change, M.

@@ -83,11 +83,11 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Address As String = ""
         Public Property Folder As String = ""
         Public Property PortNo As String = "21"
-        Public Property Anonymous As String = ""
+        Public Property Anonymous As String = "false"
         Public Property User As String = ""
         Public Property Password As String = ""
-        Public Property Proxy As String = ""
-        Public Property Passive As String = ""
+        Public Property Proxy As String = "false"
+        Public Property Passive As String = "false"
     End Class
 
     <Serializable()>
