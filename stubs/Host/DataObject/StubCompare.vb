@@ -28,7 +28,7 @@ Namespace DRADEVIO.Stubs
         End Function
 
         Private ReadOnly Unchanged As EEditFlag() = {EEditFlag.None, EEditFlag.NoModify, EEditFlag.NoChange, EEditFlag.NoEdit,
-            EEditFlag.NotEdit, EEditFlag.UnChanged, EEditFlag.Original, EEditFlag.NORMAL, EEditFlag.Non, EEditFlag.Read, EEditFlag.Default}
+            EEditFlag.NotEdit, EEditFlag.UnChanged, EEditFlag.Original, EEditFlag.Non, EEditFlag.Read, EEditFlag.Default}
         Private ReadOnly Errors As EEditFlag() = {EEditFlag.Error, EEditFlag.EditError, EEditFlag.DuplicateError, EEditFlag.Invalid,
             EEditFlag.IsError, EEditFlag.ALLERROR, EEditFlag.ErrorImport, EEditFlag.ErrorSetting, EEditFlag.ErrorAddNewSetting,
             EEditFlag.Error_Original, EEditFlag.Duplicate}

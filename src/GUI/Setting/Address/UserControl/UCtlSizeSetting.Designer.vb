@@ -1,4 +1,5 @@
 Namespace GUI.Setting.Address.UserControl
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class UCtlSizeSetting
     Inherits System.Windows.Forms.UserControl
 
