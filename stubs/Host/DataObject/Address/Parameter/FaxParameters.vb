@@ -162,8 +162,8 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     <Serializable()>
     Public Class CTimeAccessValue
         Inherits CAddressData(Of CTimeAccessValue)
-        Public Property Hour As String = ""
-        Public Property Minute As String = ""
+        Public Property Hour As String = "0"
+        Public Property Minute As String = "0"
     End Class
 
     <Serializable()>

@@ -100,7 +100,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Hue As String = ""
         Public Property Density As String = ""
         Public Property MonochromeDensity As String = ""
-        Public Property BackGroundDensity As String = ""
+        Public Property BackGroundDensity As String = "0"
         Public Property Sharpness As String = ""
         Public Property Balance As CBalance = New CBalance
         Public Property CreateMode As String = ""

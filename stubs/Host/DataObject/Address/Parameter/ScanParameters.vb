@@ -19,10 +19,10 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property OriginalOrientation As COriginalOrientation = New COriginalOrientation
         Public Property OriginalImage As COriginalImage = New COriginalImage
         Public Property OriginalSize As COriginalSize = New COriginalSize
-        Public Property SpecialOriginModeType As String = ""
+        Public Property SpecialOriginModeType As String = "None"
         Public Property Resolution As CResolution = New CResolution
         Public Property FileFormat As String = ""
-        Public Property OutputPageMode As String = ""
+        Public Property OutputPageMode As String = "PerPage"
         Public Property Zoom As CZoom = New CZoom
         Public Property OriginalErase As COriginalErase = New COriginalErase
         Public Property Bind As CBind = New CBind
@@ -97,7 +97,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     <Serializable()>
     Public Class COriginalOrientation
         Inherits CAddressData(Of COriginalOrientation)
-        Public Property Direction As String = ""
+        Public Property Direction As String = "Top"
     End Class
 
     <Serializable()>
@@ -134,7 +134,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     Public Class CResolution
         Inherits CAddressData(Of CResolution)
         Public Property Dpi As CDpi = New CDpi
-        Public Property Type As String = ""
+        Public Property Type As String = "Dpi200x200"
     End Class
 
     <Serializable()>
@@ -162,19 +162,19 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     <Serializable()>
     Public Class CXYZoom
         Inherits CAddressData(Of CXYZoom)
-        Public Property X As String = ""
-        Public Property Y As String = ""
+        Public Property X As String = "100"
+        Public Property Y As String = "100"
     End Class
 
     <Serializable()>
     Public Class COriginalErase
         Inherits CAddressData(Of COriginalErase)
         Public Property FrameErase As String = "False"
-        Public Property Center As String = ""
-        Public Property Top As String = ""
-        Public Property Bottom As String = ""
-        Public Property Left As String = ""
-        Public Property Right As String = ""
+        Public Property Center As String = "0"
+        Public Property Top As String = "0"
+        Public Property Bottom As String = "0"
+        Public Property Left As String = "0"
+        Public Property Right As String = "0"
         Public Property IsFrameErase As Boolean
             Get
                 Return DRADEVIO.Stubs.IsTrue(FrameErase)
@@ -215,7 +215,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     Public Class CBind
         Inherits CAddressData(Of CBind)
         Public Property AutoInfo As String = "True"
-        Public Property Direction As String = ""
+        Public Property Direction As String = "Top"
         Public Property Value As String = ""
         Public Property IsEnable As Boolean
         Public Property IsAutoInfo As Boolean
@@ -232,8 +232,8 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     Public Class CBookCopy
         Inherits CAddressData(Of CBookCopy)
         Public Property Enable As String = "False"
-        Public Property BookCopyType As String = ""
-        Public Property Bind As String = ""
+        Public Property BookCopyType As String = "Book"
+        Public Property Bind As String = "RightBind"
         Public Property IsEnable As Boolean
             Get
                 Return DRADEVIO.Stubs.IsTrue(Enable)

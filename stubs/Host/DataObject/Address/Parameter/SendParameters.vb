@@ -73,8 +73,8 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     <Serializable()>
     Public Class CEmailInfo
         Inherits CAddressData(Of CEmailInfo)
-        Public Property SubjectNo As String = ""
-        Public Property ContentsNo As String = ""
+        Public Property SubjectNo As String = "0"
+        Public Property ContentsNo As String = "0"
     End Class
 
     <Serializable()>
