@@ -37,7 +37,7 @@ Public Class AddressWriteTests
     End Sub
 
     <Fact>
-    Public Sub NewProgramKey_ScanAndCommunicationDialogsShowTheDefaults()
+    Public Sub NewProgramKey_ScanAndCommunicationDialogsShowTheDefaultsAndTakeOK()
         Using env As New TestEnv()
             Dim w As New DeviceWindow(env, env.Info())
             Dim shown As New List(Of String)
@@ -71,7 +71,7 @@ Public Class AddressWriteTests
                                 Case Else
                                     ' The dialog shows a row for each of its settings.
                                     shown.Add(name & " " & DirectCast(f.Controls.Find("lstSetting", True).Single(), ListView).Items.Count)
-                                    f.DialogResult = DialogResult.Cancel
+                                    f.BeginInvoke(New Action(AddressOf button("btnOK").PerformClick))
                             End Select
                         End Sub
                         timer.Start()

@@ -98,7 +98,7 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
         Public Property Green As String = ""
         Public Property Blue As String = ""
         Public Property Hue As String = ""
-        Public Property Density As String = ""
+        Public Property Density As String = "0"
         Public Property MonochromeDensity As String = ""
         Public Property BackGroundDensity As String = "0"
         Public Property Sharpness As String = ""
