@@ -229,10 +229,10 @@ Namespace DRADEVIO.bt.psa.v2.SdkLib.ComSequence
             With data.DeviceAdminSetting.PermanentSetting.Scan
                 For Each list As IList In New IList() {.ContentSettingList, .SubjectSettingList, .PrefixSettingList, .SuffixSettingList}
                     Settle(list, Function(o)
-                                     o.ClearData()
                                      o.EditFlag = CEnumDefine.EEditFlag.None
                                      Return o
                                  End Function, False)
+                    ' Every slot now empty (deleted, or erased before it was ever written) holds nothing.
                     For Each o As Object In list
                         If o.EditFlag <> CEnumDefine.EEditFlag.None Then Continue For
                         o.ClearData()
