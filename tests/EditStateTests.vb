@@ -247,6 +247,50 @@ Public Class EditStateTests
     End Sub
 
     <Fact>
+    Public Sub LimitOnAnAccountReadFromTheDevice_MarksItUpdated_AndIsWritten()
+        Using env As New TestEnv()
+            ' The device holds two accounts, each with a total limit of 100.
+            Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
+            Dim seed = mfp.Read()
+            seed.Authentication.AuthSetting.TrackMode.TrackType = "AccountPassword"
+            For Each name In {"north", "south"}
+                Dim track As New CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
+                track.TrackSetting.TrackName = name
+                track.TrackSetting.TrackPassword = name
+                track.TrackSetting.TotalPrint.IsLimitOn = True
+                track.TrackSetting.TotalPrint.Limit = "100"
+                seed.Authentication.TrackCollection.Add(track)
+            Next
+            mfp.Write(seed)
+
+            Dim w As New DeviceWindow(env, env.Info())
+            Using watcher As New DialogWatcher(DialogResult.None), typing As New Timer With {.Interval = 50}
+                Checking(w, watcher, Sub()
+                    ' Edit > Setting limit > Account on the second account: 500 added to its counter.
+                    AddHandler typing.Tick, Sub()
+                                                Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) o.Modal AndAlso o.Visible AndAlso o.Controls.Find("cmbTotalLimit", True).Length > 0)
+                                                If f Is Nothing Then Return
+                                                typing.Stop()
+                                                f.Controls.Find("cmbTotalLimit", True).Single().Text = "500"
+                                                DirectCast(f.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+                                            End Sub
+                    typing.Start()
+                    w.SelectNode(NodeType.AuthAccountType)
+                    Dim tracks = w.Find(Of ListView)("lstTrack")
+                    tracks.SelectedItems.Clear()
+                    tracks.Items(1).Selected = True
+                    w.FindMenu("mnuSettingLimitTrack").PerformClick()
+                    Assert.Equal(Library.CResource.GetResource("EditMode_Update", "", ""), tracks.Items(1).Text)
+                    Assert.Contains("(Update)", NodeText(w, NodeType.AuthAccountType))
+                    Assert.True(w.Find(Of Button)("btnWrite_AcsD").Enabled)
+                    WriteToDevice(w, watcher)
+                    Assert.Equal({"100", "500"}, mfp.Read().Authentication.TrackCollection.Cast(Of CTrackInfo)().Select(Function(t) t.TrackSetting.TotalPrint.Limit))
+                End Sub)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewLocalFile_TakesImportFromFile_SavedImportCountsAsSavedAfterRestart()
         Using env As New TestEnv()
             Dim info = env.Info(isLocal:=True)

@@ -126,7 +126,7 @@ Public Class CTrack
                             objTrackCollection(i).EditFlag = CEnumDefine.EEditFlag.ADD
                         Else
                             If objTrackCollection(i).Equals(objOriginalTrackCollection(i)) = True Then
-                                objTrackCollection(i).EditFlag = CEnumDefine.EEditFlag.NONE
+                                objTrackCollection(i).EditFlag = CEnumDefine.EEditFlag.Non
                             Else
                                 objTrackCollection(i).EditFlag = CEnumDefine.EEditFlag.EDIT
                             End If
