@@ -46,11 +46,12 @@ Namespace DRADEVIO.bt.psa.v2.Backup
             Return container
         End Function
 
-        ''' <summary>A cache container: only the device's image (DeviceDataB02) is kept; the working data and DeviceDataB01 are dropped from the device.</summary>
+        ''' <summary>A cache container (a wizard's, after its write): the device's image (DeviceDataB02) with the authentication as written (in DeviceData), held in all three data sets as a local file holds them.</summary>
         Public Shared Function CreateCacheContainer(ByVal info As CBackupDeviceManagementInfo, ByVal device As DataObject.CDevice) As CCommonBackupContainer
             If device Is Nothing OrElse device.DeviceDataB02 Is Nothing Then Return Nothing
-            device.DeviceData = Nothing
-            device.DeviceDataB01 = Nothing
+            device.DeviceDataB02.Authentication = device.DeviceData.Authentication.Copy()
+            device.DeviceData = device.DeviceDataB02.Copy()
+            device.DeviceDataB01 = device.DeviceDataB02.Copy()
             Return CreateBackupContainer(info, device)
         End Function
 
