@@ -33,13 +33,13 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address
         End Property
     End Class
 
-    ' A group of speed dials of one send group ("Scan" or "Fax").
+    ' A group of speed dials of one send group ("Scan" or "Fax"); an empty slot holds "Scan", as a free program key.
     <Serializable()>
     Public Class CGroupAbbr
         Inherits CAddressItem(Of CGroupAbbr)
 
         Public Property GroupAbbrNo As String = ""
-        Public Property SendGroup As String = ""
+        Public Property SendGroup As String = "Scan"
         Public Property AbbrNoList As CAbbrNoList = New CAbbrNoList
 
         Public ReadOnly Property DispGroupAbbrNo As String

@@ -56,8 +56,9 @@ Namespace DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter
     <Serializable()>
     Public Class CColorInfo
         Inherits CAddressData(Of CColorInfo)
-        Public Property AutoInfo As String = "True"
-        Public Property Mode As String = ""
+        ' An unset key holds the colour the plug-in writes to every key: black, auto colour off.
+        Public Property AutoInfo As String = "False"
+        Public Property Mode As String = "Black"
         Public Property BiColor As String = ""
         Public Property GlossMode As String = ""
         Public Property TextLevel As String = ""
