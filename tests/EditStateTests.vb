@@ -266,7 +266,7 @@ Public Class EditStateTests
             Dim w As New DeviceWindow(env, env.Info())
             Using watcher As New DialogWatcher(DialogResult.None), typing As New Timer With {.Interval = 50}
                 Checking(w, watcher, Sub()
-                    ' Edit > Setting limit > Account on the second account: 500 added to its counter.
+                    ' Edit > Setting limit > Account on the second account: its limit becomes 500.
                     AddHandler typing.Tick, Sub()
                                                 Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) o.Modal AndAlso o.Visible AndAlso o.Controls.Find("cmbTotalLimit", True).Length > 0)
                                                 If f Is Nothing Then Return
