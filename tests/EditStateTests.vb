@@ -26,6 +26,17 @@ Public Class EditStateTests
         End Try
     End Sub
 
+    ''' <summary>Account track mode with the named accounts, registered on the device's data.</summary>
+    Private Shared Sub AddAccounts(seed As Device.CDeviceData, ParamArray names As String())
+        seed.Authentication.AuthSetting.TrackMode.TrackType = "AccountPassword"
+        For Each name In names
+            Dim track As New CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
+            track.TrackSetting.TrackName = name
+            track.TrackSetting.TrackPassword = name
+            seed.Authentication.TrackCollection.Add(track)
+        Next
+    End Sub
+
     Private Shared Sub WriteToDevice(w As DeviceWindow, watcher As DialogWatcher)
         Dim ends = w.AccessEnds.Count
         watcher.Answer = DialogResult.OK
@@ -61,13 +72,7 @@ Public Class EditStateTests
             ' The device holds two accounts (account track mode).
             Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
             Dim seed = mfp.Read()
-            seed.Authentication.AuthSetting.TrackMode.TrackType = "AccountPassword"
-            For Each name In {"sales", "support"}
-                Dim track As New CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
-                track.TrackSetting.TrackName = name
-                track.TrackSetting.TrackPassword = name
-                seed.Authentication.TrackCollection.Add(track)
-            Next
+            AddAccounts(seed, "sales", "support")
             ' Two groups of the first speed dial and two texts.
             For i As Integer = 0 To 1
                 With seed.Address.GroupAbbrCollection(i)
@@ -252,14 +257,10 @@ Public Class EditStateTests
             ' The device holds two accounts, each with a total limit of 100.
             Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
             Dim seed = mfp.Read()
-            seed.Authentication.AuthSetting.TrackMode.TrackType = "AccountPassword"
-            For Each name In {"north", "south"}
-                Dim track As New CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
-                track.TrackSetting.TrackName = name
-                track.TrackSetting.TrackPassword = name
+            AddAccounts(seed, "north", "south")
+            For Each track As CTrackInfo In seed.Authentication.TrackCollection
                 track.TrackSetting.TotalPrint.IsLimitOn = True
                 track.TrackSetting.TotalPrint.Limit = "100"
-                seed.Authentication.TrackCollection.Add(track)
             Next
             mfp.Write(seed)
 
