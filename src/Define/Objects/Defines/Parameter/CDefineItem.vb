@@ -230,7 +230,10 @@ Public Class CDefineItem
             Exit Sub
         End If
         Dim objSchemaSimpleTypeRestriction As System.Xml.Schema.XmlSchemaSimpleTypeRestriction
-        objSchemaSimpleTypeRestriction = objSimpleType.Content
+        objSchemaSimpleTypeRestriction = TryCast(objSimpleType.Content, System.Xml.Schema.XmlSchemaSimpleTypeRestriction)
+        If objSchemaSimpleTypeRestriction Is Nothing Then
+            Exit Sub
+        End If
         ' Taken from the innermost inline base, not from this restriction's own BaseTypeName.
         Me.TypeName = Me.getTypeName(objSchemaSimpleTypeRestriction)
         If objSchemaSimpleTypeRestriction IsNot Nothing Then
@@ -286,9 +289,9 @@ Public Class CDefineItem
                 Next
             End If
         End If
-        ' Only one base level is read, and only its length and pattern facets. Its lengths run
-        ' after the derived ones and win: a derived maxLength of 10 over a base maxLength of 20
-        ' leaves MaxLength "20". Its patterns follow the derived ones in FormatPattern.
+        ' Only one base level is read, and only its length and pattern facets. Its lengths are
+        ' used only where no length is set yet: a derived maxLength of 10 over a base maxLength of 20
+        ' leaves MaxLength "10". Its patterns follow the derived ones in FormatPattern.
         If objSchemaSimpleTypeRestriction.BaseType IsNot Nothing Then
             Dim objSimpleTypeRestriction As System.Xml.Schema.XmlSchemaSimpleType = objSchemaSimpleTypeRestriction.BaseType
 
@@ -305,13 +308,13 @@ Public Class CDefineItem
                             Case "XmlSchemaMinLengthFacet"
                                 Dim objMinLengthFacet As System.Xml.Schema.XmlSchemaMinLengthFacet
                                 objMinLengthFacet = objFacets(i)
-                                If objMinLengthFacet.Value <> "" Then
+                                If objMinLengthFacet.Value <> "" AndAlso Me.MinLength = "" Then
                                     Me.MinLength = objMinLengthFacet.Value
                                 End If
                             Case "XmlSchemaMaxLengthFacet"
                                 Dim objMaxLengthFacet As System.Xml.Schema.XmlSchemaMaxLengthFacet
                                 objMaxLengthFacet = objFacets(i)
-                                If objMaxLengthFacet.Value <> "" Then
+                                If objMaxLengthFacet.Value <> "" AndAlso Me.MaxLength = "" Then
                                     Me.MaxLength = objMaxLengthFacet.Value
                                 End If
                                 ' 2012/04/16 項目数制限対応(No.4) 追加区間 BGN
