@@ -45,13 +45,13 @@ Public Class CRemoteOn
 #Region " Method "
 
     ''' <summary>
-    ''' Both items are assigned straight to the new object; no Copy call is made on them.
+    ''' Both items are copied into the new object through their own Copy call.
     ''' </summary>
     Public Function Copy() As CRemoteOn
         Dim obj As New CRemoteOn
         With obj
-            .Enable = Enable
-            .No = No
+            .Enable = Enable.Copy()
+            .No = No.Copy()
         End With
         Return obj
     End Function
