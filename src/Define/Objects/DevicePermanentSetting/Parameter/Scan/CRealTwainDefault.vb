@@ -47,8 +47,8 @@ Namespace Define.Objects.DevicePermanentSetting.Parameter.Scan
             ' The default item from this constructor is replaced on the next line.
             Dim objCopyData As New CRealTwainDefault()
             With objCopyData
-                ' PanelLockTimeOut is assigned as it stands, with no Copy call.
-                .PanelLockTimeOut = Me.PanelLockTimeOut
+                ' PanelLockTimeOut is copied so the two objects do not share the item.
+                .PanelLockTimeOut = Me.PanelLockTimeOut.Copy()
             End With
 
             Return objCopyData
