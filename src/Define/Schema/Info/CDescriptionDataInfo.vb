@@ -22,6 +22,10 @@ Public Class CDescriptionDataInfo
     ''' read.
     ''' </summary>
     Private myNowSetIndex As Integer
+    ''' <summary>
+    ''' Complex types currently being expanded by setComplexType.
+    ''' </summary>
+    Private myExpandingTypes As ArrayList
 
     ''' <summary>
     ''' サービス名称
@@ -167,6 +171,9 @@ Public Class CDescriptionDataInfo
     Private Sub setComplexType(ByVal objSetSchema As ArrayList, ByVal objComplexTypes As ArrayList)
         ' Every list passed here holds only CElement nodes, because only setElement fills them.
         ' Any other entry would make this cast throw.
+        If myExpandingTypes Is Nothing Then
+            myExpandingTypes = New ArrayList
+        End If
         For setSchemaIndex As Integer = 0 To objSetSchema.Count - 1
             Dim objElement As Parameter.CElement = DirectCast(objSetSchema(setSchemaIndex), Parameter.CElement)
             For objComplexTypeIndex As Integer = 0 To objComplexTypes.Count - 1
@@ -193,15 +200,19 @@ Public Class CDescriptionDataInfo
                                 Case "XmlSchemaSequence"
                                     Dim objXmlSchemaSequence As XmlSchemaSequence = DirectCast(objSchemaComplexType.Particle, XmlSchemaSequence)
                                     For i As Integer = 0 To objXmlSchemaSequence.Items.Count - 1
-                                        setElement(complextTypeItem.Schemas, DirectCast(objXmlSchemaSequence.Items(i), XmlSchemaElement))
+                                        If TypeOf objXmlSchemaSequence.Items(i) Is XmlSchemaElement Then
+                                            setElement(complextTypeItem.Schemas, DirectCast(objXmlSchemaSequence.Items(i), XmlSchemaElement))
+                                        End If
                                     Next
                             End Select
                             '再帰処理
-                            If complextTypeItem.Schemas IsNot Nothing AndAlso complextTypeItem.Schemas.Count > 0 Then
-                                ' Recursion stops only when no nested element matches a type. A
-                                ' type that can be reached again from its own elements keeps
-                                ' expanding until the stack overflows.
+                            If complextTypeItem.Schemas IsNot Nothing AndAlso complextTypeItem.Schemas.Count > 0 _
+                                AndAlso Not myExpandingTypes.Contains(objSchemaComplexType) Then
+                                ' Recursion stops when no nested element matches a type, or when
+                                ' the type is already being expanded further up.
+                                myExpandingTypes.Add(objSchemaComplexType)
                                 Call setComplexType(complextTypeItem.Schemas, objComplexTypes)
+                                myExpandingTypes.Remove(objSchemaComplexType)
                             End If
                         End If
                     End If
@@ -280,13 +291,11 @@ Public Class CDescriptionDataInfo
             If objElement IsNot Nothing Then
                 Select Case objElement.GetType().Name
                     Case "CElement"
-                        ' For a leaf element, mySchemas itself is replaced by a one-item list
-                        ' holding that element, and that list is returned. Later searches on this
-                        ' instance see only that element.
+                        ' For a leaf element, a one-item list holding that element is returned.
                         If DirectCast(objElement, Parameter.CElement).Schemas.Count = 0 Then
-                            Me.mySchemas = New ArrayList
-                            Me.mySchemas.Add(objElement)
-                            Return Me.mySchemas
+                            Dim objResult As New ArrayList
+                            objResult.Add(objElement)
+                            Return objResult
                         End If
                         ' Returns the node's own child list, not a copy, so changes by the caller
                         ' alter the tree.
