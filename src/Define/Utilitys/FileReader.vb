@@ -15,11 +15,14 @@ Public Class FileReader
 
         ' Peek returns -1 at the end, so an empty file gives an empty list and a trailing newline
         ' adds no empty element.
-        Do While (cStreamReader.Peek() >= 0)
-            aryResult.Add(cStreamReader.ReadLine())
-        Loop
-        'ストリームを閉じる
-        cStreamReader.Close()
+        Try
+            Do While (cStreamReader.Peek() >= 0)
+                aryResult.Add(cStreamReader.ReadLine())
+            Loop
+        Finally
+            'ストリームを閉じる
+            cStreamReader.Close()
+        End Try
 
         cStreamReader = Nothing
 
