@@ -329,11 +329,11 @@ Public Class Abbr
                                 Return False
                             End If
                             If Not chkDefineItem(.FaxOriginalWidthB4, objDefObject.FaxConfiguration.IfaxMode.Capability.PaperCapability.FaxOriginalWidthB4) Then
-                                ErrorItem_ABBR = Define.Constant.Fixed.ABBR.FaxConfiguration_IfaxMode_Capability_PaperCapability_FaxOriginalWidthA4
+                                ErrorItem_ABBR = Define.Constant.Fixed.ABBR.FaxConfiguration_IfaxMode_Capability_PaperCapability_FaxOriginalWidthB4
                                 Return False
                             End If
                             If Not chkDefineItem(.FaxOriginalWidthA3, objDefObject.FaxConfiguration.IfaxMode.Capability.PaperCapability.FaxOriginalWidthA3) Then
-                                ErrorItem_ABBR = Define.Constant.Fixed.ABBR.FaxConfiguration_IfaxMode_Capability_PaperCapability_FaxOriginalWidthA4
+                                ErrorItem_ABBR = Define.Constant.Fixed.ABBR.FaxConfiguration_IfaxMode_Capability_PaperCapability_FaxOriginalWidthA3
                                 Return False
                             End If
                         End With
