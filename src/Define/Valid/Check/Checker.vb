@@ -224,7 +224,7 @@ Namespace Define.Valid.Check
 			' case.
 			If (aryPattern.Count = 2) Then
 				If (CStr(aryPattern(0)) <> "") And (CStr(aryPattern(1)) <> "") Then
-					If (CStr(aryPattern(0)).ToUpper = "true".ToUpper) And (CStr(aryPattern(1)) = "false".ToUpper) Or (CStr(aryPattern(1)).ToUpper = "true".ToUpper) And (CStr(aryPattern(0)) = "false".ToUpper) Then
+					If (CStr(aryPattern(0)).ToUpper = "true".ToUpper) And (CStr(aryPattern(1)).ToUpper = "false".ToUpper) Or (CStr(aryPattern(1)).ToUpper = "true".ToUpper) And (CStr(aryPattern(0)).ToUpper = "false".ToUpper) Then
 						If strValue.ToUpper = "true".ToUpper Or strValue.ToUpper = "false".ToUpper Then
 							Return True
 						Else
@@ -280,6 +280,7 @@ Namespace Define.Valid.Check
 						"(\d|[01]?\d\d|2[0-4]\d|25[0-5])\.(\d|[01]?\d\d|2[0-4]\d|25[0-5])\.(\d|[01]?\d\d|2[0-4]\d|25[0-5])\.(\d|[01]?\d\d|2[0-4]\d|25[0-5])", _
 						"[0-9]*00"
 						intCnt = intCnt + 1
+						Continue For
 				End Select
 				If strWsdlPattern <> "" Then
 					If isCharCheckPattern(strWsdlPattern) Then
