@@ -59,11 +59,11 @@ Namespace Define.Valid.DeviceInfoDetail
 
               If .AuthenticationUserList Is Nothing Then
                 ' A missing user list counts as a size of "0", as with the server list.
-                If Not chkDefineItem("0", objDefObject.ServerList.Server.AuthenticationUserList.ArraySize) Then setErrorItem(Fixed.LDAP.ServerList_Server_AuthenticationUserList_ArraySize)
+                If Not chkDefineItem("0", objDefObject.ServerList.Server.AuthenticationUserList.ArraySize) Then ErrorArrayPoint = index : setErrorItem(Fixed.LDAP.ServerList_Server_AuthenticationUserList_ArraySize)
               Else
                 ' On a user-count mismatch the jump skips only the user items. SearchBase and
                 ' MaxResult for this server are still checked.
-                If Not chkDefineItem(CStr(.AuthenticationUserList.Count), objDefObject.ServerList.Server.AuthenticationUserList.ArraySize) Then setErrorItem(Fixed.LDAP.ServerList_Server_AuthenticationUserList_ArraySize) : GoTo AuthenticationUserListJump
+                If Not chkDefineItem(CStr(.AuthenticationUserList.Count), objDefObject.ServerList.Server.AuthenticationUserList.ArraySize) Then ErrorArrayPoint = index : setErrorItem(Fixed.LDAP.ServerList_Server_AuthenticationUserList_ArraySize) : GoTo AuthenticationUserListJump
                 For findIndex = 0 To .AuthenticationUserList.Count - 1
                   With .AuthenticationUserList.Item(findIndex)
                     ' The position recorded for user items is the server index, not the user's
