@@ -115,7 +115,7 @@ Namespace Define.Valid.DeviceInfoDetail
                                 End If
 
                                 'TYPE
-                                If chkDefineItem(.Type, objDefObject.OperationList.Operation.Enable) = False Then
+                                If chkDefineItem(.Type, objDefObject.OperationList.Operation.Type) = False Then
                                     Define.Validater.ErrorArrayPoint = iLoopCnt
                                     setErrorItem(Constant.Fixed.IPP.OperationList_Operation_Type)
                                 End If
