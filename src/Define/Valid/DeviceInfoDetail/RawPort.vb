@@ -57,7 +57,7 @@ Namespace Define.Valid.DeviceInfoDetail
                                 End If
                                 If chkDefineItem(.Enable, objDefObject.PortInfoList.PortInfo.Enable) = False Then
                                     Validater.ErrorArrayPoint = lngLoopNo
-                                    setErrorItem(Fixed.ROW_PORT.PortInfoList_PortInfo_Index)
+                                    setErrorItem(Fixed.ROW_PORT.PortInfoList_PortInfo_Enable)
                                 End If
                                 If chkDefineItem(.PortNo, objDefObject.PortInfoList.PortInfo.PortNo) = False Then
                                     Validater.ErrorArrayPoint = lngLoopNo
