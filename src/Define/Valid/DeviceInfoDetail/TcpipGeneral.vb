@@ -49,7 +49,7 @@ Public Class TcpipGeneral
                 If .AutoConfigList Is Nothing Then
                     '‚ë†ÈÖçÂàó„ÅÆ‰ª∂Êï∞ÊåáÂÆö
                     If chkDefineItem("0", objDefObject.Address.AutoConfigList.ArraySize) = False Then
-                        setErrorItem(Constant.Fixed.TCPIP_GENERAL.Dns_DnsSearchDomainList_ArraySize)
+                        setErrorItem(Constant.Fixed.TCPIP_GENERAL.Address_AutoConfigList_ArraySize)
                     End If
 
                 Else
@@ -60,7 +60,7 @@ Public Class TcpipGeneral
                     Dim iCount As Integer = .AutoConfigList.Count
                     '‚ë†ÈÖçÂàó„ÅÆ‰ª∂Êï∞ÊåáÂÆö
                     If chkDefineItem(iCount.ToString, objDefObject.Address.AutoConfigList.ArraySize) = False Then
-                        setErrorItem(Constant.Fixed.TCPIP_GENERAL.Dns_DnsSearchDomainList_ArraySize)
+                        setErrorItem(Constant.Fixed.TCPIP_GENERAL.Address_AutoConfigList_ArraySize)
                     Else
                         ' Elements are checked only when the count is allowed. If the count is
                         ' rejected, the elements are not looked at, so a wrong count hides any
