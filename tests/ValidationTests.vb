@@ -91,6 +91,8 @@ Public Class ValidationTests
                 Dim parameters As New GUI.CParameterInfo(info, plugin.MessageBoxTitle, plugin.DataFolderPath, plugin.HelpFolderPath, device)
                 admin.NetworkSetting.FtpClient.PortNo = "65535"
                 admin.PermanentSetting.Power.SleepMode.Value = "240"
+                ' An administrator name of 32 UTF-8 bytes, the limit the admin check names, passes.
+                admin.PermanentSetting.Admin.Name = New String("é"c, 16)
                 CAdmin.AllValidator(admin, parameters, CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminAll, device)
                 Assert.Empty(parameters.AdminErrorList)
                 ' The error list shows no list-size items, so the device's three SNMP users and its calendar of days are checked here.

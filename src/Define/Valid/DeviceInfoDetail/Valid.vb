@@ -191,9 +191,9 @@ Namespace Define.Valid.DevicePermanentSetting
                         ' the definition check.
                         Dim tmp() As Byte = System.Text.Encoding.UTF8.GetBytes(.Name)
                         ' GetUpperBound is the last index, so a name fails once its UTF-8 form
-                        ' reaches 31 bytes. The limit is 30 bytes, not 30 characters: ten 3-byte
+                        ' reaches 33 bytes. The limit is 32 bytes, not 32 characters: ten 3-byte
                         ' characters make 30 bytes and pass, while eleven make 33 bytes and fail.
-                        If (tmp.GetUpperBound(0) >= 30) Then
+                        If (tmp.GetUpperBound(0) >= 32) Then
                             ' ErrorStatus is set before setErrorItem, so the status is already in
                             ' place when the Name entry is recorded.
                             Validater.ErrorStatus = Constant.Fixed.ERR_STATUS.MaxLength
