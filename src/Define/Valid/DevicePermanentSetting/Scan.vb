@@ -278,12 +278,12 @@ Public Class Scan
                     For iii = 0 To .PrefixSettingList.Count - 1
                         With .PrefixSettingList(iii)
                             If Not chkDefineItem(.Index, objDefObject.PrefixInfoList.PrefixInfo.Index) Then
-                                ErrorItem_SCAN = Fixed.SCAN.PrefixInfoList_ArraySize
+                                ErrorItem_SCAN = Fixed.SCAN.PrefixInfoList_PrefixInfo_Index
                                 ErrorArrayPoint = iii
                                 Return False
                             End If
                             If Not chkDefineItem(.Prefix, objDefObject.PrefixInfoList.PrefixInfo.Prefix) Then
-                                ErrorItem_SCAN = Fixed.SCAN.PrefixInfoList_ArraySize
+                                ErrorItem_SCAN = Fixed.SCAN.PrefixInfoList_PrefixInfo_Prefix
                                 ErrorArrayPoint = iii
                                 Return False
                             End If
@@ -305,12 +305,12 @@ Public Class Scan
                     For iiii = 0 To .SuffixSettingList.Count - 1
                         With .SuffixSettingList(iiii)
                             If Not chkDefineItem(.Index, objDefObject.SuffixInfoList.SuffixInfo.Index) Then
-                                ErrorItem_SCAN = Fixed.SCAN.SuffixInfoList_ArraySize
+                                ErrorItem_SCAN = Fixed.SCAN.SuffixInfoList_SuffixInfo_Index
                                 ErrorArrayPoint = iiii
                                 Return False
                             End If
                             If Not chkDefineItem(.Suffix, objDefObject.SuffixInfoList.SuffixInfo.Suffix) Then
-                                ErrorItem_SCAN = Fixed.SCAN.SuffixInfoList_ArraySize
+                                ErrorItem_SCAN = Fixed.SCAN.SuffixInfoList_SuffixInfo_Suffix
                                 ErrorArrayPoint = iiii
                                 Return False
                             End If
