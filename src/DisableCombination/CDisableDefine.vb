@@ -56,6 +56,9 @@ Public Class CDisableDefine
             End If
         End Set
         Get
+            If myRootClassType Is Nothing Then
+                Return Nothing
+            End If
             Return myRootClassType.ToString()
         End Get
     End Property
@@ -86,6 +89,7 @@ Public Class CDisableDefine
                     If .Entry Then
                         PreconditionResult = True
                         tmpPrecondition = .Precondition
+                        If tmpPrecondition Is Nothing Then tmpPrecondition = New CPrecondition() {}
                         For p = 0 To tmpPrecondition.Length - 1
                             _temp1 = tmpPrecondition(p).Key
                             _temp2 = tmpPrecondition(p).Value
@@ -190,6 +194,7 @@ Public Class CDisableDefine
                     If .Entry Then
                         PreconditionResult = True
                         tmpPrecondition = .Precondition
+                        If tmpPrecondition Is Nothing Then tmpPrecondition = New CPrecondition() {}
                         For p = 0 To tmpPrecondition.Length - 1
                             _temp1 = tmpPrecondition(p).Key
                             _temp2 = tmpPrecondition(p).Value
