@@ -82,8 +82,10 @@ Public Class CDisableDefineItem
             ReDim .Value2(Me.Value2.Length - 1)
             Me.Value2.CopyTo(.Value2, 0)
 
-            ReDim .Precondition(Me.Precondition.Length - 1)
-            Me.Precondition.CopyTo(.Precondition, 0)
+            If Me.Precondition IsNot Nothing Then
+                ReDim .Precondition(Me.Precondition.Length - 1)
+                Me.Precondition.CopyTo(.Precondition, 0)
+            End If
 
         End With
         Return result
