@@ -52,9 +52,9 @@ Namespace DisableCombination
                     iQueueIndex = 1
                 End If
             End If
-            ' This overload ignores its arguments and always returns the first define of the scan
-            ' definitions in slot 0. That slot and its list must already be loaded.
-            Return objDisableDefines(0).DisableDefineList(0)
+            ' This overload returns the first define of the set in the chosen slot. That slot and
+            ' its list must already be loaded.
+            Return objDisableDefines(iQueueIndex).DisableDefineList(0)
 
         End Function
 
