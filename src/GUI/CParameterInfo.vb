@@ -2106,8 +2106,8 @@ Namespace GUI
         End Sub
 
         ''' <summary>
-        ''' The first condition that holds wins, checked in this order: prefix error, prefix edited,
-        ''' suffix error, suffix edited.
+        ''' The first condition that holds wins, checked in this order: prefix error, suffix error,
+        ''' prefix edited, suffix edited.
         ''' </summary>
         Private Sub CheckPrefixSuffixUpdate(ByVal objPrefixSettingCollection As AdminSetting.Permanent.Parameter.CPrefixSettingCollection,
                                             ByVal objSuffixSettingCollection As AdminSetting.Permanent.Parameter.CSuffixSettingCollection)
@@ -2116,12 +2116,12 @@ Namespace GUI
             If Utility.CPrefixSuffix.IsPrefixError(objPrefixSettingCollection) = True Then
                 SetNodeText(NodeType.OnError, intFunctionItem)
                 myIsErrorNode(intFunctionItem) = True
-            ElseIf Utility.CPrefixSuffix.IsPrefixEdited(objPrefixSettingCollection) = True Then
-                SetNodeText(NodeType.Edited, intFunctionItem)
-                myIsEditedNode(intFunctionItem) = True
             ElseIf Utility.CPrefixSuffix.IsSuffixError(objSuffixSettingCollection) = True Then
                 SetNodeText(NodeType.OnError, intFunctionItem)
                 myIsErrorNode(intFunctionItem) = True
+            ElseIf Utility.CPrefixSuffix.IsPrefixEdited(objPrefixSettingCollection) = True Then
+                SetNodeText(NodeType.Edited, intFunctionItem)
+                myIsEditedNode(intFunctionItem) = True
             ElseIf Utility.CPrefixSuffix.IsSuffixEdited(objSuffixSettingCollection) = True Then
                 SetNodeText(NodeType.Edited, intFunctionItem)
                 myIsEditedNode(intFunctionItem) = True
