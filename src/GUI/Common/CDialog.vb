@@ -126,7 +126,7 @@ Public Class CDialog
             If strPath.Chars(0) = Chr(0) Then
                 Dialog_Path = ""
             Else
-                Dialog_Path = strPath
+                Dialog_Path = strPath.Split(Chr(0))(0)
             End If
 
             ' The file system path wins when there is one. A network computer has no path, so its
