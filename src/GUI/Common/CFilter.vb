@@ -70,7 +70,7 @@ Public Class CFilter
         With myFilterList
             ' The key is found by list position, so item order must stay the same as
             ' mySendModeList.
-            intSelectedIndex = .SelectedIndex
+            intSelectedIndex = objEventArgs.Index
             strSendMode = mySendModeList(intSelectedIndex)
             ' Indeterminate is treated the same as unchecked.
             Select Case objEventArgs.NewValue
