@@ -82,7 +82,7 @@ Partial Public Class FCommonProgress
 		' The bar gains 10 every 10 ms tick. With the default 1000, it fills after 100 ticks. The
 		' form then closes with Yes only once the worker thread has ended or none was started.
 		If ProgressBar1.Value < ProgressBar1.Maximum Then
-			ProgressBar1.Value += 10
+			ProgressBar1.Value = Math.Min(ProgressBar1.Value + 10, ProgressBar1.Maximum)
 		Else
 			If myThread Is Nothing OrElse Not myThread.IsAlive Then
 				Timer1.Stop()
