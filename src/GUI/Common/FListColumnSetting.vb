@@ -43,7 +43,9 @@ Partial Public Class FListColumnSetting
         CreateList()
         ' Selects the first item so the button states match a real selection when the dialog
         ' opens.
-        clbListColumn.SelectedIndex = 0
+        If clbListColumn.Items.Count > 0 Then
+            clbListColumn.SelectedIndex = 0
+        End If
     End Sub
 
     '編集終了後に呼び出し元にカラムコレクションを返す。
