@@ -38,6 +38,7 @@ Namespace GUI.Main.ChangeAuthMode
             frmWizardMain.StartPosition = FormStartPosition.CenterParent
             ' Blocks until the wizard closes. CenterParent places the wizard over the parent form.
             Dim result As DialogResult = frmWizardMain.ShowDialog(Me.m_ParentForm)
+            frmWizardMain.Dispose()
 
             '最後にキャンセルボタン押下した場合False返す。
             If result = Windows.Forms.DialogResult.Cancel Then
