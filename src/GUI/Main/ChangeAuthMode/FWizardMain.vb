@@ -126,7 +126,9 @@ Public Class FWizardMain
             RemoveHandler p.OnButtonEnableChanged, AddressOf Me.panel_OnButtonEnableChanged
 
             '既存のパネルを削除
+            Dim oldControl As Control = Me.pnlClient_No.Controls(0)
             Me.pnlClient_No.Controls.RemoveAt(0)
+            oldControl.Dispose()
         End If
 
         Me.pnlClient_No.Controls.Add(panel)
