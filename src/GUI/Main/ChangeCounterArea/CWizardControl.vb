@@ -56,7 +56,7 @@ Public Class CWizardControl
     ''' </summary>
     ''' <returns>ウィザードの結果を返します。</returns>
     Public Function Execute() As Boolean
-        Dim wizard As New FWizardMain(m_HelpFolderPath)
+        Using wizard As New FWizardMain(m_HelpFolderPath)
         wizard.WizardSetting = m_WizardSetting
         wizard.StartPosition = FormStartPosition.CenterParent
 
@@ -67,6 +67,7 @@ Public Class CWizardControl
         End If
 
         Return True
+        End Using
     End Function
 
 
