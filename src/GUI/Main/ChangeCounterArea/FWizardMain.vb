@@ -127,7 +127,9 @@ Public Class FWizardMain
             Dim p As IWizardPanel = CType(pnlClient_No.Controls(0), IWizardPanel)
             RemoveHandler p.OnNextEvent, AddressOf panel_onNext
             RemoveHandler p.OnButtonEnableChanged, AddressOf panel_OnButtonEnableChanged
+            Dim oldPanel As Control = pnlClient_No.Controls(0)
             pnlClient_No.Controls.RemoveAt(0)
+            oldPanel.Dispose()
         End If
 
         pnlClient_No.Controls.Add(CType(_panel, Control))
