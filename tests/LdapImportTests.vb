@@ -1,4 +1,4 @@
-' Job 6: import of speed dials from LDAP through the plug-in's own CFileAccess, from the directory server's
+' Job 6: import of speed dials and accounts from LDAP through the plug-in's own CFileAccess, from the directory server's
 ' stand-in (the LDIF file named by MFP_LDAP_DIRECTORY).
 Imports System.IO
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
@@ -37,6 +37,37 @@ Public Class LdapImportTests
                     Dim bob = abbrs().Single(Function(a) a.Name = "Bob").SendConfiguration.AddressInfo
                     Assert.Equal("Fax", bob.SendMode)
                     Assert.Equal("0123456789", bob.FaxMode.PhoneNumber)
+                End Using
+            Finally
+                Environment.SetEnvironmentVariable("MFP_LDAP_DIRECTORY", Nothing)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImportTracksFromLdap_InPasswordMode_SkipsAccountWhosePasswordIsRegistered()
+        Using env As New TestEnv()
+            Dim directoryFile As String = Path.Combine(env.Root, "directory.ldif")
+            Environment.SetEnvironmentVariable("MFP_LDAP_DIRECTORY", directoryFile)
+            Try
+                Dim info = env.Info()
+                Dim plugin = env.Plugin(info)
+                TestEnv.InitDefinitions()
+                Using view As New FDeviceView(plugin), watcher As New DialogWatcher()
+                    Dim device = New CMfpLoadControl(info, plugin.DataFolderPath, plugin.LogFolderPath, plugin.HelpFolderPath, plugin, view).LoadDeviceSetting()
+                    Dim tracks = device.DeviceData.Authentication.TrackCollection
+                    device.DeviceData.Authentication.AuthSetting.AuthMode.AuthType = "None"
+                    device.DeviceData.Authentication.AuthSetting.TrackMode.TrackType = "Password"
+                    Dim sales As New UserAuth.CTrackInfo With {.EditFlag = CEnumDefine.EEditFlag.Setting}
+                    sales.TrackSetting.TrackPassword = "1111"
+                    sales.TrackSetting.TrackInfo = "Sales"
+                    tracks.Add(sales)
+                    Dim parameters As New DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.CParameterInfo(info, plugin.MessageBoxTitle, plugin.DataFolderPath, plugin.HelpFolderPath, device)
+
+                    File.WriteAllLines(directoryFile, {"dn: cn=Sales,dc=example", "cn: Sales", "userPassword: 1111", "",
+                                                       "dn: cn=Support,dc=example", "cn: Support", "userPassword: 2222", ""})
+                    Assert.Equal("", New CFileAccess(view, parameters).LoadTrackFromLDAP(device))
+                    Assert.Equal({"1111", "2222"}, tracks.Cast(Of UserAuth.CTrackInfo)().Select(Function(t) t.TrackSetting.TrackPassword))
                 End Using
             Finally
                 Environment.SetEnvironmentVariable("MFP_LDAP_DIRECTORY", Nothing)

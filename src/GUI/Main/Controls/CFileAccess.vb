@@ -662,11 +662,17 @@ Namespace GUI.Main.Controls
 
                     .TrackTypePassword = myParameterInfo.IsTrackTypePassword(objDeviceInfo)
 
-                    ' Unlike the file import, this always collects track names, even when
-                    ' TrackTypePassword is True.
-                    For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
-                        If objTrack.TrackSetting.TrackName <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackName)
-                    Next
+                    ' As in the file import, this collects passwords when TrackTypePassword is
+                    ' True and track names otherwise.
+                    If .TrackTypePassword Then
+                        For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
+                            If objTrack.TrackSetting.TrackPassword <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackPassword)
+                        Next
+                    Else
+                        For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
+                            If objTrack.TrackSetting.TrackName <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackName)
+                        Next
+                    End If
 
                 End With
 
@@ -724,8 +730,7 @@ Namespace GUI.Main.Controls
             Dim objMessageBox As CMessageBox = New CMessageBox(objParameterInfo.MessageBoxTitle)
             Dim detData As Boolean = False
             Dim i As Integer
-            ' Any exception ends the export with no message to the user. A failure after the
-            ' dialog therefore shows neither completion nor error.
+            ' Any exception ends the export and its message is shown to the user.
             Try
                 ' The header order (name, send mode, address) must stay in step with the three
                 ' values appended for each row below.
@@ -763,6 +768,7 @@ Namespace GUI.Main.Controls
                 DRADEVIO.bt.psa.v2.Library.FileUtility.CTextUtility.WriteStringBuilderFile(filePath, sbdContents, System.Text.Encoding.Default)
                 objMessageBox.ShowMsgWithProduct("Message_CompleteCreateTabTextFile", MessageBoxButtons.OK)
             Catch ex As Exception
+                objMessageBox.ShowErrorMsg("Error_FailedExport", "")
             Finally
                 sbdContents = Nothing
                 objMessageBox = Nothing
@@ -845,6 +851,7 @@ Namespace GUI.Main.Controls
                 DRADEVIO.bt.psa.v2.Library.FileUtility.CTextUtility.WriteStringBuilderFile(filePath, sbdContents, System.Text.Encoding.Default)
                 objMessageBox.ShowMsgWithProduct("Message_CompleteCreateTabTextFile", MessageBoxButtons.OK)
             Catch ex As Exception
+                objMessageBox.ShowErrorMsg("Error_FailedExport", "")
             Finally
                 sbdContents = Nothing
                 objMessageBox = Nothing
@@ -915,6 +922,7 @@ Namespace GUI.Main.Controls
                 DRADEVIO.bt.psa.v2.Library.FileUtility.CTextUtility.WriteStringBuilderFile(filePath, sbdContents, System.Text.Encoding.Default)
                 objMessageBox.ShowMsgWithProduct("Message_CompleteCreateTabTextFile", MessageBoxButtons.OK)
             Catch ex As Exception
+                objMessageBox.ShowErrorMsg("Error_FailedExport", "")
             Finally
                 sbdContents = Nothing
                 objMessageBox = Nothing
