@@ -44,7 +44,7 @@ Public Class JobViewTests
                     If tree.SelectedNode Is node Then tree.SelectedNode = Nothing
                     tree.SelectedNode = node
                     Application.DoEvents()
-                    ' AfterSelect swallows exceptions: a fault leaves the panel empty or the wait cursor on.
+                    ' A fault in AfterSelect leaves the panel empty and shows its message.
                     If panel.Controls.Count <> 1 OrElse Not TypeOf panel.Controls(0) Is GUI.MdiChild.AbstractMfpView _
                         OrElse Not panel.Controls(0).Visible OrElse view.Cursor IsNot Cursors.Default Then failed.Add(node.Tag.ToString())
                 Next

@@ -580,7 +580,7 @@ Partial Public Class FDeviceView
             selectedFuncion = Me.SelectedFunction()
             ' The view cache is indexed by the function's position in FunctionValueArray. This is
             ' the same index AddNode received as intItem. If the function is not in that array,
-            ' IndexOf returns -1, the array access throws, and the Catch below swallows it,
+            ' IndexOf returns -1, the array access throws, and the Catch below reports it,
             ' leaving the panel empty.
             selectedFuncionIndex = Array.IndexOf(Of CGsLpPh20PluginTypes.FunctionTreeNodeType)(m_ParameterInfo.FunctionValueArray, selectedFuncion)
 
@@ -615,6 +615,8 @@ Partial Public Class FDeviceView
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, m_GsLpPh20Plugin.MessageBoxTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.ResumeLayout()
         End Try
