@@ -444,6 +444,8 @@ Namespace GUI.Main
                 Next
 
             Catch ex As Exception
+                prgSequence.Visible = False
+                CanClose = True
             End Try
         End Sub
 
@@ -507,6 +509,8 @@ Namespace GUI.Main
                 Next
 
             Catch ex As Exception
+                prgSequence.Visible = False
+                CanClose = True
             End Try
         End Sub
 #End Region
