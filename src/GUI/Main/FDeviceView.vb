@@ -147,7 +147,7 @@ Namespace GUI.Main
         ' Parameter for outputs.
         Private m_ErrorMessage As String = ""
         Private m_Discription1 As String = ""
-        Private m_ErrorLevel As String = DEF_LASTERRORLEVEL_INFOMATION
+        Private m_ErrorLevel As String = "I"
         ' Connection infomation.
         Private m_AccessInfoBean As Bean
 
