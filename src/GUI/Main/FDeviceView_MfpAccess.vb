@@ -329,10 +329,10 @@ Namespace GUI.Main
                         End Try
                         loopNum += 1
                     Loop While loopNum <= Me.TIMER_INTERVAL
-                    If Me.prgSequence.Value < Me.prgSequence.Maximum Then
-                        Me.m_StepValue = Me.prgSequence.Maximum - Me.prgSequence.Value
-                        Me.Invoke(New CallDelegate(AddressOf SetProgressValue))
-                    End If
+                End If
+                If Me.prgSequence.Value < Me.prgSequence.Maximum Then
+                    Me.m_StepValue = Me.prgSequence.Maximum - Me.prgSequence.Value
+                    Me.Invoke(New CallDelegate(AddressOf SetProgressValue))
                 End If
             ElseIf Me.myTaskEnd Then
                 'progressBar を 100％にしてタイマーをとめる。
