@@ -250,6 +250,7 @@ Public Class FLoadSetting
 
                 If chkEnable.Checked Then
 
+                    opt = .LoadConfigList.Item(targetType).LoadOption
                     rdoFromDevice.Checked = (opt = ELoadOption.FromDevice)  'From装置を選択
                     rdoFromFile.Checked = (opt = ELoadOption.FromCashFile) 'From前回設定を選択
                     'データがない場合は、手動で取り込んだ場合すでにデータがある場合があるので、前回設定の中でもコピーを許可する権限があれば選択可能にする
