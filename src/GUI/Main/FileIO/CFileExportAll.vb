@@ -47,11 +47,13 @@ Namespace GUI.Main.FileIO
             If frm2.ShowDialog(m_ParentForm) <> DialogResult.OK Then
                 'MODIFY END 2013/01/10 ＤＳＦ不具合票No.373 対応----------------------------------
                 UserCancel = True
+                frm2.Dispose()
                 Return False
             End If
 
             ' The file is written under this key, and the same key is asked for on import.
             Dim cryptoKey As String = frm2.Key
+            frm2.Dispose()
 
             Return MainControl.CLocalFileConctol.ExportToFile(_Device, _DeviceManagementInfo, fileName, cryptoKey)
 
