@@ -49,10 +49,12 @@ Namespace GUI.Main.FileIO
             If frm2.ShowDialog(m_ParentForm) <> DialogResult.OK Then
                 'MODIFY END 2013/01/10 ＤＳＦ不具合票No.373 対応----------------------------------
                 UserCancel = True
+                frm2.Dispose()
                 Return False
             End If
 
             Dim cryptoKey As String = frm2.Key
+            frm2.Dispose()
 
             Dim retDeviceInfo As DataObject.CDevice = MainControl.CLocalFileConctol.ImportLocalFile(fileName, cryptoKey)
             Dim ret As Boolean = True
