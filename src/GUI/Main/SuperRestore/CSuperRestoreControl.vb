@@ -71,7 +71,7 @@ Namespace GUI.Main.SuperRestore
         Public Function Execute() As Boolean
 
             ' ウィザード画面表示
-            Dim frmWizard As New FSuperRestoreWizard(m_HelpFolderPath)
+            Using frmWizard As New FSuperRestoreWizard(m_HelpFolderPath)
             frmWizard.SuperRestoreSetting = m_SuperRestoreSetting
             frmWizard.ShowInTaskbar = False
             frmWizard.StartPosition = FormStartPosition.CenterParent
@@ -115,6 +115,7 @@ Namespace GUI.Main.SuperRestore
 
             ' True means the wizard was not cancelled, not that a restore took place.
             Return True
+            End Using
         End Function
 
         ''' <summary>
