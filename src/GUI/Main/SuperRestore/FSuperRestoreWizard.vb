@@ -148,6 +148,7 @@ Namespace GUI.Main.SuperRestore
                 Dim oldPanel As IWizardPanel = CType(pnlClient_No.Controls(0), IWizardPanel)
                 RemoveHandler oldPanel.OnNextEvent, AddressOf panel_onNext
                 pnlClient_No.Controls.RemoveAt(0)
+                CType(oldPanel, System.Windows.Forms.Control).Dispose()
             End If
 
             ' Add the panel to Sheet's client area.
