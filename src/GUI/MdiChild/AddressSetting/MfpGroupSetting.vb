@@ -165,9 +165,9 @@ Namespace GUI.MdiChild.AddressSetting
                         ' Values other than "Scan" and "Fax" show the no-entry image.
                         Select Case .SendGroup
                             Case "Scan"
-                                intImageIndex = IMAGE_INDEX_ProgramScan
+                                intImageIndex = IMAGE_INDEX_GroupScan
                             Case "Fax"
-                                intImageIndex = IMAGE_INDEX_ProgramFax
+                                intImageIndex = IMAGE_INDEX_GroupFax
                             Case Else
                                 intImageIndex = IMAGE_INDEX_NO_ENTRY
                         End Select
