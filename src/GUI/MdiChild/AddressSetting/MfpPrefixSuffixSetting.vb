@@ -102,7 +102,12 @@ Namespace GUI.MdiChild.AddressSetting
 
 		Private ReadOnly Property OriginalEditFlagData(ByVal intIndex As Integer) As CEnumDefine.EEditFlag
 			Get
-				Return m_DeviceInfo.DeviceDataB02.DeviceAdminSetting.PermanentSetting.Scan.PrefixSettingList(intIndex).EditFlag
+				Dim ePrefixFlag As CEnumDefine.EEditFlag = m_DeviceInfo.DeviceDataB02.DeviceAdminSetting.PermanentSetting.Scan.PrefixSettingList(intIndex).EditFlag
+				Dim eSuffixFlag As CEnumDefine.EEditFlag = m_DeviceInfo.DeviceDataB02.DeviceAdminSetting.PermanentSetting.Scan.SuffixSettingList(intIndex).EditFlag
+				If ePrefixFlag = CEnumDefine.EEditFlag.NoEntry And eSuffixFlag = CEnumDefine.EEditFlag.NoChange Then
+					Return CEnumDefine.EEditFlag.NoChange
+				End If
+				Return ePrefixFlag
 			End Get
 		End Property
 
@@ -235,8 +240,8 @@ Namespace GUI.MdiChild.AddressSetting
 		End Sub
 
 		''' <summary>
-		''' Edit needs exactly one selected row. With several rows selected only Edit is changed
-		''' here.
+		''' Edit needs exactly one selected row. With several rows selected, Delete needs at least one
+		''' row that can be cleared.
 		''' </summary>
 		Public Sub SetButtonsEnabled()
 			Select Case lstData.SelectedItems.Count
@@ -258,6 +263,15 @@ Namespace GUI.MdiChild.AddressSetting
 					End Select
 				Case Else
 					SetEnabledEditButton(False)
+					Dim blnDeletable As Boolean = False
+					For i As Integer = 0 To lstData.SelectedItems.Count - 1
+						Select Case Me(CInt(lstData.SelectedItems(i).Tag))
+							Case CEnumDefine.EEditFlag.Delete, CEnumDefine.EEditFlag.NoEntry
+							Case Else
+								blnDeletable = True
+						End Select
+					Next
+					SetEnabledDeleteButton(blnDeletable)
 			End Select
 		End Sub
 
