@@ -275,6 +275,15 @@ Public Class MfpTitleSetting
                     SetEnabledEditButton(False)
                     SetEnabledDefaultSettingButton(False)
 
+                    ' Deletion is offered when at least one selected entry has IsExist set to true.
+                    Dim blnDeletable As Boolean = False
+                    For i As Integer = 0 To .SelectedItems.Count - 1
+                        If SelectedObject(i).IsExist Then
+                            blnDeletable = True
+                        End If
+                    Next
+                    SetEnabledDeleteButton(blnDeletable)
+
             End Select
         End With
     End Sub
