@@ -75,7 +75,7 @@ Public Class CWeekDayFilter
 		Dim intIndex As Integer
 		Dim strKey As String
 		With myFilterList
-			intIndex = .SelectedIndex
+			intIndex = objEventArgs.Index
 			strKey = myWeekDayList(intIndex).ToString
 
 			' ItemCheck fires before the box changes, so the new state comes from NewValue.
