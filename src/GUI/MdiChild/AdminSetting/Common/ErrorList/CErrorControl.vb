@@ -496,11 +496,13 @@ Namespace GUI.MdiChild.AdminSetting.Common.ErrorList
                                         setErrorItem(objParameterInfo, objErrorItem, CConst.TypeAdminSetting.ctlIppAuthSetting)
                                     Case Constant.Fixed.IPP.Location
                                         setErrorItem(objParameterInfo, objErrorItem, CConst.TypeAdminSetting.ctlIppLocation)
-                                    ' OperationList_ArraySize reads the operation at
-                                    ' ErrorArrayPoint from NetworkSetting.Ipp.OperationList, so
-                                    ' that index must exist there. The control depends on the
-                                    ' operation Type, not on its position in the list.
-                                    Case Constant.Fixed.IPP.OperationList_ArraySize
+                                    ' OperationList_ArraySize and OperationList_Operation_Enable
+                                    ' read the operation at ErrorArrayPoint from
+                                    ' NetworkSetting.Ipp.OperationList, so that index must exist
+                                    ' there. The control depends on the operation Type, not on its
+                                    ' position in the list.
+                                    Case Constant.Fixed.IPP.OperationList_ArraySize, _
+                                    Constant.Fixed.IPP.OperationList_Operation_Enable
                                         Dim objOperation As COperation = objDeviceAdminSetting.NetworkSetting.Ipp.OperationList.Item(objErrorItem.ErrorArrayPoint)
                                         ' "ValidateJob" maps to ctlIppJobEnable and "GetJobs" maps
                                         ' to ctlIppJobOperation. A Type not listed here adds no
@@ -519,7 +521,6 @@ Namespace GUI.MdiChild.AdminSetting.Common.ErrorList
                                             Case "GetPrinterAttributes"
                                                 setErrorItem(objParameterInfo, objErrorItem, CConst.TypeAdminSetting.ctlIppPrinterAttribute)
                                         End Select
-                                    Case Constant.Fixed.IPP.OperationList_Operation_Enable
                                     Case Constant.Fixed.IPP.OperationList_Operation_Index
                                     Case Constant.Fixed.IPP.OperationList_Operation_Type
                                     Case Constant.Fixed.IPP.PrinterName
