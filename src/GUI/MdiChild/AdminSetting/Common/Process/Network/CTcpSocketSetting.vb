@@ -208,7 +208,7 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
                 .ctlTcpSocketPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketPortNo), _
                                                      Gui.UserComponent.PsaInputText.ControlType.PortNumber, _
                                                      .ToolTip1, objParameterInfo, False, True)
-                .ctlTcpSocketUserSslTsl.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketSslPortNo), objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, objParameterInfo, True, True)
+                .ctlTcpSocketUserSslTsl.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketUserSslTsl), objParameterInfo.ManageOnMessage, objParameterInfo.ManageOffMessage, objParameterInfo, True, True)
                 .ctlTcpSocketSslPortNo.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlTcpSocketSslPortNo), _
                                                      Gui.UserComponent.PsaInputText.ControlType.PortNumber, _
                                                      .ToolTip1, objParameterInfo, True, True)
