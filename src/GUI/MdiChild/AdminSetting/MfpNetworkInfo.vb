@@ -128,8 +128,10 @@ Public Class MfpNetworkInfo
     '管理者設定の更新時のListView処理
     Private Sub EndUpdateListView()
         ' The saved index must exist in the rebuilt list. The four fixed rows always exist, so
-        ' indexes 0 to 3 are always valid; higher indexes depend on the auto-config count staying
-        ' the same.
+        ' indexes 0 to 3 are always valid; a higher index past the rebuilt rows moves to the last row.
+        If mySelectedIndex >= lstSetting.Items.Count Then
+            mySelectedIndex = lstSetting.Items.Count - 1
+        End If
         lstSetting.Items(mySelectedIndex).Selected = True
     End Sub
     '管理者設定の更新時のListView項目生成処理
