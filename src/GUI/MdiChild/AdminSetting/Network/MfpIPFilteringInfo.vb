@@ -218,6 +218,7 @@ Partial Public Class MfpIPFilteringInfo
                                         MyBase.m_DeviceInfo)
 
         End If
+        FList.Dispose()
 
     End Sub
 
@@ -247,6 +248,7 @@ Partial Public Class MfpIPFilteringInfo
             End With
 
         End If
+        FNameSetting.Dispose()
 
     End Sub
 
