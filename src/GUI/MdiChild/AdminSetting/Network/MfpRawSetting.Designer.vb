@@ -222,7 +222,7 @@ Partial Class MfpRawSetting
         Me.ctlRawPort3.Name = "ctlRawPort3"
         Me.ctlRawPort3.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
         Me.ctlRawPort3.Size = New System.Drawing.Size(404, 88)
-        Me.ctlRawPort3.TabIndex = 6
+        Me.ctlRawPort3.TabIndex = 2
         '
         'MfpRawSetting
         '
