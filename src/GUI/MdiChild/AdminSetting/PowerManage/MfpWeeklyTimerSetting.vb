@@ -421,6 +421,7 @@ Namespace GUI.MdiChild.AdminSetting.PowerManage
                 ' 内容に応じた処理
                 myControl.DataChengedProcess(Common.CConst.TypeAdminSetting.ctlWeeklyTimerEnable, m_ParameterInfo, m_DeviceInfo)
             End If
+            Dialog.Dispose()
         End Sub
         ''' <summary>
         ''' Builds a new collection in the template's order, one entry per template entry. Each
@@ -465,6 +466,7 @@ Namespace GUI.MdiChild.AdminSetting.PowerManage
                     .Save()
                 End With
             End If
+            Dialog.Dispose()
         End Sub
 
 
