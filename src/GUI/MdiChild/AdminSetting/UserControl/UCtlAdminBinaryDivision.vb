@@ -134,13 +134,16 @@ Public Class UCtlAdminBinaryDivision
         ' Only when both are False does the no-setting message appear, and that needs InitControl
         ' to have set myParameterInfo.
         If Me.Enabled Or myDispSpread Then
-            ' This checks txtItem's own Enabled, which reads False whenever this control is
-            ' disabled. SetControlEnabled toggles only txtItem.TextControl.
-            If txtItem.Enabled Then
+            ' The entry is switched off for an unchecked box only under myDoEnableControl, and
+            ' only then is the unchecked message returned alone.
+            If chkData_Acs.Checked OrElse Not myDoEnableControl Then
                 ' A masked entry never shows its text in the summary. The On resource string is
-                ' returned whatever the checkbox state, and only the '*' mask is caught.
+                ' returned when checked, else the unchecked message, and only the '*' mask is caught.
                 If txtItem.PasswordChar = "*"c Then
-                    Return Library.CResource.GetResource("Function_On", "", "")
+                    If chkData_Acs.Checked Then
+                        Return Library.CResource.GetResource("Function_On", "", "")
+                    End If
+                    Return myUnCheckedMessage
                 End If
                 If chkData_Acs.Checked Then
                     strText = myCheckedMessage
@@ -160,7 +163,7 @@ Public Class UCtlAdminBinaryDivision
                 End If
                 Return strText
             Else
-                ' A disabled entry reports the unchecked message even if the checkbox is ticked.
+                ' An unchecked box under myDoEnableControl reports the unchecked message alone.
                 Return myUnCheckedMessage
             End If
         Else
