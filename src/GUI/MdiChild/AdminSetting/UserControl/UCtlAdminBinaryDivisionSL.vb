@@ -120,10 +120,9 @@ Public Class UCtlAdminBinaryDivisionSL
         ' With the default myDispSpread of True, the summary is built even while disabled. The
         ' no-setting message needs InitControl to have set myParameterInfo.
         If Me.Enabled Or myDispSpread Then
-            ' trbValue.Enabled reads False when this control is disabled or when SetControlEnabled
-            ' switched it off for an unchecked box. Either way only the unchecked message is
-            ' returned.
-            If trbValue.Enabled Then
+            ' The slider is switched off for an unchecked box only under myDoEnableControl, and
+            ' only then is the unchecked message returned alone.
+            If chkData_Acs.Checked OrElse Not myDoEnableControl Then
                 If chkData_Acs.Checked Then
                     strText = myCheckedMessage
                 Else
@@ -280,12 +279,12 @@ Public Class UCtlAdminBinaryDivisionSL
 
         'トラックバー
         With Me.trbValue
-            ' CInt rounds to even, so a scaled "2.5" sets Maximum to 2 while the label shows
-            ' "2.5". If the new Maximum is below the current Minimum, TrackBar lowers Minimum to
+            ' Maximum is rounded down and Minimum up, so a scaled "2.5" sets Maximum to 2 while the
+            ' label shows "2.5". If the new Maximum is below the current Minimum, TrackBar lowers Minimum to
             ' match, so neither assignment throws. A current Value outside the new range is pulled
             ' inside it.
-            .Maximum = CInt(objDefineItemCopy.Max)
-            .Minimum = CInt(objDefineItemCopy.Min)
+            .Maximum = CInt(Math.Floor(CDbl(objDefineItemCopy.Max)))
+            .Minimum = CInt(Math.Ceiling(CDbl(objDefineItemCopy.Min)))
 
             '数値ラベル設定--
             Me.lblMaxValue.Text = objDefineItemCopy.Max
