@@ -94,7 +94,7 @@ Public Class UCtlAdminCheckCombo
             ' A disabled list shows only the unchecked message. For example, checked message "On",
             ' item name "Size" and list text "A4" give "On, Size=A4". With an empty item name the
             ' result is "On, A4".
-            If Me.cmbData.Enabled Then
+            If Not Me.myDoEnableControl OrElse Me.chkData_Acs.Checked Then
                 Dim ret As String
                 If Me.chkData_Acs.Checked Then
                     ret = Me.myCheckedMessage
