@@ -57,6 +57,28 @@ Public Class JobViewTests
     End Sub
 
     <Fact>
+    Public Sub TcpSocketOff_AsciiModeRow_ShowsItsStoredOnSettingAndPort()
+        Using env As New TestEnv(), watcher As New DialogWatcher()
+            Dim mfp = DRADEVIO.bt.psa.v2.SdkLib.CSimulatedMfp.Connect("127.0.0.1")
+            Dim seed = mfp.Read()
+            With seed.DeviceAdminSetting.NetworkSetting.TcpSocket
+                .IsEnable = False
+                .IsAsciiMode = True
+                .AsciiModePortNo = "9101"
+            End With
+            mfp.Write(seed)
+            Dim w As New DeviceWindow(env, env.Info())
+            Try
+                w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AdminTcpSocketType)
+                ' The row greys out with TCP socket off, but still shows the ASCII mode as stored.
+                Assert.EndsWith("=9101", w.Find(Of ListView)("lstSetting").Items(4).SubItems(2).Text)
+            Finally
+                w.View.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CounterLimit_RefusesOutOfRangeLimit_AddsValidOneToCounterUpToMaximum()
         Using env As New TestEnv(), watcher As New DialogWatcher()
             Dim info = env.Info()
