@@ -308,7 +308,11 @@ Public Class UCtlAdminNamePasswordV3
                     Return CreateValueList(CStr(Me.cmbSecurityLevel.SelectedValue), Me.txtUserName.Text, Me.chkEnableAuthPassword_Acs.Checked, Me.txtAuthPassword.Text, Me.chkEnablePrivatePassword_Acs.Checked, myInitPrivPassword)
                 End If
             Else
-                Return CreateValueList(CStr(Me.cmbSecurityLevel.SelectedValue), Me.txtUserName.Text, Me.chkEnableAuthPassword_Acs.Checked, myInitAuthPassword, Me.chkEnablePrivatePassword_Acs.Checked, myInitPrivPassword)
+                If Me.chkEnablePrivatePassword_Acs.Checked Then
+                    Return CreateValueList(CStr(Me.cmbSecurityLevel.SelectedValue), Me.txtUserName.Text, Me.chkEnableAuthPassword_Acs.Checked, myInitAuthPassword, Me.chkEnablePrivatePassword_Acs.Checked, Me.txtPrivPassword.Text)
+                Else
+                    Return CreateValueList(CStr(Me.cmbSecurityLevel.SelectedValue), Me.txtUserName.Text, Me.chkEnableAuthPassword_Acs.Checked, myInitAuthPassword, Me.chkEnablePrivatePassword_Acs.Checked, myInitPrivPassword)
+                End If
             End If
 
         Else
