@@ -410,7 +410,9 @@ Public Class MfpAuthSetting
         ' row's status and value can be redrawn under the new enablement.
         With GetControl(enmType)
             .Enabled = blnEnabled
-            DataChengedProcess(CType(.Tag, Integer), enmType)
+            If .Tag IsNot Nothing Then
+                DataChengedProcess(CType(.Tag, Integer), enmType)
+            End If
         End With
     End Sub
 
