@@ -268,6 +268,49 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub TrackAndUserPaste_InTheWindow_FillTheLastFreeSlotAndNoMore()
+        Using env As New TestEnv()
+            ' Four slots, two of them for users: one user and one account leave one free slot each.
+            Dim mfp = CSimulatedMfp.Connect("127.0.0.1")
+            Dim seed = mfp.Read()
+            With seed.Authentication
+                .AuthSetting.AuthMode.AuthType = "Device"
+                .AuthSetting.TrackMode.TrackType = "OnWithUserAuthentication"
+                .AuthCapability.MaxEntry = "4"
+                .AuthSetting.AuthMode.AssignedAuthUser = "2"
+                .UserCollection.Add(NewUser("alice"))
+                .TrackCollection.Add(New CTrackInfo With {.EditFlag = EEditFlag.Setting})
+                .TrackCollection(0).TrackSetting.TrackName = "Sales"
+            End With
+            mfp.Write(seed)
+            Dim w As New DeviceWindow(env, env.Info())
+            Using watcher As New DialogWatcher(DialogResult.No)
+                Try
+                    Dim view = DirectCast(w.View, GUI.Main.FDeviceView)
+                    Dim tracks As New CTrackInfoCollection
+                    Dim users As New CUserInfoCollection
+                    For Each name In {"bob", "carol"}
+                        tracks.Add(New CTrackInfo With {.EditFlag = EEditFlag.Setting})
+                        tracks(tracks.Count - 1).TrackSetting.TrackName = name
+                        users.Add(NewUser(name))
+                    Next
+                    view.ClipBoardCopyTrack(tracks)
+                    w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthAccountType)
+                    w.FindMenu("mnuEditPaste").PerformClick()
+                    view.ClipBoardCopyUser(users)
+                    w.SelectNode(CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthUserType)
+                    w.FindMenu("mnuEditPaste").PerformClick()
+                    Assert.Empty(watcher.Texts)
+                    Assert.Equal({"Sales", "bob"}, w.Device.DeviceData.Authentication.TrackCollection.Cast(Of CTrackInfo)().Select(Function(t) t.TrackSetting.TrackName))
+                    Assert.Equal({"alice", "bob"}, w.Device.DeviceData.Authentication.UserCollection.Cast(Of CUserInfo)().Select(Function(u) u.AuthUserSetting.UserName))
+                Finally
+                    w.View.Close()
+                End Try
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EmailSmtp_SendingOnAndNewServer_IsWritten_AndOpensAgainWithItsValues()
         Using env As New TestEnv(), watcher As New DialogWatcher()
             For Each pass In {1, 2}

@@ -325,9 +325,9 @@ Public Class MfpTrackSetting
                     .EditTrackInfo.EditFlag = EEditFlag.Append
                     m_DeviceInfo.DeviceData.Authentication.TrackCollection.Add(.EditTrackInfo)
 
-                    ' GetDataCount returns the entry count from CTrack.DataCount, and the row at
-                    ' that count minus one is selected. For example, 5 entries selects row 4.
-                    addPosition = GetDataCount()
+                    ' The new entry is the last object in the collection, and row i shows object i,
+                    ' so the row at the collection count minus one is selected.
+                    addPosition = m_DeviceInfo.DeviceData.Authentication.TrackCollection.Count
                     Call DispListView()
                     ' DispListView selects row 0 when nothing is selected, so that selection is
                     ' cleared first.
@@ -396,6 +396,7 @@ Public Class MfpTrackSetting
                 Call m_ParameterInfo.UpdateTree(m_DeviceInfo, False, False)
             End If
         End With
+        objFEdit.Dispose()
         objFEdit = Nothing
 
     End Sub
@@ -1167,7 +1168,7 @@ Public Class MfpTrackSetting
                 If pasteObjIndex < 0 Then
                     ' This limit check runs only on the append path. Overwriting an empty slot
                     ' does not raise EntryCount.
-                    If EntryCount > LimitCount Then
+                    If EntryCount >= LimitCount Then
                         Exit For
                     End If
 
@@ -1206,8 +1207,8 @@ Public Class MfpTrackSetting
                 End If
             End With
 
-            ' After an append, pasteObjIndex is -1, so the next search starts again at row 0.
-            pasteListIndex = pasteObjIndex + 1
+            ' After an append, pasteObjIndex is -1, so the next search keeps its start row.
+            If pasteObjIndex >= 0 Then pasteListIndex = pasteObjIndex + 1
         Next
 
         '-- 表示更新 --
