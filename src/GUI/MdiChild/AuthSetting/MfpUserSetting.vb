@@ -324,15 +324,14 @@ Public Class MfpUserSetting
                         m_DeviceInfo.DeviceData.Authentication.UserCollection.Add(.EditUserInfo)
                         'データカウントの更新
                         ' 追加後の総数をセット
-                        Dim intTotalCount As Integer
-                        intTotalCount = Me.GetDataCount()
+                        Me.GetDataCount()
                         ' リスビュー再表示
                         Me.DispListView()
                         ' 選択行のクリア
                         ' (2008/09/29)追加行は最終行とする
                         ' 追加情報の反映
                         Call ClearSelectedRow()
-                        Me.lstUser.Items.Item(intTotalCount - 1).Selected = True
+                        Me.lstUser.Items.Item(Me.lstUser.Items.Count - 1).Selected = True
 
                         ' ボタン制御
                         Me.SetButtonsEnabled()
@@ -409,6 +408,7 @@ Public Class MfpUserSetting
                 m_ParameterInfo.UpdateTree(m_DeviceInfo, False, False)
             End If
         End With
+        dlg.Dispose()
     End Sub
 
     ''' <summary>
@@ -1240,7 +1240,7 @@ Public Class MfpUserSetting
 
             ' ターゲットリストが最終行の次になる場合
             If intPasteItemIndex < 0 Then
-                If intEntryCount > intMaxCount Then
+                If intEntryCount >= intMaxCount Then
                     ' 最大数を超える場合は、貼り付け終了
                     Exit For
                 Else
@@ -1276,7 +1276,7 @@ Public Class MfpUserSetting
                 End With
             End If
 
-            intList = intPasteItemIndex + 1
+            If intPasteItemIndex >= 0 Then intList = intPasteItemIndex + 1
         Next
 
         ' Appends go at the end, so row numbers saved before the paste still point at the same
