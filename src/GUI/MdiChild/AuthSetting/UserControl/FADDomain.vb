@@ -361,9 +361,9 @@ Public Class FADDomain
     End Sub
 
     Private Sub txtDomainName_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDomainName.KeyUp
-        ' A row must be selected here. The status is refreshed on every key so it follows the
-        ' typing.
-        Me.lstData.SelectedItems.Item(0).SubItems(3).Text = Me.txtDomainName.Text
+        ' The selected row, if any, is updated here. The status is refreshed on every key so it
+        ' follows the typing.
+        If Me.lstData.SelectedItems.Count > 0 Then Me.lstData.SelectedItems.Item(0).SubItems(3).Text = Me.txtDomainName.Text
 
 
         GUIToObject()
