@@ -132,7 +132,7 @@ Public Class UCtlAdDomain
     Private Sub btnEdit_AcsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit_AcsD.Click
 
         '認証サーバー設定編集ダイアログオブジェクト生成  
-        Dim FormADDomain As New FADDomain(myParameterInfo, myDeviceInfo)
+        Using FormADDomain As New FADDomain(myParameterInfo, myDeviceInfo)
 
         ' Only the working default domain and domain list are read back, and only on OK. Cancel
         ' leaves the working copy and the label unchanged and raises no DataChanged. The device's
@@ -167,6 +167,7 @@ Public Class UCtlAdDomain
                 RaiseEvent DataChanged(Me, e)
             End If
         End With
+        End Using
 
     End Sub
 
