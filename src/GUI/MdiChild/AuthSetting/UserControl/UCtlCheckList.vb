@@ -206,7 +206,7 @@ Public Class UCtlCheckList
     ''' </summary>
     Private Sub clbList_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
         With clbList
-            myItemState.Item(CStr(myItemIndex.Item(.SelectedIndex))) = e.NewValue
+            myItemState.Item(CStr(myItemIndex.Item(e.Index))) = e.NewValue
         End With
         RaiseEvent DataChanged(Me, e)
     End Sub
