@@ -1212,9 +1212,9 @@ Partial Public Class FCommunicationSetting
                     Case Fixed.PROGRAM_KEY.SendConfiguration_EmailInfo_ContentsNo
                         Call SetErrorMessage(ctlEmailContent.Tag, objErrorListItem)
                     Case Fixed.PROGRAM_KEY.FaxConfiguration_FaxSendMode_QuickSend
-                        Call SetErrorMessage(ctlQuickSend.Tag, objErrorListItem)
+                        If ctlQuickSend.Tag IsNot Nothing Then Call SetErrorMessage(ctlQuickSend.Tag, objErrorListItem)
                     Case Fixed.PROGRAM_KEY.FaxConfiguration_FaxSendMode_PollingSend
-                        Call SetErrorMessage(ctlPollingSend.Tag, objErrorListItem)
+                        If ctlPollingSend.Tag IsNot Nothing Then Call SetErrorMessage(ctlPollingSend.Tag, objErrorListItem)
                     Case Fixed.PROGRAM_KEY.FaxConfiguration_FaxSendMode_FCode
                         Call SetErrorMessage(ctlFCode.Tag, objErrorListItem)
                    
@@ -1295,12 +1295,16 @@ Partial Public Class FCommunicationSetting
                 Me.ctlEmailContent.lstView.Focus()
 
             Case Fixed.PROGRAM_KEY.FaxConfiguration_FaxSendMode_QuickSend
-                Call SelectListRow(ctlQuickSend.Tag)
-                Me.ctlQuickSend.chkData_Acs.Focus()
+                If ctlQuickSend.Tag IsNot Nothing Then
+                    Call SelectListRow(ctlQuickSend.Tag)
+                    Me.ctlQuickSend.chkData_Acs.Focus()
+                End If
 
             Case Fixed.PROGRAM_KEY.FaxConfiguration_FaxSendMode_PollingSend
-                Call SelectListRow(ctlPollingSend.Tag)
-                Me.ctlPollingSend.chkData_Acs.Focus()
+                If ctlPollingSend.Tag IsNot Nothing Then
+                    Call SelectListRow(ctlPollingSend.Tag)
+                    Me.ctlPollingSend.chkData_Acs.Focus()
+                End If
 
             Case Fixed.PROGRAM_KEY.FaxConfiguration_FaxSendMode_FCode
                 Call SelectListRow(ctlFCode.Tag)
