@@ -1476,10 +1476,14 @@ Partial Public Class FScanSetting
                 Case Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_AutoExpo, _
                      Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_Density
                     '濃度調整
-                    Call Me.SetErrorMessage(Me.ctlDensity.Tag, objErrorListItem)
+                    Call Me.SetErrorMessage(Me.GetControl(CConst.TypeProgramKey.ctlDensity).Tag, objErrorListItem)
                 Case Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_BackGroundDensity
                     '背景濃度調整
-                    Call Me.SetErrorMessage(Me.ctlBackDensity.Tag, objErrorListItem)
+                    If Me.myEditProgramKey.WhatIsMySendGroup() = ENUM_SENDGROUP.Mail Then
+                        Call Me.SetErrorMessage(Me.ctlBackDensity.Tag, objErrorListItem)
+                    Else
+                        Call Me.SetErrorMessage(Me.ctlDensity_Scan.Tag, objErrorListItem)
+                    End If
                 Case Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_Brightness
                     '明度調整
                     Call Me.SetErrorMessage(Me.ctlBrightness.Tag, objErrorListItem)
@@ -1612,12 +1616,22 @@ Partial Public Class FScanSetting
             Case Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_AutoExpo, _
                  Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_Density
                 '濃度調整
-                Call Me.SelectListRow(Me.ctlDensity.Tag)
-                Me.ctlDensity.cmbData.Focus()
+                If Me.myEditProgramKey.WhatIsMySendGroup() = ENUM_SENDGROUP.Mail Then
+                    Call Me.SelectListRow(Me.ctlDensity.Tag)
+                    Me.ctlDensity.cmbData.Focus()
+                Else
+                    Call Me.SelectListRow(Me.ctlDensity_Scan.Tag)
+                    Me.ctlDensity_Scan.cmbData.Focus()
+                End If
             Case Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_BackGroundDensity
                 '背景濃度調整
-                Call Me.SelectListRow(Me.ctlBackDensity.Tag)
-                Me.ctlBackDensity.cmbData.Focus()
+                If Me.myEditProgramKey.WhatIsMySendGroup() = ENUM_SENDGROUP.Mail Then
+                    Call Me.SelectListRow(Me.ctlBackDensity.Tag)
+                    Me.ctlBackDensity.cmbData.Focus()
+                Else
+                    Call Me.SelectListRow(Me.ctlDensity_Scan.Tag)
+                    Me.ctlDensity_Scan.cmbData.Focus()
+                End If
             Case Constant.Fixed.PROGRAM_KEY.JobCommonConfiguration_ImageAdjust_Brightness
                 '明度調整
                 Call Me.SelectListRow(Me.ctlBrightness.Tag)
