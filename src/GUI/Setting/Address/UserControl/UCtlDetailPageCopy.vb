@@ -119,10 +119,9 @@ Public Class UCtlDetailPageCopy
     End Function
 
     Public Function GetValue() As String
-        ' The type passed here is the one given to SetData, not anything read from the screen, so
-        ' the result stays "False" unless that type was "Divide_Page".
+        ' As in GetData, a ticked checkbox means the "Divide_Page" type; unticked gives "False".
         Return CreateValueList(chkEnabled_Acs.Checked, _
-                               myOriginalType, _
+                               "Divide_Page", _
                                Bind)
     End Function
 
