@@ -220,6 +220,7 @@ Namespace GUI.Setting.Address.UserControl
                     Me.DispData()
                 End If
             End With
+            objSelectList.Dispose()
 
         End Sub
 
