@@ -250,7 +250,7 @@ Namespace GUI.Setting.Address.UserControl
 		Private Sub btnBrowse_AcsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse_AcsD.Click
             ' ObjectToGUI must have run first. Otherwise myParameterInfo and myDeviceInfo are
             ' Nothing and myAbbrList has no rows.
-            Dim winSelectList As New FSelectList(Me.ParentForm, myParameterInfo, myDeviceInfo, myAbbrList, _
+            Using winSelectList As New FSelectList(Me.ParentForm, myParameterInfo, myDeviceInfo, myAbbrList, _
                                                  "TreeItem_AddressSetting", FSelectList.DataType.SelectDial)
             With winSelectList
                 .SelectedID = mySelectAbbrNo
@@ -263,6 +263,7 @@ Namespace GUI.Setting.Address.UserControl
                     Call DispData()                                                 ' 画面データ表示
                 End If
             End With
+            End Using
         End Sub
 #End Region
 
@@ -299,9 +300,9 @@ Namespace GUI.Setting.Address.UserControl
                             Case CEnumDefine.SendModeType.INTERNET_FAX							  ' Internet-Fax
                                 Return IMAGE_INDEX_Ifax
                             Case CEnumDefine.SendModeType.PROGRAM_SCAN
-								Return IMAGE_INDEX_NO_ENTRY
+								Return IMAGE_INDEX_ProgramScan
 							Case CEnumDefine.SendModeType.PROGRAM_FAX
-								Return IMAGE_INDEX_NO_ENTRY
+								Return IMAGE_INDEX_ProgramFax
 							Case Else
 								Return IMAGE_INDEX_NO_ENTRY
 						End Select
