@@ -242,9 +242,9 @@ Public Class UCtlSelectGroup
                         ' Only "Scan" and "Fax" have their own icons. Any other send group shows
                         ' the no-entry icon.
                         Case "Scan"
-                            nImageIndex = IMAGE_INDEX_ProgramScan
+                            nImageIndex = IMAGE_INDEX_GroupScan
                         Case "Fax"
-                            nImageIndex = IMAGE_INDEX_ProgramFax
+                            nImageIndex = IMAGE_INDEX_GroupFax
                         Case Else
                             nImageIndex = IMAGE_INDEX_NO_ENTRY
                     End Select
@@ -276,6 +276,7 @@ Public Class UCtlSelectGroup
                 Call DispData()
             End If
         End With
+        dlg.Dispose()
     End Sub
 
 End Class
