@@ -42,6 +42,9 @@ Public Class UCtlSizeSetting
     ''' <remarks>Add 2010-09-19</remarks>
     Public Sub SetData(ByVal strMilli As String)
 
+        '--- Remove event handler
+        Call RemoveHandlerProcess()
+
         '--- Convert data
         Dim intCurrentCentMicroMeter As Integer
         ' A non-numeric string, or one CCalc fails to convert, loads as 0.
