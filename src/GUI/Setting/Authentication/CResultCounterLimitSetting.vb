@@ -189,6 +189,8 @@ Namespace GUI.Setting.Authentication
             myCheckTotal = objCheckTotal
 
             myLimitMaxTotal = GetMax(objTrackSetting.TotalPrint.Limit)
+            myLimitMaxColor = GetMax(objTrackSetting.ColorPrint.Limit)
+            myLimitMaxBw = GetMax(objTrackSetting.BwPrint.Limit)
 
             ' Shows the accepted range, for example "(1-99999)".
             objLabelTotal.Text = "(1-" + myLimitMaxTotal.ToString + ")"
@@ -212,6 +214,8 @@ Namespace GUI.Setting.Authentication
             myCheckTotal = objCheckTotal
 
             myLimitMaxTotal = GetMax(objAuthUserSetting.TotalPrint.Limit)
+            myLimitMaxColor = GetMax(objAuthUserSetting.ColorPrint.Limit)
+            myLimitMaxBw = GetMax(objAuthUserSetting.BwPrint.Limit)
 
             objLabelTotal.Text = "(1-" + myLimitMaxTotal.ToString + ")"
 
