@@ -235,10 +235,9 @@ Namespace GUI.Setting.Authentication.Track
                 txtPassword.PasswordChar = Chr(42)
                 txtTrackInfo.Visible = False
             End If
-            ' The name row is shown only when the info box is hidden, that is, outside password
-            ' mode.
-            lblTrackName_Acs.Visible = Not txtTrackInfo.Visible
-            txtTrackName.Visible = Not txtTrackInfo.Visible
+            ' The name row is shown only outside password mode, when the info box is hidden.
+            lblTrackName_Acs.Visible = Not myParameterInfo.IsTrackTypePassword(myDeviceInfo)
+            txtTrackName.Visible = Not myParameterInfo.IsTrackTypePassword(myDeviceInfo)
 
             If mySingleEdit Then
                 txtTrackName.Text = myEditTrackInfo.TrackSetting.TrackName
