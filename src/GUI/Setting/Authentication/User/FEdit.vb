@@ -94,7 +94,7 @@ Public Class FEdit
                                  ttpUserEdit)
 
         txtMailAddress.InitControl(Define.Validater.DefAuth_AuthUserSetting.Address, _
-                                   GUI.UserComponent.PsaInputText.ControlType.Password, _
+                                   GUI.UserComponent.PsaInputText.ControlType.All, _
                                    lblNecessary, _
                                    ttpUserEdit)
 
