@@ -45,8 +45,10 @@ Public Class UCtlCheckList
 #Region "パラメータ設定"
     ''' <summary>更新開始</summary>
     Public Sub BeginUpdate()
-        ' Only the rows are cleared; the name and state tables keep their entries. The same name
-        ' cannot go through SetData twice, because Hashtable.Add throws on a duplicate key.
+        ' The rows are cleared together with the name and state tables, so the same names can go
+        ' through SetData again.
+        myItemIndex.Clear()
+        myItemState.Clear()
         With clbList
             .BeginUpdate()
             .Items.Clear()
