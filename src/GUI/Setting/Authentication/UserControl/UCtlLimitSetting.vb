@@ -147,9 +147,9 @@ Public Class UCtlLimitSetting
             If Not IsNumeric(Me.LimitSettingValue) Then
                 Me.LimitSettingValue = "1"
             End If
-            ' IsNumeric accepts fractions, which convert with rounding, so "0.4" becomes 0 and is
-            ' replaced by 1. Text beyond the Integer range throws OverflowException here.
-            If CType(Me.LimitSettingValue, Integer) = 0 Then
+            ' IsNumeric accepts fractions, which are compared after rounding, so "0.4" becomes 0 and is
+            ' replaced by 1. Text beyond the Integer range is compared as a Double.
+            If Math.Round(CType(Me.LimitSettingValue, Double)) = 0 Then
                 Me.LimitSettingValue = "1"
             End If
         End If
@@ -207,6 +207,8 @@ Public Class UCtlLimitSetting
             Me.LimitSettingValue = ""
             Me.CounterValue = ""
             Me.txtSettingLimitValue.Enabled = False
+            RemoveHandler Me.chkSetting_Acs.CheckedChanged, AddressOf Me.chkSetting_Acs_CheckedChanged
+            AddHandler Me.chkSetting_Acs.CheckedChanged, AddressOf Me.chkSetting_Acs_CheckedChanged
         Else
             ' This goes through DoSetting so the handler stays detached and the stored value below
             ' is not replaced by 1.
