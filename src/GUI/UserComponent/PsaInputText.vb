@@ -818,10 +818,10 @@ Public Class PsaNumeric
             Else
                 r2 = Math.Pow(10, CDbl(Me.DecimalPlaces))
             End If
-            ' Rounds Value to DecimalPlaces by adding 0.5 and truncating, so 1.25 with one place
-            ' gives 13 / 10 = 1.3. Fix truncates toward zero, so -1.26 gives -12.1, which
-            ' truncates to -12, that is -1.2.
-            Dim ret As Double = (Fix((Convert.ToDouble(Me.Value) * r2) + 0.5) / r2)
+            ' Rounds Value to DecimalPlaces by adding 0.5 and rounding down, so 1.25 with one place
+            ' gives 13 / 10 = 1.3. Int rounds toward negative infinity, so -1.24 gives -11.9, which
+            ' rounds down to -12, that is -1.2.
+            Dim ret As Double = (Int((Convert.ToDouble(Me.Value) * r2) + 0.5) / r2)
             Return CDec(ret)
         End Get
     End Property
