@@ -104,9 +104,9 @@ Namespace Library
         ''' <returns>Trả về kiểu kết quả System.Windows.Forms.DialogResult</returns>
         ''' <remarks>thay thế ShowConfirmDeleteMsgNonParent đã được thực hiện ở lớp CMessageBox của DeviceConfiguration </remarks>
         Public Function ShowDeleteConfirmMsg(ByVal sResource As String) As System.Windows.Forms.DialogResult
-            ' This uses the OK-only information box, so the result is whatever that box returns.
+            ' This uses the Yes/No question box, so the result is Yes or No.
             ' ShowUpdateConfirmMsg does the same.
-            Return DispInfomationMsg(Nothing, CResource.GetResource(sResource))
+            Return DispYesNoMsg(Nothing, CResource.GetResource(sResource))
         End Function
 
         '/*------------------------------------------------------------------------------------*/
@@ -118,7 +118,7 @@ Namespace Library
         ''' <remarks>thay thế ShowConfirmUpdateMsgNonParent đã được thực hiện ở lớp CMessageBox của DeviceConfiguration </remarks>
         Public Function ShowUpdateConfirmMsg(ByVal sResource As String) As System.Windows.Forms.DialogResult
             ' The body is identical to ShowDeleteConfirmMsg.
-            Return DispInfomationMsg(Nothing, CResource.GetResource(sResource))
+            Return DispYesNoMsg(Nothing, CResource.GetResource(sResource))
         End Function
 
         '/*------------------------------------------------------------------------------------*/
