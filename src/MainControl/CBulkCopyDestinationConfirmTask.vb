@@ -87,7 +87,8 @@ Namespace MainControl
                     Me.m_ResultDevice.DeviceData = Me.m_targetDevice.DeviceDataB02.Copy
                     CLocalFileConctol.WriteToLocalFile(Me.m_ResultDevice, Me.m_DeviceManagementInfo, Me.m_DataFolder, Me.m_CryptoKey, False)
                 Else
-                    ' Any LastError not listed here is reported as OtherError.
+                    ' Any LastError not listed here is reported as OtherError, unless NoHddError
+                    ' was already set.
                     Select Case Me.m_LastError
                         Case ESDKLIBERROR.ComSequenceAdminAuth
                             Me.m_DeviceManagementInfo.FaultStatus = CDeviceManagementInfo.EFaultStatus.AuthError
@@ -98,11 +99,15 @@ Namespace MainControl
                         Case ESDKLIBERROR.ComSequencLoginError
                             Me.m_DeviceManagementInfo.FaultStatus = CDeviceManagementInfo.EFaultStatus.LoginError
                         Case Else
-                            Me.m_DeviceManagementInfo.FaultStatus = CDeviceManagementInfo.EFaultStatus.OtherError
+                            If Me.m_DeviceManagementInfo.FaultStatus <> CDeviceManagementInfo.EFaultStatus.NoHddError Then
+                                Me.m_DeviceManagementInfo.FaultStatus = CDeviceManagementInfo.EFaultStatus.OtherError
+                            End If
                     End Select
                 End If
             Catch ex As Exception
 
+                Me.m_ExecuteResult = False
+                m_ErrorCode = IExecutableTask.EErrorCode.Others
             Finally
                 Try
                     ' Any exception here is ignored, so TaskEnd is still raised after a failure or
@@ -139,8 +144,12 @@ Namespace MainControl
                     'リトライ
                     ' コネクションエラーの場合の再処理
                     GetLastOpenApiError()
+                    If Not LastOapError_ErrorDetails.Equals(COapError.PasswordMismatch) Then
+                        MyBase.LastError = ESDKLIBERROR.ComSequencConnectError
+                        Return False
+                    End If
                     If LastOapError_ErrorDetails.Equals(COapError.PasswordMismatch) Then
-                        Dim oFCSettting = New FCommunicationSetting()
+                        Using oFCSettting As New FCommunicationSetting()
                         oFCSettting.DeviceManagementInfoData = Me.m_DeviceManagementInfo
                         ' ダイアログを表示するためProgressを一時停止する
 
@@ -163,6 +172,7 @@ Namespace MainControl
                             MyBase.LastError = ESDKLIBERROR.ComSequencConnectError
                             Return False
                         End If
+                        End Using
 
 
                     End If
@@ -193,6 +203,7 @@ Namespace MainControl
                 ' A destination without an installed hard disk is rejected.
                 If Convert.ToBoolean(Me.m_targetDevice.DeviceDataB02.DeviceAdminSetting.DeviceDetailInfo.LoadingOption.Hdd.Installed) = False Then
                     Me.m_DeviceManagementInfo.FaultStatus = CDeviceManagementInfo.EFaultStatus.NoHddError
+                    MyBase.LastError = ESDKLIBERROR.SdkFailedLoadFromDevice
                     Return False
                 End If
 
@@ -237,6 +248,7 @@ Namespace MainControl
 
                 Return True
             Catch ex As Exception
+                MyBase.LastError = ESDKLIBERROR.SdkFailedLoadFromDevice
             Finally
                 Try
                     RaiseEvent NextProgress(98)
