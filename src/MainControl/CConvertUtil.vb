@@ -12,7 +12,8 @@ Public Class CConvertUtil
         Dim retObj As New CBackupDeviceManagementInfo
 
         retObj.AccessLimitOn = source.AccessLimitOn
-        retObj.AccessPermissionList = convertAccessPermessionList(source.AccessPermissionList).Copy
+        Dim accessList As CAccessPermissionCollection = convertAccessPermessionList(source.AccessPermissionList)
+        If accessList IsNot Nothing Then retObj.AccessPermissionList = accessList.Copy
         retObj.AdminInfo.Password = source.AdminInfo.Password
         retObj.FWVersion = source.FWVersion
         retObj.GroupName = source.GroupName
