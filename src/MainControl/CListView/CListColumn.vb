@@ -106,7 +106,9 @@ Public Class CListColumn
             If Not Me.TitleAlignment.Equals(.TitleAlignment) Then Return False
             If Not Me.ColumnVisible.Equals(.ColumnVisible) Then Return False
 
-            If Not Me.ColumnHeader.Equals(.ColumnHeader) Then Return False
+            If Not Me.ColumnHeader.Text.Equals(.ColumnHeader.Text) Then Return False
+            If Not Me.ColumnHeader.Width.Equals(.ColumnHeader.Width) Then Return False
+            If Not Me.ColumnHeader.TextAlign.Equals(.ColumnHeader.TextAlign) Then Return False
         End With
         Return True
     End Function
