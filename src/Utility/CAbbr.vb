@@ -126,19 +126,21 @@ Namespace Utility
 
             For Each objAbbr In objAbbrCollection
 
-                ' Only Add, Modify and Save count as filled. Error and None entries fall into the
-                ' empty count. For example, 100 slots with 30 filled give 70 empty.
+                ' Add, Modify and Save count as filled, and Error entries count as errors. None
+                ' entries fall into the empty count. For example, 100 slots with 30 filled give 70 empty.
                 Select Case objAbbr.EditFlag
                     Case CEnumDefine.EEditFlag.Add, _
                     CEnumDefine.EEditFlag.Modify, _
                     CEnumDefine.EEditFlag.Save
                         intEntryCount += 1               '入力数
+                    Case CEnumDefine.EEditFlag.Error
+                        intErrorCount += 1
                 End Select
 
             Next
 
             '未入力数の計算
-            intEmptyCount = objAbbrCollection.Count - intEntryCount
+            intEmptyCount = objAbbrCollection.Count - intEntryCount - intErrorCount
 
         End Sub
 
