@@ -139,7 +139,7 @@ Namespace Utility
                 ' Requires a "." after the first character and no ":" after it. IPv6 entries
                 ' contain ":" and are skipped. strMyIP is reset so that a run with no match ends
                 ' empty.
-                If strMyIP.IndexOf(".") > 1 And strMyIP.IndexOf(":") <= 0 Then
+                If strMyIP.IndexOf(".") > 0 And strMyIP.IndexOf(":") <= 0 Then
                     Exit For
                 Else
                     strMyIP = ""
@@ -528,7 +528,7 @@ Namespace Utility
                 End Select
             End With
 
-            Return objErrorCategoryList Is Nothing
+            Return objErrorCategoryList Is Nothing OrElse objErrorCategoryList.Count = 0
         End Function
 
 #Region "Cross menu with same name check"
@@ -721,6 +721,7 @@ Namespace Utility
 
             End With
 
+            Return Not blnErrorflg
         End Function
 
         ''' <summary>
