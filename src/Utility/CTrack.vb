@@ -155,8 +155,8 @@ Public Class CTrack
             For i = 0 To objTrackDataCollection.Count - 1
                 With .Item(i)
                     ' intListIndex excludes the entry being edited from its own comparison.
-                    ' Passing -1 compares against every entry.
-                    If i <> intListIndex Then
+                    ' Passing -1 compares against every entry. Entries marked for deletion are skipped.
+                    If i <> intListIndex AndAlso .EditFlag <> CEnumDefine.EEditFlag.DELETE Then
                         If strTrackType = "Password" Then
                             ' Other entries with an empty key are skipped, so two entries with
                             ' empty keys never count as duplicates.
