@@ -48,6 +48,12 @@ Public Class ValidationTests
             Assert.True(CAbbr.Validator(abbr, message, ""), message)
             abbr.SendConfiguration.AddressInfo.FaxMode.PhoneNumber = "12AB"
             Assert.False(CAbbr.Validator(abbr, message, ""))
+
+            ' A port past the Integer range is out of range, not a crash.
+            abbr.SendConfiguration.AddressInfo.SendMode = "Ftp"
+            abbr.SendConfiguration.AddressInfo.FtpServerMode.PortNo = "99999999999"
+            Assert.False(CAbbr.Validator(abbr, message, ""))
+            Assert.Equal("ValidateError_InputArea", message)
         End Using
     End Sub
 

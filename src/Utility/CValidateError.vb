@@ -109,9 +109,9 @@ Namespace Utility
 
             Dim objFtpServerMode As DRADEVIO.bt.psa.v2.DataObject.Device.Address.Parameter.CFtpServerMode = objAddressInfo.FtpServerMode
             If IsNumeric(objFtpServerMode.PortNo) Then
-                ' A numeric string outside the Integer range makes CInt throw instead of returning
-                ' False.
-                If CInt(objFtpServerMode.PortNo) < CInt(objDefineItem.Min) Then
+                ' The port is compared as a Double, so a numeric string outside the Integer range
+                ' still fails the range check.
+                If CDbl(objFtpServerMode.PortNo) < CInt(objDefineItem.Min) Then
                     Define.Validater.ErrorStatus = Define.Constant.Fixed.ERR_STATUS.MinValue
                     Define.Validater.ErrorItem_ABBR = Define.Constant.Fixed.ABBR.SendConfiguration_AddressInfo_FtpServerMode_PortNo
 
@@ -119,7 +119,7 @@ Namespace Utility
                     Return False
                 End If
 
-                If CInt(objFtpServerMode.PortNo) > CInt(objDefineItem.Max) Then
+                If CDbl(objFtpServerMode.PortNo) > CInt(objDefineItem.Max) Then
                     Define.Validater.ErrorStatus = Define.Constant.Fixed.ERR_STATUS.MaxValue
                     Define.Validater.ErrorItem_ABBR = Define.Constant.Fixed.ABBR.SendConfiguration_AddressInfo_FtpServerMode_PortNo
 
@@ -127,14 +127,16 @@ Namespace Utility
                     Return False
                 End If
             Else
-                ' An empty port always returns False. The status and resource are set only when
-                ' the item is required; otherwise they keep their earlier values.
+                ' An empty port returns False with the status and resource set when the item is
+                ' required; otherwise it is accepted.
                 If Trim(objFtpServerMode.PortNo) = "" Then
                     If objDefineItem.Necessary Then
                         Define.Validater.ErrorStatus = Define.Constant.Fixed.ERR_STATUS.Necessary
                         Define.Validater.ErrorItem_ABBR = Define.Constant.Fixed.ABBR.SendConfiguration_AddressInfo_FtpServerMode_PortNo
 
                         strErrorResource = "ValidateError_Neccesary"
+                    Else
+                        Return True
                     End If
                 Else
                     ' Text that is present but not numeric is reported as a Type error.
