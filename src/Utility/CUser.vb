@@ -263,8 +263,9 @@ Namespace Utility
                 For intIndex = 0 To .Count - 1
                     With .Item(intIndex)
                         ' The row at intListIndex is the user being checked, so it is skipped.
-                        ' Passing -1 compares against every row, as the paste path does.
-                        If (intIndex <> intListIndex) Then
+                        ' Passing -1 compares against every row, as the paste path does. Rows
+                        ' marked for deletion are skipped.
+                        If (intIndex <> intListIndex) AndAlso .EditFlag <> Device.Common.CEnumDefine.EEditFlag.Delete Then
                             ' Rows with a blank name are skipped, so a blank user name never
                             ' counts as a duplicate.
                             If (.AuthUserSetting.UserName <> "") Then
