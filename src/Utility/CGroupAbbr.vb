@@ -34,9 +34,9 @@ Namespace Utility
 
 
         ''' <summary>
-        ''' Entries flagged Add, Edit or Cover count as entries; every other flag counts as empty.
-        ''' For example, 100 entries with 30 of them Add, Edit or Cover give intEntryCount 30 and
-        ''' intEmptyCount 70.
+        ''' Entries flagged Add, Edit or Cover count as entries and entries flagged Error as errors;
+        ''' every other flag counts as empty. For example, 100 entries with 30 of them Add, Edit or
+        ''' Cover give intEntryCount 30 and intEmptyCount 70.
         ''' </summary>
         Public Shared Sub DataCount(ByVal objGroupAbbrCollection As DataObject.Device.Address.CGroupAbbrCollection,
                                     ByRef intEntryCount As Integer,
@@ -56,10 +56,12 @@ Namespace Utility
                          DataObject.Device.Common.CEnumDefine.EEditFlag.Edit,
                          DataObject.Device.Common.CEnumDefine.EEditFlag.Cover
                         intEntryCount += 1
+                    Case DataObject.Device.Common.CEnumDefine.EEditFlag.Error
+                        intErrorCount += 1
                 End Select
             Next
 
-            intEmptyCount = objGroupAbbrCollection.Count - intEntryCount
+            intEmptyCount = objGroupAbbrCollection.Count - intEntryCount - intErrorCount
 
         End Sub
         Public Shared Function IsEdited(ByVal objGroupAbbrCollection As DataObject.Device.Address.CGroupAbbrCollection) As Boolean
