@@ -265,7 +265,6 @@ Namespace GUI.MdiChild.AddressSetting
 
     Public Sub SetButtonsEnabled()
 
-      ' With more than one item selected, the delete state is not changed here.
       Select Case Me.lstTitle.SelectedItems.Count
         Case 0
           '未選択の場合
@@ -288,6 +287,14 @@ Namespace GUI.MdiChild.AddressSetting
           ' 複数選択時
           Me.SetEnabledEditButton(False)
           Me.SetEnabledDefaultSettingButton(False)
+          ' Clearing is offered when at least one selected text exists.
+          Dim blnDeletable As Boolean = False
+          For i As Integer = 0 To Me.lstTitle.SelectedItems.Count - 1
+            If SelectedObject(i).IsExist = True Then
+              blnDeletable = True
+            End If
+          Next
+          Me.SetEnabledDeleteButton(blnDeletable)
       End Select
 
     End Sub
