@@ -912,7 +912,6 @@ Namespace Utility
         ''' </summary>
         Public Shared Function GetCompressMonoItemList() As ArrayList
             Dim CompressMonoItemList As New ArrayList()
-            'NC-005213
             With CompressMonoItemList
                 .Add(New CComboBoxListItem("Mmr", CResource.GetResource("CompressMono_Mmr", "", "")))
                 .Add(New CComboBoxListItem("Mh", CResource.GetResource("CompressMono_Mh", "", "")))
@@ -973,7 +972,6 @@ Namespace Utility
 
         Public Shared Function GetReceiveTypeItemList() As ArrayList
             Dim ReceiveTypeItemList As New ArrayList()
-            'NC-001388
             With ReceiveTypeItemList
                 .Add(New CComboBoxListItem("Auto", CResource.GetResource("ReceiveType_Auto", "", "")))
                 .Add(New CComboBoxListItem("Manual", CResource.GetResource("ReceiveType_Manual", "", "")))

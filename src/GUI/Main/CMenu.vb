@@ -439,7 +439,6 @@ Public Class CMenu
         Dim blnModeEnable As Boolean
         Dim blnAuthCountEnable As Boolean
 
-        'Issue-No.440 Add-S 2013/12/03
         '編集を確定する前にユーザ情報一括設定を起動した場合の動作に関する処理の追加に伴う、ルートイメージにも該当する処理の追加
         With objDeviceData.Authentication
             ' Mode change is allowed only when the auth setting, accounts and users are all
@@ -454,7 +453,6 @@ Public Class CMenu
             ' account turns both items off.
             blnAuthCountEnable = blnModeEnable And CAuthSetting.IsUserAuthAndTrack(.AuthSetting)
         End With
-        'Issue-No.440 Add-E 2013/12/03
 
         With frmDeviceView
             '選択しているリスト名称によるEnabledの制御
@@ -462,10 +460,8 @@ Public Class CMenu
                 ' Only the auth root node can enable these two items; every other node disables
                 ' them.
                 Case (CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthRootType)
-                    'Issue-No.440 Mod-S 2013/12/03
                     .mnuAuthModeChange.Enabled = blnModeEnable
                     .mnuAuthCounterDivisionChange.Enabled = blnAuthCountEnable
-                    'Issue-No.440 Mod-E 2013/12/03
                 Case (CGsLpPh20PluginTypes.FunctionTreeNodeType.AuthAccountType) 'アカウントを選択していた場合メニューは有効
                     .mnuAuthModeChange.Enabled = False
                     .mnuAuthCounterDivisionChange.Enabled = False

@@ -275,7 +275,6 @@ Namespace GUI.Main
         End Sub
         'For DSF利用（ターゲット選択）時のDB DB書き込み対応　2013.02.22 END
 
-        'ADD START 2013/01/17 ＤＳＦ不具合票No.421 対応
         Private Sub EnableCancelBotton()
             Me.btnCancel_AcsD.Enabled = True
         End Sub
@@ -287,7 +286,6 @@ Namespace GUI.Main
                 Me.btnCancel_AcsD.Enabled = False
             End If
         End Sub
-        'ADD END 2013/01/17 ＤＳＦ不具合票No.421 対応
 
         Public Overloads Sub TaskEnd()
             Me.myTaskEnd = True

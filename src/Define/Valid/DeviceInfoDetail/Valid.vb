@@ -16,7 +16,6 @@ Namespace Define.Valid.DeviceInfoDetail
         ' </summary>
         ' <remarks></remarks>
         ' <history>
-        '     2015.10.06$17$  BT-484 対応
         ' </history>
         '***************************************************************************
         Public Overloads Shared Function Valids(ByVal objCheckObject As DataObject.Device.AdminSetting.Network.CWindowsNetwork, _

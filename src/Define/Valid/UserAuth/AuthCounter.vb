@@ -206,7 +206,6 @@ Namespace Define.Valid.UserAuth
                 Next i
             End If
 
-            ' CQ08494対応
             If objWk.TotalSizeCounterList Is Nothing Then
                 ' A missing size-counter list counts as zero entries and passes only if ArraySize
                 ' accepts "0".

@@ -38,16 +38,12 @@ Namespace GUI.Main.FileIO
 
             Dim fileName As String = dlg.FileName
 
-            'MODIFY START 2013/01/10 ＤＳＦ不具合票No.373 対応--------------------------------------
             Dim frm2 As FInputCryptoKey = New FInputCryptoKey(_HelpFolderPath)
-            'MODIFY END 2013/01/10 ＤＳＦ不具合票No.373 対応---------------------------------------
 
             frm2.EnableConfirm = False
 
-            'MODIFY START 2013/01/10 ＤＳＦ不具合票No.373 対応--------------------------------------
             'サブフォーム生成時にセットするオーナーフォームを指定
             If frm2.ShowDialog(m_ParentForm) <> DialogResult.OK Then
-                'MODIFY END 2013/01/10 ＤＳＦ不具合票No.373 対応----------------------------------
                 UserCancel = True
                 frm2.Dispose()
                 Return False

@@ -17,9 +17,7 @@ Public Class CDefineItem
     Private myEnumValue As New ArrayList
     Private myFormatCheckPattern As String = ""
     Private myElement As New SchemaInfo.CElement
-    ' 2012/04/16 項目数制限対応(No.4) 追加区間 BGN
     Private myFormatPattern As New ArrayList
-    ' 2012/04/16 項目数制限対応(No.4) 追加区間 END
 
     'XMLTypenameプロパティ
     Public Property TypeName() As String
@@ -104,7 +102,6 @@ Public Class CDefineItem
             Return myFormatCheckPattern
         End Get
     End Property
-    ' 2012/04/16 項目数制限対応(No.4) 追加区間 BGN
     '正規表現プロパティ
     Public Property FormatPattern() As ArrayList
         Set(ByVal aryValue As ArrayList)
@@ -114,7 +111,6 @@ Public Class CDefineItem
             Return myFormatPattern
         End Get
     End Property
-    ' 2012/04/16 項目数制限対応(No.4) 追加区間 END
 
     Public Property Element() As SchemaInfo.CElement
         Set(ByVal aryOBJ As SchemaInfo.CElement)
@@ -277,14 +273,12 @@ Public Class CDefineItem
                             If objEnumerationFacet.Value <> "" Then
                                 Me.EnumValue.Add(objEnumerationFacet.Value)
                             End If
-                        ' 2012/04/16 項目数制限対応(No.4) 追加区間 BGN
                         Case "XmlSchemaPatternFacet"
                             Dim objPatternFacet As System.Xml.Schema.XmlSchemaPatternFacet
                             objPatternFacet = objFacets(i)
                             If objPatternFacet.Value <> "" Then
                                 Me.FormatPattern.Add(objPatternFacet.Value)
                             End If
-                            ' 2012/04/16 項目数制限対応(No.4) 追加区間 END
                     End Select
                 Next
             End If
@@ -317,14 +311,12 @@ Public Class CDefineItem
                                 If objMaxLengthFacet.Value <> "" AndAlso Me.MaxLength = "" Then
                                     Me.MaxLength = objMaxLengthFacet.Value
                                 End If
-                                ' 2012/04/16 項目数制限対応(No.4) 追加区間 BGN
                             Case "XmlSchemaPatternFacet"
                                 Dim objPatternFacet As System.Xml.Schema.XmlSchemaPatternFacet
                                 objPatternFacet = objFacets(i)
                                 If objPatternFacet.Value <> "" Then
                                     Me.FormatPattern.Add(objPatternFacet.Value)
                                 End If
-                                ' 2012/04/16 項目数制限対応(No.4) 追加区間 END
                         End Select
                     Next
                 End If

@@ -764,9 +764,7 @@ end_Call:
         AddHandler rdoSendGroupScan_Acs.CheckedChanged, AddressOf rdoSendGroupScan_Acs_CheckedChanged
     End Sub
     Private Sub lnkHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
-        '---ADD 2010/08/02（課題要望№3041対応）--->>>>
         Call CFormUtility.DoShowHelp(Me, HelpProvider1)
-        '---ADD 2010/08/02（課題要望№3041対応）---<<<<
     End Sub
 
 End Class
