@@ -62,7 +62,7 @@ Namespace MainControl
             Dim strLastAccess As String = ""
             Dim strAAAccess As DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.DeviceManagement.CLoadConfig
 
-            ' Start Super resoration : TQA_QA2.1_002
+            ' Start Super resoration
             strAAAccess = m_DeviceManagementInfo.LoadConfigList.ItemByFunction(DRADEVIO.bt.psa.v2.Plugin.InterfaceDefine.CEnumDefine.EFunction.Authentication)
             ' Super restore runs only when authentication is configured for loading and super
             ' restore is enabled for this device.
@@ -90,7 +90,7 @@ Namespace MainControl
                     m_DeviceManagementInfo = l_frmSuperRestoreControl.DeviceManagementInfo
                 End If
             End If
-            ' End Super resoration : TQA_QA2.1_002
+            ' End Super resoration
 
             l_FrmDeviceView = New GUI.Main.FDeviceView(m_GsLpPh20Plugin)
             l_FrmDeviceView.LogFolderPath = m_LogFolderPath

@@ -519,7 +519,7 @@ Partial Public Class FDeviceView
         If Not myThread Is Nothing Then
             If myThread.IsAlive Then
                 e.Cancel = True
-                '棚No31 既に閉じる処理が発生している。もしくはキャンセルボタンが押されている
+                '既に閉じる処理が発生している。もしくはキャンセルボタンが押されている
                 Return
             End If
         End If

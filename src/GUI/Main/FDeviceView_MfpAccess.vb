@@ -46,7 +46,7 @@ Namespace GUI.Main
 
             ' After the device call returns, cancel is switched off again; see DisableCancelBotton
             ' for the local-file case.
-            Me.Invoke(New CallDelegate(AddressOf DisableCancelBotton)) 'ADD 2013/01/17 ＤＳＦ不具合票No.421 対応
+            Me.Invoke(New CallDelegate(AddressOf DisableCancelBotton))
 
             If devinfo Is Nothing Then
                 ret = False
@@ -139,7 +139,7 @@ Namespace GUI.Main
             ' ret is set by the write control. devinfo is used only when ret is True.
             Dim devinfo As DataObject.CDevice = MfpWriteControl.WriteDeviceSetting(ret)
 
-            Me.Invoke(New CallDelegate(AddressOf DisableCancelBotton)) 'ADD 2013/01/17 ＤＳＦ不具合票No.421 対応
+            Me.Invoke(New CallDelegate(AddressOf DisableCancelBotton))
 
             If ret Then
                 Me.m_DeviceInfo = devinfo
@@ -154,22 +154,22 @@ Namespace GUI.Main
                 Select Case MfpWriteControl.LastError
 
                     Case CSdkSequence.ESDKLIBERROR.UserCancel
-                        Me.m_Discription1 = CResource.GetResource("Error_UserCancel", "", "") 'ADD 2013/02/06 ＤＳＦ不具合票No.501 対応
+                        Me.m_Discription1 = CResource.GetResource("Error_UserCancel", "", "")
 
                     Case CSdkSequence.ESDKLIBERROR.DeviceLockError
-                        Me.m_MessageBox.ShowErrorMsg("Message_LoadError_DeviceLock", "") 'MODIFY 2013/01/17 ＤＳＦ不具合票No.378 対応
-                        Me.m_Discription1 = CResource.GetResource("Message_LoadError_DeviceLock", "", "") 'MODIFY 2013/01/17 ＤＳＦ不具合票No.378 対応
+                        Me.m_MessageBox.ShowErrorMsg("Message_LoadError_DeviceLock", "")
+                        Me.m_Discription1 = CResource.GetResource("Message_LoadError_DeviceLock", "", "")
 
                     ' Revision conflicts and data conflicts share one message.
                     Case CSdkSequence.ESDKLIBERROR.RevisionConflict, CSdkSequence.ESDKLIBERROR.DataConflictError
-                        Me.m_MessageBox.ShowErrorMsg("Message_LoadError_DataConflict", "") 'MODIFY 2013/01/17 ＤＳＦ不具合票No.378 対応
-                        Me.m_Discription1 = CResource.GetResource("Message_LoadError_DataConflict", "", "") 'MODIFY 2013/01/17 ＤＳＦ不具合票No.378 対応
+                        Me.m_MessageBox.ShowErrorMsg("Message_LoadError_DataConflict", "")
+                        Me.m_Discription1 = CResource.GetResource("Message_LoadError_DataConflict", "", "")
 
 
                     Case Else
-                        Me.m_MessageBox.ShowErrorMsg("Message_WriteError", "") 'MODIFY 2013/01/17 ＤＳＦ不具合票No.378 対応
+                        Me.m_MessageBox.ShowErrorMsg("Message_WriteError", "")
 
-                        Me.m_Discription1 = CResource.GetResource("Message_WriteError", "", "") 'MODIFY 2013/01/17 ＤＳＦ不具合票No.378 対応
+                        Me.m_Discription1 = CResource.GetResource("Message_WriteError", "", "")
                 End Select
                 Me.m_MfpAccessIsErrorEnd = True
             End If

@@ -62,7 +62,7 @@ Namespace GUI.Main.FileIO
 
                 ' Both SysObjectId and MAC address must match the target device, or the import is
                 ' refused.
-                If retDeviceInfo.SysObjectId <> _DeviceManagementInfo.SysObjectId Then 'MODIFY 2014/11/12 Redmine#57590
+                If retDeviceInfo.SysObjectId <> _DeviceManagementInfo.SysObjectId Then
                     ret = False
                 End If
                 If retDeviceInfo.MacAddress <> _DeviceManagementInfo.MacAddress Then 'ADD 2013/03/25 追加

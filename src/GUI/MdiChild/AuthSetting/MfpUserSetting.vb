@@ -601,7 +601,7 @@ Public Class MfpUserSetting
         Dim intListViewIndex As Integer             '行番号ID
         Dim intListIndex As Integer                 'リストのインデックス
 
-        ' 削除確認（po対応:00031 2008.08.04 バウンド処理追加）
+        ' 削除確認（2008.08.04 バウンド処理追加）
         If myMessageBox.ShowYesNoMsg("Message_DeleteAddressItem") = DialogResult.Yes Then
             ' Runs from the last selected row to the first because removing a row shifts the
             ' selected positions after it. Going backwards keeps the positions still to be visited

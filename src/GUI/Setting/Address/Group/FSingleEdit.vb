@@ -457,7 +457,7 @@ Public Class FSingleEdit
 
         ' The edited object takes the screen values before validation. It still holds them when
         ' validation fails or the link check answers No.
-        GUIToObject(myEditGroupAbbr)     ' CID_050-001
+        GUIToObject(myEditGroupAbbr)
 
         If Not Utility.CGroupAbbr.Validator(myEditGroupAbbr, strErrorResource) Then
 

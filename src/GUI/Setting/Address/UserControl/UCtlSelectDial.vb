@@ -258,7 +258,7 @@ Namespace GUI.Setting.Address.UserControl
                 ' Cancel or close leaves mySelectAbbrNo and the displayed fields unchanged.
                 If .ShowDialog() = Forms.DialogResult.OK Then
 
-                    mySelectAbbrNo = .SelectedID  '#21279
+                    mySelectAbbrNo = .SelectedID
 
                     Call DispData()                                                 ' 画面データ表示
                 End If

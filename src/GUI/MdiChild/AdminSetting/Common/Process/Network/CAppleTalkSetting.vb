@@ -186,10 +186,10 @@ Public Class CAppleTalkSetting
         ' controls share ToolTip1.
         Dim objAppleTalkSetting As MfpAppleTalkSetting = GetControlType(objControl)
 
-        '#9947：AppleTalk(Enable)(有効)を「Enable」から「有効」の変更
+        'AppleTalk(Enable)(有効)を「Enable」から「有効」の変更
         objAppleTalkSetting.ctlAppleTalkEnable.InitControl(objParameterInfo.OnMessage, objParameterInfo.OffMessage, objAppleTalkSetting.ToolTip1, objParameterInfo, True)
 
-        ' #11228:PrinterName表示文字列の変更
+        ' PrinterName表示文字列の変更
         objAppleTalkSetting.ctlAppleTalkPrinterName.InitControl( _
                                                 GetDefineItem(CConst.TypeAdminSetting.ctlAppleTalkPrinterName) _
                                                 , PsaInputText.ControlType.AlphabetAndNumeric _
@@ -199,7 +199,7 @@ Public Class CAppleTalkSetting
                                                 , True _
                                                 )
 
-        ' #11228:Zone表示文字列の変更
+        ' Zone表示文字列の変更
         objAppleTalkSetting.ctlAppleTalkZone.InitControl( _
                                                 GetDefineItem(CConst.TypeAdminSetting.ctlAppleTalkZone) _
                                                 , PsaInputText.ControlType.AlphabetAndNumeric _

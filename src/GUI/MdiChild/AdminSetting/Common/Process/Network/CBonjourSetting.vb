@@ -174,10 +174,10 @@ Public Class CBonjourSetting
         ' input whose rule comes from GetDefineItem, and both controls share ToolTip1.
         Dim objBonjourSetting As MfpBonjourSetting = GetControlType(objControl)
 
-        '#9947：Bonjour(Enable)(有効)を「Enable」から「有効」の変更
+        'Bonjour(Enable)(有効)を「Enable」から「有効」の変更
         objBonjourSetting.ctlBonjourEnable.InitControl(objParameterInfo.OnMessage, objParameterInfo.OffMessage, objBonjourSetting.ToolTip1, objParameterInfo, True)
 
-        ' #11230:BonjourName表示文字列の変更
+        ' BonjourName表示文字列の変更
         objBonjourSetting.ctlBonjourName.InitControl( _
                                                 GetDefineItem(CConst.TypeAdminSetting.ctlBonjourName) _
                                                 , PsaInputText.ControlType.AlphabetAndNumeric _
