@@ -1,4 +1,4 @@
-' Address entries as written (issue 16): a new SMB speed dial reaches the device with its host as the device takes it;
+' Address entries as written: a new SMB speed dial reaches the device with its host as the device takes it;
 ' a new program key's detail dialogs open on the defaults of an unset key and take OK.
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common
 Imports System.Reflection

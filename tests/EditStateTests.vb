@@ -1,4 +1,4 @@
-' Edits seen as edits (issue 11): the states the views set reach the tree marks, status texts, counts, the Write
+' Edits seen as edits: the states the views set reach the tree marks, status texts, counts, the Write
 ' button, the close question and the device, through the window as the host opens it.
 Imports System.IO
 Imports DRADEVIO.bt.psa.v2.DataObject

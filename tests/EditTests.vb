@@ -1,4 +1,4 @@
-' Jobs 5 and 7: the rules of the plug-in's own edit code (paste, defaults, links, search, counters, list columns).
+' The rules of the plug-in's own edit code (paste, defaults, links, search, counters, list columns).
 Imports DRADEVIO.bt.psa.v2.DataObject
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common

@@ -1,4 +1,4 @@
-' Job 6: export of all settings to an encrypted file and import of its address book, through the plug-in's own dialogs.
+' Export of all settings to an encrypted file and import of its address book, through the plug-in's own dialogs.
 Imports System.IO
 Imports DRADEVIO.bt.psa.v2.DataObject
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common

@@ -1,4 +1,4 @@
-' Jobs 4 and 7: every node of the function tree shows its view; the counter-limit dialogs for users and tracks.
+' Every node of the function tree shows its view; the counter-limit dialogs for users and tracks.
 Imports DRADEVIO.bt.psda.Core.DataContainer.BeanDefine
 Imports DRADEVIO.bt.psda.pluginAction.PluginImpl
 Imports DRADEVIO.bt.psa.v2.DataObject

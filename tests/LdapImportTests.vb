@@ -1,4 +1,4 @@
-' Job 6: import of speed dials and accounts from LDAP through the plug-in's own CFileAccess, from the directory server's
+' Import of speed dials and accounts from LDAP through the plug-in's own CFileAccess, from the directory server's
 ' stand-in (the LDIF file named by MFP_LDAP_DIRECTORY).
 Imports System.IO
 Imports DRADEVIO.bt.psa.v2.DataObject.Device

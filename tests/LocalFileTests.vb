@@ -1,4 +1,4 @@
-' Job 9: local file management: the encrypted local file is created, loaded, edited and saved through the plug-in's own code.
+' Local file management: the encrypted local file is created, loaded, edited and saved through the plug-in's own code.
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.Common
 Imports DRADEVIO.bt.psa.v2.DataObject.Device.UserAuth
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Main

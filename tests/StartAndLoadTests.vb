@@ -1,4 +1,4 @@
-' Jobs 1-3 and 10: start the plug-in as the host does, load from and write to the (simulated) device
+' Start the plug-in as the host does, load from and write to the (simulated) device
 ' through the window's own handlers, close with the unsaved-changes question; load and write errors.
 Imports System.Reflection
 Imports DRADEVIO.bt.psda.Core.DataContainer.BeanDefine

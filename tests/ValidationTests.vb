@@ -1,4 +1,4 @@
-' Job 5's checks: the setting definitions (Define/Data files and schemas) refuse values too long, out of range or missing.
+' The setting definitions (Define/Data files and schemas) refuse values too long, out of range or missing.
 Imports DRADEVIO.bt.psa.v2.DataObject.Device
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.Define

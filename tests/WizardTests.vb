@@ -1,4 +1,4 @@
-' Job 8: the change-authentication-mode wizard, driven page by page as a user does.
+' The change-authentication-mode wizard, driven page by page as a user does.
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Main
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.MainControl
 
