@@ -8,7 +8,7 @@ Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin
 Imports DRADEVIO.bt.psa.v2.Plugin.GsLpPh20Plugin.GUI.Setting.Authentication
 Imports EEditFlag = DRADEVIO.bt.psa.v2.DataObject.Device.Common.CEnumDefine.EEditFlag
 
-Public Class JobViewTests
+Public Class ViewTests
 
     Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
         Return DirectCast(parent.Controls.Find(name, True).Single(), T)
