@@ -165,27 +165,27 @@ Public Class CRejection
             objAdminRange1.InitControl(
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange1, True),
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange1, False),
-                CType(11, PsaInputText.ControlType), .ToolTip1, objParameterInfo, True)
+                PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
             Dim objAdminRange2 As UCtlAdminIpRangeSetting = .ctlIPFilteringRejectionRange2
             objAdminRange2.InitControl(
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange2, True),
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange2, False),
-                CType(11, PsaInputText.ControlType), .ToolTip1, objParameterInfo, True)
+                PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
             Dim objAdminRange3 As UCtlAdminIpRangeSetting = .ctlIPFilteringRejectionRange3
             objAdminRange3.InitControl(
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange3, True),
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange3, False),
-                CType(11, PsaInputText.ControlType), .ToolTip1, objParameterInfo, True)
+                PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
             Dim objAdminRange4 As UCtlAdminIpRangeSetting = .ctlIPFilteringRejectionRange4
             objAdminRange4.InitControl(
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange4, True),
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange4, False),
-                CType(11, PsaInputText.ControlType), .ToolTip1, objParameterInfo, True)
+                PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
             Dim objAdminRange5 As UCtlAdminIpRangeSetting = .ctlIPFilteringRejectionRange5
             objAdminRange5.InitControl(
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange5, True),
                 GetDefineItem(CConst.TypeAdminSetting.ctlIPFilteringRejectionRange5, False),
-                CType(11, PsaInputText.ControlType), .ToolTip1, objParameterInfo, True)
+                PsaInputText.ControlType.IpAddress, .ToolTip1, objParameterInfo, True)
 
         End With
     End Sub
