@@ -276,16 +276,13 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
             ' The NetBIOS name, print service name and workgroup fields use the IP input type. The
             ' two WINS address fields below use IPV4 instead.
             ctl.ctlNetBiosName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlNetBiosName), _
-                                            CType(CType(GUI.UserComponent.PsaInputText.ControlType.IpAddress, Integer), _
-                                                  GUI.UserComponent.PsaInputText.ControlType), _
+                                            GUI.UserComponent.PsaInputText.ControlType.IpAddress, _
                                             ctl.ToolTip1, objParameterInfo, False, True)
             ctl.ctlPrintServiceName.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlPrintServiceName), _
-                                                CType(CType(GUI.UserComponent.PsaInputText.ControlType.IpAddress, Integer), _
-                                                      GUI.UserComponent.PsaInputText.ControlType), _
+                                                GUI.UserComponent.PsaInputText.ControlType.IpAddress, _
                                                 ctl.ToolTip1, objParameterInfo, False, True)
             ctl.ctlWorkGroup.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlWorkGroup), _
-                                         CType(CType(GUI.UserComponent.PsaInputText.ControlType.IpAddress, Integer), _
-                                               GUI.UserComponent.PsaInputText.ControlType), _
+                                         GUI.UserComponent.PsaInputText.ControlType.IpAddress, _
                                          ctl.ToolTip1, objParameterInfo, False, True)
             ctl.ctlWinsEnable.InitControl(objParameterInfo.OnMessage, objParameterInfo.OffMessage, ctl.ToolTip1, _
                                           objParameterInfo, True)
@@ -294,12 +291,10 @@ Namespace GUI.MdiChild.AdminSetting.Common.Process.Network
             ' Primary and secondary WINS fields get the same definition item from GetDefineItem,
             ' so both use the same input rules.
             ctl.ctlPrimaryWinsServerIpAddress.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlPrimaryWinsServerIpAddress), _
-                                                          CType(CType(GUI.UserComponent.PsaInputText.ControlType.IpAddress, Integer), _
-                                                                GUI.UserComponent.PsaInputText.ControlType), _
+                                                          GUI.UserComponent.PsaInputText.ControlType.IpAddress, _
                                                         ctl.ToolTip1, objParameterInfo, False, True)
             ctl.ctlSecondaryWinsServerIpAddress.InitControl(GetDefineItem(CConst.TypeAdminSetting.ctlSecondaryWinsServerIpAddress), _
-                                                            CType(CType(GUI.UserComponent.PsaInputText.ControlType.IpAddress, Integer), _
-                                                                  GUI.UserComponent.PsaInputText.ControlType), _
+                                                            GUI.UserComponent.PsaInputText.ControlType.IpAddress, _
                                                             ctl.ToolTip1, objParameterInfo, False, True)
             ctl.ctlSmbSendingEnable.InitControl(objParameterInfo.OnMessage, objParameterInfo.OffMessage, ctl.ToolTip1, _
                                                 objParameterInfo, True)
