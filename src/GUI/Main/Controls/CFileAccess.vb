@@ -259,15 +259,7 @@ Namespace GUI.Main.Controls
                     ' The key list holds passwords when the track type is password and names
                     ' otherwise, so the keys match whatever identifies a track in that mode. Blank
                     ' values are skipped, so empty slots never become keys.
-                    If .TrackTypePassword Then
-                        For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
-                            If objTrack.TrackSetting.TrackPassword <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackPassword)
-                        Next
-                    Else
-                        For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
-                            If objTrack.TrackSetting.TrackName <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackName)
-                        Next
-                    End If
+                    AddTrackKeys(.KeyList, objDeviceInfo, .TrackTypePassword)
 
                 End With
 
@@ -628,6 +620,17 @@ Namespace GUI.Main.Controls
 
 #End Region
 
+        ''' <summary>
+        ''' Adds each track's key to objKeyList: its password when blnPassword is True, else its name.
+        ''' Blank keys are skipped.
+        ''' </summary>
+        Private Shared Sub AddTrackKeys(ByVal objKeyList As List(Of String), ByVal objDeviceInfo As CDevice, ByVal blnPassword As Boolean)
+            For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
+                Dim strKey As String = If(blnPassword, objTrack.TrackSetting.TrackPassword, objTrack.TrackSetting.TrackName)
+                If strKey <> "" Then objKeyList.Add(strKey)
+            Next
+        End Sub
+
 #Region " LDAP TRACK IMPORT "
         ''' <summary>
         ''' Track情報取得（LDAP）
@@ -662,17 +665,9 @@ Namespace GUI.Main.Controls
 
                     .TrackTypePassword = myParameterInfo.IsTrackTypePassword(objDeviceInfo)
 
-                    ' As in the file import, this collects passwords when TrackTypePassword is
-                    ' True and track names otherwise.
-                    If .TrackTypePassword Then
-                        For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
-                            If objTrack.TrackSetting.TrackPassword <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackPassword)
-                        Next
-                    Else
-                        For Each objTrack As CTrackInfo In objDeviceInfo.DeviceData.Authentication.TrackCollection
-                            If objTrack.TrackSetting.TrackName <> "" Then .KeyList.Add(objTrack.TrackSetting.TrackName)
-                        Next
-                    End If
+                    ' As in the file import, the keys are passwords when TrackTypePassword is True
+                    ' and track names otherwise.
+                    AddTrackKeys(.KeyList, objDeviceInfo, .TrackTypePassword)
 
                 End With
 
