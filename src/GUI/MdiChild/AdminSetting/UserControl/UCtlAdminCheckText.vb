@@ -100,7 +100,7 @@ Public Class UCtlAdminCheckText
         If Me.Enabled Or myDispSpread Then
             'パス
 
-            If txtItem.Enabled OrElse (Not Me.Enabled AndAlso (Not myDoEnableControl OrElse chkData_Acs.Checked)) Then
+            If chkData_Acs.Checked OrElse Not myDoEnableControl Then
                 ' A masked value is never put in the summary; only the "Function_On" text is
                 ' shown, whatever the check state.
                 If txtItem.PasswordChar = "*"c Then
