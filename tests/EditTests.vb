@@ -97,10 +97,14 @@ Public Class EditTests
         groups.Add(New Address.CGroupAbbr With {.GroupAbbrNo = "2", .Name = "one", .EditFlag = EEditFlag.Setting})
         groups(1).AbbrNoList.Add("7")
         Dim keys As New Address.CProgramKeyCollection
-        keys.Add(New Address.CProgramKey With {.KeyNo = "1", .Name = "to group 2", .EditFlag = EEditFlag.Setting})
+        ' A key before it that names no group does not hide the link.
+        keys.Add(New Address.CProgramKey With {.KeyNo = "1", .Name = "no group", .EditFlag = EEditFlag.Setting})
         keys(0).SendConfiguration.AddressInfo.SendMode = "GroupAbbr"
-        keys(0).SendConfiguration.AddressInfo.GroupAbbrNo = "2"
+        keys.Add(New Address.CProgramKey With {.KeyNo = "2", .Name = "to group 2", .EditFlag = EEditFlag.Setting})
+        keys(1).SendConfiguration.AddressInfo.SendMode = "GroupAbbr"
+        keys(1).SendConfiguration.AddressInfo.GroupAbbrNo = "2"
 
+        Assert.True(CProgramKey.IsFoundLinkGroupAbbrData(keys, "2"))
         Assert.True(CGroupAbbr.IsFoundLinkAbbrData(groups, "007"))
         CGroupAbbr.RemoveAbbrData(groups, "007", keys)
 
@@ -108,8 +112,9 @@ Public Class EditTests
         Assert.Equal(EEditFlag.Edit, groups(0).EditFlag)
         Assert.Equal(EEditFlag.Delete, groups(1).EditFlag)
         Assert.Equal("", groups(1).Name)
-        Assert.Equal(EEditFlag.RemoveOrdersBy1stImport, keys(0).EditFlag)
-        Assert.Equal("", keys(0).Name)
+        Assert.Equal(EEditFlag.Setting, keys(0).EditFlag)
+        Assert.Equal(EEditFlag.RemoveOrdersBy1stImport, keys(1).EditFlag)
+        Assert.Equal("", keys(1).Name)
         Assert.False(CGroupAbbr.IsFoundLinkAbbrData(groups, "7"))
     End Sub
 

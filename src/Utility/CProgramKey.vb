@@ -222,10 +222,10 @@ Namespace Utility
                             ' Matching is numeric, so "007" matches 7, and IsNumeric accepts
                             ' "1.6", which CInt rounds to 2. A number outside Integer range, such
                             ' as "3000000000", passes IsNumeric but makes CInt throw, and nothing
-                            ' here catches it. A non-numeric AbbrNo on a key throws the same way.
+                            ' here catches it. A key with an empty or non-numeric AbbrNo is skipped.
                             ' Every matching key is cleared; the loop does not stop at the first
                             ' one.
-                            If CInt(.SendConfiguration.AddressInfo.AbbrNo) = CInt(strAbbrNo) Then
+                            If IsNumeric(.SendConfiguration.AddressInfo.AbbrNo) AndAlso CInt(.SendConfiguration.AddressInfo.AbbrNo) = CInt(strAbbrNo) Then
                                 'あったの場合、削除する
                                 Dim old_EditFlag As Common.CEnumDefine.EEditFlag = .EditFlag
                                 .SetDefault(False)
@@ -250,8 +250,9 @@ Namespace Utility
             Dim isFound As Boolean = False
 
             ' Any exception inside is swallowed and gives False, including CInt overflow on a
-            ' number such as "3000000000" or a non-numeric AbbrNo on a key. isFound is only set
-            ' right before leaving the loop, so a caught exception always means nothing was found.
+            ' number such as "3000000000". A key with an empty or non-numeric AbbrNo is skipped.
+            ' isFound is only set right before leaving the loop, so a caught exception always means
+            ' nothing was found.
             Try
                 If IsNumeric(strAbbrNo) = True Then
 
@@ -260,7 +261,7 @@ Namespace Utility
                     For Each objProgramKey In objProgramKeyCollection
                         With objProgramKey
                             If .WhatIsMySendMode = Common.CEnumDefine.SendModeType.Abbr Then
-                                If CInt(.SendConfiguration.AddressInfo.AbbrNo) = CInt(strAbbrNo) Then
+                                If IsNumeric(.SendConfiguration.AddressInfo.AbbrNo) AndAlso CInt(.SendConfiguration.AddressInfo.AbbrNo) = CInt(strAbbrNo) Then
                                     'あったの場合、Trueを返す
                                     isFound = True
                                     ' Stops at the first linked key; the caller only learns
@@ -291,7 +292,7 @@ Namespace Utility
                         If .WhatIsMySendMode = Common.CEnumDefine.SendModeType.GroupAbbr Then
                             ' Same matching and flag rules as RemoveAbbrData, applied to
                             ' GroupAbbrNo on GroupAbbr keys.
-                            If CInt(.SendConfiguration.AddressInfo.GroupAbbrNo) = CInt(strGroupAbbrNo) Then
+                            If IsNumeric(.SendConfiguration.AddressInfo.GroupAbbrNo) AndAlso CInt(.SendConfiguration.AddressInfo.GroupAbbrNo) = CInt(strGroupAbbrNo) Then
                                 'あったの場合、削除する
                                 Dim old_EditFlag As Common.CEnumDefine.EEditFlag = .EditFlag
                                 .SetDefault(False)
@@ -324,7 +325,7 @@ Namespace Utility
                     For Each objProgramKey In objProgramKeyCollection
                         With objProgramKey
                             If .WhatIsMySendMode = Common.CEnumDefine.SendModeType.GroupAbbr Then
-                                If CInt(.SendConfiguration.AddressInfo.GroupAbbrNo) = CInt(strGroupAbbrNo) Then
+                                If IsNumeric(.SendConfiguration.AddressInfo.GroupAbbrNo) AndAlso CInt(.SendConfiguration.AddressInfo.GroupAbbrNo) = CInt(strGroupAbbrNo) Then
                                     'あったの場合、Trueを返す
                                     isFound = True
                                     Exit For
