@@ -211,14 +211,14 @@ Namespace Define.Valid.UserAuth
                 ' accepts "0".
                 If Not chkDefineItem("0", objDefObject.TotalSizeCounterList.ArraySize) Then
                     ''ErrorItem格納
-                    Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.ScanFaxCounterList_ArraySize
+                    Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.TotalSizeCounterList_ArraySize
                     ''Validate済メソッドを抜ける
                     Return False
                 End If
             Else
                 If Not chkDefineItem(objWk.TotalSizeCounterList.Count.ToString(), objDefObject.TotalSizeCounterList.ArraySize) Then
                     ''ErrorItem格納
-                    Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.ScanFaxCounterList_ArraySize
+                    Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.TotalSizeCounterList_ArraySize
                     ''Validate済メソッドを抜ける
                     Return False
                 End If
@@ -228,7 +228,7 @@ Namespace Define.Valid.UserAuth
                 For i = 0 To objWk.TotalSizeCounterList.Count - 1 Step 1
                     If Not chkDefineItem(objWk.TotalSizeCounterList(i).SizeCode, objDefObject.TotalSizeCounterList.SizeCounter.SizeCode) Then
                         ''ErrorItem格納
-                        Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.ScanFaxCounterList_ScanFaxCounter_CounterType
+                        Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.TotalSizeCounterList_TotalSizeCounter_SizeCode
                         ''指定配列位置格納
                         Validater.ErrorArrayPoint = i
                         ''Validate済メソッドを抜ける
@@ -237,7 +237,7 @@ Namespace Define.Valid.UserAuth
 
                     If Not chkDefineItem(objWk.TotalSizeCounterList(i).Count, objDefObject.TotalSizeCounterList.SizeCounter.Count) Then
                         ''ErrorItem格納
-                        Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.ScanFaxCounterList_ScanFaxCounter_Count
+                        Validater.ErrorItem_AUTH_COUNTER = AUTH_COUNTER.TotalSizeCounterList_TotalSizeCounter_Count
                         ''指定配列位置格納
                         Validater.ErrorArrayPoint = i
                         ''Validate済メソッドを抜ける

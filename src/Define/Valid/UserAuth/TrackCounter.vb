@@ -168,12 +168,12 @@ Namespace Define.Valid.UserAuth
 
                 If .TotalSizeCounterList Is Nothing Then
                     If Not chkDefineItem("0", objDefObject.TotalSizeCounterList.ArraySize) Then
-                        ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.ScanFaxCounterList_ArraySize
+                        ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.TotalSizeCounterList_ArraySize
                         Return False
                     End If
                 Else
                     If Not chkDefineItem(.TotalSizeCounterList.Count.ToString(), objDefObject.TotalSizeCounterList.ArraySize) Then
-                        ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.ScanFaxCounterList_ArraySize
+                        ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.TotalSizeCounterList_ArraySize
                         Return False
                     End If
 
@@ -183,14 +183,14 @@ Namespace Define.Valid.UserAuth
                         ' サイズ
                         If Not chkDefineItem(.TotalSizeCounterList(i).SizeCode, _
                                              objDefObject.TotalSizeCounterList.SizeCounter.SizeCode) Then
-                            ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.ScanFaxCounterList_ScanFaxCounter_CounterType
+                            ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.TotalSizeCounterList_TotalSizeCounter_SizeCode
                             ErrorArrayPoint = i
                             Return False
                         End If
                         ' カウント
                         If Not chkDefineItem(.TotalSizeCounterList(i).Count, _
                                              objDefObject.TotalSizeCounterList.SizeCounter.Count) Then
-                            ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.ScanFaxCounterList_ScanFaxCounter_Count
+                            ErrorItem_TRACK_COUNTER = Fixed.TRACK_COUNTER.TotalSizeCounterList_TotalSizeCounter_Count
                             ErrorArrayPoint = i
                             Return False
                         End If
