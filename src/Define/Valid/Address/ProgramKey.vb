@@ -1074,10 +1074,10 @@ Public Class ProgramKey
                     'BoxJobID
                     If Not chkDefineItem(objJobInfo.BoxJobIDList(i) _
                                     , objDefObject.JobCommonConfiguration.JobInfo.BoxJobIDList.BoxJobID) Then
-                        'エラーリストの追加
-                        errorItemSetting(Fixed.PROGRAM_KEY.JobCommonConfiguration_JobInfo_BoxJobIDList_BoxJobID)
                         'ArrayPointの設定
                         Validater.ErrorArrayPoint = i
+                        'エラーリストの追加
+                        errorItemSetting(Fixed.PROGRAM_KEY.JobCommonConfiguration_JobInfo_BoxJobIDList_BoxJobID)
                     End If
                 Next
             End If
