@@ -103,13 +103,13 @@ Public Class CDisableDefine
                         If PreconditionResult Then
                             'Field の取得
                             If .Item1 = "ScanConfiguration.BookCopy.Enable" Then
-                                Item1Value = getPropertyValue(objTarget, .Item1, .Value1(0))
+                                Item1Value = getPropertyValue(objTarget, .Item1, .Value1(0), True)
                             Else
                                 Item1Value = getPropertyValue(objTarget, .Item1)
                             End If
 
                             If .Item2 = "ScanConfiguration.BookCopy.Enable" Then
-                                Item2Value = getPropertyValue(objTarget, .Item2, .Value2(0))
+                                Item2Value = getPropertyValue(objTarget, .Item2, .Value2(0), True)
                             Else
                                 Item2Value = getPropertyValue(objTarget, .Item2)
                             End If
