@@ -67,11 +67,9 @@ Namespace Define.Objects.DevicePermanentSetting.Parameter.Scan
             ' The items made by the constructor are overwritten by the three assignments below.
             Dim objCopyData As New CSubjectInfo()
             With objCopyData
-                ' SubjectNo, Entry and SubjectTitle are assigned as they stand. Only the
-                ' CSubjectInfo object is new.
-                .SubjectNo = Me.SubjectNo
-                .Entry = Me.Entry
-                .SubjectTitle = Me.SubjectTitle
+                .SubjectNo = Me.SubjectNo.Copy()
+                .Entry = Me.Entry.Copy()
+                .SubjectTitle = Me.SubjectTitle.Copy()
             End With
 
             Return objCopyData
