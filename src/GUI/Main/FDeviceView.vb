@@ -147,7 +147,7 @@ Namespace GUI.Main
         ' Parameter for outputs.
         Private m_ErrorMessage As String = ""
         Private m_Discription1 As String = ""
-        Private m_ErrorLevel As String = "I"
+        Private m_ErrorLevel As String = DEF_LASTERRORLEVEL_INFOMATION
         ' Connection infomation.
         Private m_AccessInfoBean As Bean
 
@@ -185,11 +185,11 @@ Namespace GUI.Main
         Private m_autoCreate As Boolean = False
 
         ''' <summary>Error Level Warning "W"</summary>
-        Private DEF_LASTERRORLEVEL_WARNING As String = "W"
+        Private Const DEF_LASTERRORLEVEL_WARNING As String = "W"
         ''' <summary>Error Level Error "E"</summary>
-        Private DEF_LASTERRORLEVEL_ERROR As String = "E"
+        Private Const DEF_LASTERRORLEVEL_ERROR As String = "E"
         ''' <summary>Error Level Information "I"</summary>
-        Private DEF_LASTERRORLEVEL_INFOMATION As String = "I"
+        Private Const DEF_LASTERRORLEVEL_INFOMATION As String = "I"
         ''' <summary>CultureInfo</summary>
         Private myCulture As CultureInfo
 
