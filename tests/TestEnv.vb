@@ -68,6 +68,14 @@ Friend Class TestEnv
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Windows the test left open or dropped are disposed and finalized now, while the display is still open:
+        ' Mono's finalizer fails on them once the display has gone at the end of the run, and the runner then ends
+        ' without its totals.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Try
             Directory.Delete(Root, True)
         Catch ex As IOException
